@@ -1,0 +1,51 @@
+Partial Class CellTypeDlg
+	Inherits System.Windows.Forms.Form
+
+	Friend WithEvents ct_dtm_PMStringLabel As System.Windows.Forms.Label
+	Friend WithEvents ct_dtm_AMString As System.Windows.Forms.TextBox
+	Friend WithEvents ct_dtm_AMStringLabel As System.Windows.Forms.Label
+	Friend WithEvents ct_num_ShowSeparator As System.Windows.Forms.CheckBox
+	Friend WithEvents ct_dtm_TimeSeparator As System.Windows.Forms.TextBox
+	Friend WithEvents ct_dtm_TimeSepLabel As System.Windows.Forms.Label
+	Friend WithEvents ct_dtm_DateSeparator As System.Windows.Forms.TextBox
+	Friend WithEvents ct_num_GBSymbols As System.Windows.Forms.GroupBox
+	Friend WithEvents ct_dtm_DateSepLabel As System.Windows.Forms.Label
+	Friend WithEvents ct_dtm_MinimumTimeLabel As System.Windows.Forms.Label
+	Friend WithEvents ct_dtm_MaximumTimeLabel As System.Windows.Forms.Label
+	Friend WithEvents ct_dtm_MinimumDateLabel As System.Windows.Forms.Label
+	Friend WithEvents ct_num_WordWrap As System.Windows.Forms.CheckBox
+	Friend WithEvents ct_dtm_MaximumDateLabel As System.Windows.Forms.Label
+	Friend WithEvents ct_dtm_TextOrientLabel As System.Windows.Forms.Label
+	Friend WithEvents ct_dtm_WordWrap As System.Windows.Forms.CheckBox
+	Friend WithEvents ct_num_NegativeLabel As System.Windows.Forms.Label
+	Friend WithEvents ct_dtm_StringTrimLabel As System.Windows.Forms.Label
+	Friend WithEvents ct_dtm_ArrowKeysLabel As System.Windows.Forms.Label
+	Friend WithEvents ct_TabBackGround As System.Windows.Forms.TabPage
+	Friend WithEvents ct_num_NegativeRed As System.Windows.Forms.CheckBox
+	Friend WithEvents ct_bg_StyleLabel As System.Windows.Forms.Label
+	Friend WithEvents ct_bg_AlignVertLabel As System.Windows.Forms.Label
+	Friend WithEvents ct_bg_AlignHorzLabel As System.Windows.Forms.Label
+	Friend WithEvents ct_num_LeadZeroLabel As System.Windows.Forms.Label
+	Friend WithEvents ct_bg_TransparencyColorLabel As System.Windows.Forms.Label
+	Friend WithEvents ct_bg_ImageLabel As System.Windows.Forms.Label
+	Friend WithEvents ct_TabLink As System.Windows.Forms.TabPage
+	Friend WithEvents ct_hlk_VisitedColorLabel As System.Windows.Forms.Label
+	Friend WithEvents ct_num_GBFormat As System.Windows.Forms.GroupBox
+	Friend WithEvents ct_hlk_LinkColorLabel As System.Windows.Forms.Label
+	Friend WithEvents ct_hlk_GBLinkArea As System.Windows.Forms.GroupBox
+	Friend WithEvents ct_hlk_LinkAreaLengthLabel As System.Windows.Forms.Label
+	Friend WithEvents ct_num_TextOrientLabel As System.Windows.Forms.Label
+	Friend WithEvents ct_hlk_LinkAreaStartPosLabel As System.Windows.Forms.Label
+	Friend WithEvents ct_hlk_Link As System.Windows.Forms.TextBox
+	Friend WithEvents ct_hlk_LinkLabel As System.Windows.Forms.Label
+	Friend WithEvents ct_hlk_Text As System.Windows.Forms.TextBox
+	Friend WithEvents ct_num_SpinButton As System.Windows.Forms.CheckBox
+	Friend WithEvents ct_hlk_TextLabel As System.Windows.Forms.Label
+	Friend WithEvents ct_TabNumber As System.Windows.Forms.TabPage
+	Friend WithEvents ct_num_ArrowKeysLabel As System.Windows.Forms.Label
+	Friend WithEvents ct_num_DecIncLabel As System.Windows.Forms.Label
+	Friend WithEvents ct_num_StringTrimLabel As System.Windows.Forms.Label
+	Friend WithEvents ct_num_GBSpin As System.Windows.Forms.GroupBox
+	Friend WithEvents ct_num_SpinWrap As System.Windows.Forms.CheckBox
+	Friend WithEvents ct_num_IntIncLabel As System.Windows.Forms.Label
+End Class

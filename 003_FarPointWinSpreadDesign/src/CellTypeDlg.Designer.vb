@@ -1,0 +1,61 @@
+Partial Public Class CellTypeDlg
+    Inherits System.Windows.Forms.Form
+
+
+Friend WithEvents ct_chk_PictureTruePressed As System.Windows.Forms.PictureBox
+Friend WithEvents ct_chk_PictureTruePressedSelect As System.Windows.Forms.Button
+Friend WithEvents ct_chk_PictureTrueDisabledSelect As System.Windows.Forms.Button
+Friend WithEvents ct_chk_PictureTrueDisabled As System.Windows.Forms.PictureBox
+Friend WithEvents ct_chk_PictureTrueSelect As System.Windows.Forms.Button
+Friend WithEvents ct_btn_PictureSelect As System.Windows.Forms.Button
+Friend WithEvents ct_chk_PictureTrue As System.Windows.Forms.PictureBox
+Friend WithEvents ct_chk_PictureIndeterminatePressedSelect As System.Windows.Forms.Button
+Friend WithEvents ct_chk_PictureIndeterminatePressed As System.Windows.Forms.PictureBox
+Friend WithEvents ct_chk_PictureIndeterminateDisabledSelect As System.Windows.Forms.Button
+Friend WithEvents ct_btn_PictureDown As System.Windows.Forms.PictureBox
+Friend WithEvents ct_chk_PictureIndeterminateDisabled As System.Windows.Forms.PictureBox
+Friend WithEvents ct_chk_PictureIndeterminateSelect As System.Windows.Forms.Button
+Friend WithEvents ct_chk_PictureIndeterminate As System.Windows.Forms.PictureBox
+Friend WithEvents ct_btn_PictureDownSelect As System.Windows.Forms.Button
+Friend WithEvents ct_chk_PictureFalsePressedSelect As System.Windows.Forms.Button
+Friend WithEvents ct_chk_PictureFalsePressed As System.Windows.Forms.PictureBox
+Friend WithEvents ct_chk_PictureFalseDisabledSelect As System.Windows.Forms.Button
+Friend WithEvents ct_btn_Picture As System.Windows.Forms.PictureBox
+Friend WithEvents ct_chk_PictureFalseDisabled As System.Windows.Forms.PictureBox
+Friend WithEvents ct_chk_PictureFalseSelect As System.Windows.Forms.Button
+Friend WithEvents ct_chk_PictureFalse As System.Windows.Forms.PictureBox
+Friend WithEvents ct_chk_TextTrue As System.Windows.Forms.TextBox
+Friend WithEvents ct_btn_LightColorSelect As System.Windows.Forms.Button
+Friend WithEvents ct_chk_TextIndeterminate As System.Windows.Forms.TextBox
+Friend WithEvents ct_chk_TextFalse As System.Windows.Forms.TextBox
+Friend WithEvents ct_chk_TextAlign As System.Windows.Forms.ComboBox
+Friend WithEvents ct_btn_ShadowSize As System.Windows.Forms.NumericUpDown
+Friend WithEvents ct_chk_Caption As System.Windows.Forms.TextBox
+Friend WithEvents ct_cny_AcceptsArrowKeys As System.Windows.Forms.ComboBox
+Friend WithEvents ct_cny_StringTrimming As System.Windows.Forms.ComboBox
+Friend WithEvents ct_btn_Text As System.Windows.Forms.TextBox
+Friend WithEvents ct_cny_IntegerIncrement As System.Windows.Forms.NumericUpDown
+Friend WithEvents ct_cny_DecimalIncrement As System.Windows.Forms.NumericUpDown
+Friend WithEvents ct_cny_TextOrientation As System.Windows.Forms.ComboBox
+Friend WithEvents ct_cny_LeadingZero As System.Windows.Forms.ComboBox
+Friend WithEvents ct_btn_TextAlign As System.Windows.Forms.ComboBox
+Friend WithEvents ct_cny_NegativeFormat As System.Windows.Forms.ComboBox
+Friend WithEvents ct_cny_PositiveFormat As System.Windows.Forms.ComboBox
+Friend WithEvents ct_cny_DecimalPlaces As System.Windows.Forms.NumericUpDown
+Friend WithEvents ct_btn_TextColor As System.Windows.Forms.Label
+Friend WithEvents ct_cny_MinimumValue As System.Windows.Forms.NumericUpDown
+Friend WithEvents ct_cny_MaximumValue As System.Windows.Forms.NumericUpDown
+Friend WithEvents ct_bg_Style As System.Windows.Forms.ComboBox
+Friend WithEvents ct_btn_TextColorSelect As System.Windows.Forms.Button
+Friend WithEvents ct_bg_AlignVertical As System.Windows.Forms.ComboBox
+Friend WithEvents ct_bg_AlignHorizontal As System.Windows.Forms.ComboBox
+Friend WithEvents ct_bg_TransparencyColorSelect As System.Windows.Forms.Button
+Friend WithEvents ct_bg_TransparencyColor As System.Windows.Forms.Label
+Friend WithEvents ct_btn_TextDown As System.Windows.Forms.TextBox
+Friend WithEvents ct_bg_ImageSelect As System.Windows.Forms.Button
+Friend WithEvents ct_bg_Image As System.Windows.Forms.PictureBox
+Friend WithEvents ct_img_Image As System.Windows.Forms.PictureBox
+Friend WithEvents ct_btn_ButtonColor As System.Windows.Forms.Label
+Friend WithEvents ct_img_Style As System.Windows.Forms.ComboBox
+Friend WithEvents ct_img_AlignVertical As System.Windows.Forms.ComboBox
+End Class

@@ -1,0 +1,58 @@
+Partial Public Class RowHeightDlg
+
+    ''' <summary>
+    ''' Set by OK on bad input, because the DialogResult of OK would otherwise close the form after
+    ''' the click.
+    ''' </summary>
+    Private cancelClosing As Boolean = False
+
+    Public Sub New()
+        MyBase.New()
+        InitializeComponent()
+        If Not common.rm Is Nothing Then
+            Me.Text = common.rm.GetString("RowHeightDlg")
+            Me.LabelRowHeight.Text = common.rm.GetString("LabelRowHeight")
+            Me.RowHeightOK.Text = common.rm.GetString("RowHeightOK")
+            Me.RowHeightCancel.Text = common.rm.GetString("RowHeightCancel")
+        End If
+    End Sub
+
+    Private Sub InputRowHeight_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles InputRowHeight.KeyPress
+        ' Digits, control keys such as Backspace, and one decimal point are accepted; a second "."
+        ' is refused.
+        If Not (Char.IsDigit(e.KeyChar) Or Char.IsControl(e.KeyChar) Or _
+            (e.KeyChar = ".") And InputRowHeight.Text.IndexOf(".") = -1) Then
+            System.Windows.Forms.MessageBox.Show(common.rm.GetString("OnlyNumbersWarning"), common.rm.GetString("DesignerErrorTitle"))
+            e.Handled = True
+        End If
+    End Sub
+
+    Private Sub RowHeightOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RowHeightOK.Click
+        Dim InputVal As String = InputRowHeight.Text
+        ' Empty input becomes -1 so the check rejects it; the accepted range is 0 to 9999999.
+        If InputVal.Length = 0 Then InputVal = "-1"
+        If CSng(InputVal) < 0 Or CSng(InputVal) > 9999999 Then
+            System.Windows.Forms.MessageBox.Show(common.rm.GetString("HeightWidthWarning"), common.rm.GetString("DesignerErrorTitle"))
+            InputRowHeight.Focus()
+            InputRowHeight.SelectAll()
+            Me.cancelClosing = True
+            Exit Sub
+        End If
+    End Sub
+
+    Private Sub RowHeightDlg_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
+        If Me.cancelClosing = True Then
+            ' Reset so a later Cancel or valid OK closes the form.
+            Me.cancelClosing = False
+            e.Cancel = True
+        End If
+    End Sub
+
+    Private Sub RowHeightDlg_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles Me.KeyDown
+        ' KeyPreview is True, so F1 arrives here even while the text box has focus.
+        If e.KeyCode = Keys.F1 Then
+            e.Handled = True
+            common.DisplayHelp(Me, "SDHeightWidth.html")
+        End If
+    End Sub
+End Class
