@@ -1,0 +1,32 @@
+#!/usr/bin/env bash
+# Builds every project and runs every test: the one command of README.md and .ci/run.
+# On a new machine it first installs what is missing and starts PostgreSQL.
+set -euo pipefail
+cd "$(dirname "$0")"
+export MONO_IOMAP=all
+
+# Tools: Mono runs the net48 parts, Xvfb gives Windows Forms a display.
+missing=()
+command -v mono >/dev/null || missing+=(mono-devel)
+command -v xvfb-run >/dev/null || missing+=(xvfb xauth)
+if [ ${#missing[@]} -gt 0 ]; then
+  apt-get update -qq
+  DEBIAN_FRONTEND=noninteractive apt-get install -y -qq "${missing[@]}" >/dev/null
+fi
+
+# PostgreSQL: the server behind the SQL Server stand-in, with a login role for this user.
+pg_ctlcluster 15 main start 2>/dev/null || true
+until pg_isready -q; do sleep 1; done
+me=$(id -un)
+su postgres -c "psql -tAc \"SELECT 1 FROM pg_roles WHERE rolname='$me'\"" | grep -q 1 \
+  || su postgres -c "psql -qc 'CREATE ROLE \"$me\" LOGIN SUPERUSER'"
+
+dotnet build Enterprise.sln -nologo -v q
+status=0
+for p in tests/*.Tests/*.csproj; do
+  [ -e "$p" ] && { dotnet test "$p" --no-build -nologo -v q || status=1; }
+done
+for d in tests/*.Tests/bin/Debug/net48/*.Tests.dll; do
+  [ -e "$d" ] && { xvfb-run -a mono "$(ls ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe)" "$d" || status=1; }
+done
+exit $status
