@@ -20,6 +20,14 @@ until pg_isready -q; do sleep 1; done
 me=$(id -un)
 su postgres -c "psql -tAc \"SELECT 1 FROM pg_roles WHERE rolname='$me'\"" | grep -q 1 \
   || su postgres -c "psql -qc 'CREATE ROLE \"$me\" LOGIN SUPERUSER'"
+# The SQL Server stand-in's master database and 001's databases (tests, example), made anew from their SQL.
+for db in master dal_test dal_example; do
+  psql -qd postgres -c "SET client_min_messages = warning" -c "DROP DATABASE IF EXISTS $db WITH (FORCE)" -c "CREATE DATABASE $db"
+done
+psql -qd master -v ON_ERROR_STOP=1 -f stubs/SqlClient/master.sql
+for db in dal_test dal_example; do
+  cat 001_DataAccessLayer/sql/*.sql | psql -qd $db -v ON_ERROR_STOP=1
+done
 
 dotnet build Enterprise.sln -nologo -v q
 status=0

@@ -185,10 +185,8 @@ namespace DataAccessLayer
         dr.Read();
 
         this.取引値 = Convert.ToInt32((dr["取引値_書番号指定"]).ToString());
-        // The reversed high and low columns are stored in 高値 and 安値, not in 高値_逆 and 安値_逆. Callers
-        // must read them from 高値 and 安値 after this call.
-        this.高値 = Convert.ToInt32((dr["高値_逆_書番号指定"]).ToString());
-        this.安値 = Convert.ToInt32((dr["安値_逆_書番号指定"]).ToString());
+        this.高値_逆 = Convert.ToInt32((dr["高値_逆_書番号指定"]).ToString());
+        this.安値_逆 = Convert.ToInt32((dr["安値_逆_書番号指定"]).ToString());
         result = true;
       }
       else

@@ -262,8 +262,7 @@ public class f_分析銘柄
 		prm[1] = cmd.Parameters.Add("@銘柄CD", SqlDbType.Int);
 		prm[1].Value = m銘柄CD;
 		prm[2] = cmd.Parameters.Add("@取引日時", SqlDbType.DateTime);
-		// This method sends 取引日, not 取引日時, as @取引日時, so callers must set 取引日 for it.
-		prm[2].Value = m取引日;
+		prm[2].Value = m取引日時;
 		prm[3] = cmd.Parameters.Add("@安値", SqlDbType.Int);
 		prm[3].Value = m安値;
 		prm[4] = cmd.Parameters.Add("@高値", SqlDbType.Int);
