@@ -1,2 +1,0 @@
-Namespace FarPoint.Win.Spread
-End Namespace
