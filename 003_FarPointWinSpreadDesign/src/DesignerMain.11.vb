@@ -290,7 +290,7 @@ Partial Public Class DesignerMain
     ''' Saves as Excel when the name ends in .xls and as XML otherwise. Pass False to reuse the
     ''' remembered name when there is one.
     ''' </summary>
-    Private Sub FileSave(ByVal useDialog As Boolean)
+    Private Sub FileSave(Optional ByVal useDialog As Boolean = False)
         Dim saveDlg As New Windows.Forms.SaveFileDialog
         saveDlg.Filter = "XML files(*.xml)|*.xml|Excel files(*.xls)|*.xls"
         saveDlg.FilterIndex = 0

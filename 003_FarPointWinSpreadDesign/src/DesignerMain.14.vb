@@ -7,7 +7,7 @@ Imports FarPoint.Win.Spread.Model
 
 Partial Public Class DesignerMain
     Inherits System.Windows.Forms.Form
-    Implements FarPoint.Win.Spread.Design.Formula.IApplyEvents
+    Implements IApplyEvents
 
     Private Sub ChangeFontToolbarButtons(ByVal font As System.Drawing.Font)
         ' A Nothing font means the font is worked out from what the property grid holds. With

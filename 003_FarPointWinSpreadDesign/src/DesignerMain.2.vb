@@ -18,13 +18,6 @@ Partial Public Class DesignerMain
     Implements IApplyEvents
 
     ''' <summary>
-    ''' These events satisfy IApplyEvents, so code holding only the interface can subscribe to
-    ''' them without knowing this form.
-    ''' </summary>
-    Public Event Applying As EventHandler Implements IApplyEvents.Applying
-    Public Event Applied As EventHandler Implements IApplyEvents.Applied
-
-    ''' <summary>
     ''' Because this is WithEvents, assigning a new notifier moves any Handles-bound handlers to
     ''' it, and assigning Nothing detaches them.
     ''' </summary>

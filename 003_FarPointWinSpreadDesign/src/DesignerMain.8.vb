@@ -18,7 +18,7 @@ Partial Public Class DesignerMain
        ''' and property panel. Moving it later in that list would let it cover them.
        ''' </summary>
        Private WithEvents SpreadWrapperParent As System.Windows.Forms.Panel
-       Private WithEvents SpreadWrapper1 As FarPoint.SpreadWrapper.SpreadWrapper
+       Friend WithEvents SpreadWrapper1 As FarPoint.SpreadWrapper.SpreadWrapper
        ''' <summary>
        ''' This is the spread's ContextMenu. Its Cell Types submenu lists the same 16 types, in the
        ''' same order, as menu_Celltypes and tbCellType.

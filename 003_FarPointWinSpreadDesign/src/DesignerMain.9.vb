@@ -11,6 +11,10 @@ Partial Public Class DesignerMain
 
 #Region "Public Functions"
     Public Sub LoadImages()
+        If tbImages Is Nothing Then tbImages = New ImageList
+        ' The toolbar images are the form's own resources, the same strip that imageList1 holds.
+        tbImages.ImageStream = CType(New System.Resources.ResourceManager(GetType(DesignerMain)).GetObject("imageList1.ImageStream"), ImageListStreamer)
+        tbImages.TransparentColor = Color.Magenta
     End Sub
 
     Public Sub AttachControl(ByVal control As Object)
@@ -41,6 +45,13 @@ Partial Public Class DesignerMain
     End Property
 
     Private Sub InitStandAlone()
+        ' With no control to write back to or reload from, Apply, Apply and Exit, Revert and the
+        ' split bar preference are disabled; bound to a control they are enabled again.
+        menuFile_Apply.Enabled = Not invokedStandAlone
+        menuFile_ApplyExit.Enabled = Not invokedStandAlone
+        menuFile_Revert.Enabled = Not invokedStandAlone
+        menuFile_PrefApplySplits.Enabled = Not invokedStandAlone
+        tbnApply.Enabled = Not invokedStandAlone
     End Sub
 #End Region
 
@@ -138,7 +149,7 @@ Partial Public Class DesignerMain
     'data only determines whether schema information is lost or not
     ' if it returns true to set the DialogResult to "OK" when closing'
     'the designer
-    Private Function ApplyChanges(ByVal dataOnly As Boolean) As Boolean
+    Private Function ApplyChanges(Optional ByVal dataOnly As Boolean = False) As Boolean
         Dim spread As FpSpread = CType(Me.control, FpSpread)
 
         Dim currentColumn As Integer = -1

@@ -264,7 +264,7 @@ Partial Public Class MainForm
             dlg.TextInputInputBox.Text = ""
         Else
             dlg.Text = rm.GetString("TextInputDlgB")
-            dlg.TextInputPrompt.Text = rm.GetString("TextInputPromptB1") + ControlChars.LineFeed + rm.GetString("TextInputPromptB2")
+            dlg.TextInputPrompt.Text = rm.GetString("TextInputPromptB1") + ControlChars.Lf + rm.GetString("TextInputPromptB2")
             dlg.TextInputInputBox.Text = ""
         End If
         If dlg.ShowDialog() = DialogResult.OK Then

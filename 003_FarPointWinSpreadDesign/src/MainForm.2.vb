@@ -82,7 +82,6 @@ Partial Public Class MainForm
         End If
 
 	End Sub
-    Public Property StandAlone() As Boolean
      
     Protected Overloads Overrides Sub Dispose(ByVal disposing As Boolean)
         ' Components are released only on an explicit Dispose, not from the finalizer, when they

@@ -1,6 +1,6 @@
 Imports System.Drawing.Printing
 Imports System.ComponentModel
-Imports FarPoint.SpreadWrapperJ
+Imports FarPoint.SpreadWrapper
 Imports FarPoint.Win.Spread
 Imports FarPoint.Win.Spread.CellType
 Imports FarPoint.Win.Spread.Model
