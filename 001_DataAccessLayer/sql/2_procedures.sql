@@ -159,8 +159,9 @@ RETURNS TABLE (取引日時 timestamp, 取引値 int, 通常連番 int) LANGUAGE
   WHERE d.銘柄CD = $1 AND d.取引日時::date = $2::date AND d.通常連番 = $3 $$;
 
 -- f_分析銘柄: a stock's analysis row of one day.
+-- No row when the stock has none (the caller then sets 件数 to 0).
 CREATE OR REPLACE FUNCTION usp_S0_f_分析銘柄_件数(p銘柄CD int) RETURNS TABLE (件数 int) LANGUAGE sql AS $$
-  SELECT count(*)::int FROM f_分析銘柄 WHERE 銘柄CD = $1 $$;
+  SELECT count(*)::int FROM f_分析銘柄 WHERE 銘柄CD = $1 GROUP BY 銘柄CD $$;
 
 CREATE OR REPLACE FUNCTION usp_S0_f_分析銘柄_読込(p銘柄CD int, p取引日 timestamp)
 RETURNS TABLE (始値 int, 前日終値 int, 取引値 int, 高値 int, 安値 int, 色番号 int, 開始通常連番 int,
