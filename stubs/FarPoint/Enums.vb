@@ -138,3 +138,10 @@ Namespace FarPoint.Win.Spread
         Style = 2
     End Enum
 End Namespace
+
+Namespace FarPoint.Win.Spread
+    ''' <summary>The parts of the control that have their own mouse pointer.</summary>
+    Public Enum CursorType
+        Normal
+    End Enum
+End Namespace

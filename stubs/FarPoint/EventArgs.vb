@@ -39,17 +39,22 @@ Namespace FarPoint.Win.Spread
 
     Public Class SelectionChangedEventArgs
         Inherits EventArgs
-        Public Sub New(ByVal range As CellRange)
-            Me.Range = range
+        Public Sub New(ByVal view As SheetView, ByVal range As CellRange)
+            Me.View = view : Me.Range = range
         End Sub
+        Public ReadOnly Property View() As SheetView
         Public ReadOnly Property Range() As CellRange
     End Class
 
     Public Class CellClickEventArgs
         Inherits EventArgs
-        Public Sub New(ByVal row As Integer, ByVal column As Integer, ByVal button As MouseButtons, ByVal rowHeader As Boolean, ByVal columnHeader As Boolean)
-            Me.Row = row : Me.Column = column : Me.Button = button : Me.RowHeader = rowHeader : Me.ColumnHeader = columnHeader
+        Public Sub New(ByVal view As SheetView, ByVal row As Integer, ByVal column As Integer, ByVal x As Integer, ByVal y As Integer, ByVal button As MouseButtons, ByVal rowHeader As Boolean, ByVal columnHeader As Boolean)
+            Me.View = view : Me.Row = row : Me.Column = column : Me.X = x : Me.Y = y
+            Me.Button = button : Me.RowHeader = rowHeader : Me.ColumnHeader = columnHeader
         End Sub
+        Public ReadOnly Property View() As SheetView
+        Public ReadOnly Property X() As Integer
+        Public ReadOnly Property Y() As Integer
         Public ReadOnly Property Row() As Integer
         Public ReadOnly Property Column() As Integer
         Public ReadOnly Property Button() As MouseButtons

@@ -9,6 +9,7 @@ Namespace FarPoint.Win.Spread
     ''' </summary>
     Partial Public Class FpSpread
         Inherits Control
+        Implements ISupportInitialize
 
         Private ReadOnly _sheets As SheetViewCollection
         Private _namedStyles As New NamedStyleCollection()
@@ -141,6 +142,99 @@ Namespace FarPoint.Win.Spread
             Return inputMaps(key)
         End Function
 
+        ''' <summary>Back to one blank sheet, no named styles and default settings.</summary>
+        Public Sub Reset()
+            _sheets.Clear()
+            NamedStyles = New NamedStyleCollection()
+            _sheets.Add(New SheetView())
+        End Sub
+
+        ''' <summary>More than 0 between BeginInit and EndInit.</summary>
+        Friend Initializing As Integer
+        Public Sub BeginInit() Implements ISupportInitialize.BeginInit
+            Initializing += 1
+        End Sub
+        Public Sub EndInit() Implements ISupportInitialize.EndInit
+            Initializing = Math.Max(0, Initializing - 1)
+            Invalidate()
+        End Sub
+
+        ''' <summary>The mouse pointer shown over each part of the control.</summary>
+        Friend ReadOnly CursorsByType As New Dictionary(Of CursorType, Cursor)
+        Public Sub SetCursor(ByVal type As CursorType, ByVal cursor As Cursor)
+            CursorsByType(type) = cursor
+        End Sub
+
+        ' ---- viewports (panes) of the active sheet: each row pane has a top row, each column pane a left column
+        Public Function GetRowViewportCount() As Integer
+            Return If(_active Is Nothing, 0, _active.RowViewports.Count)
+        End Function
+        Public Function GetColumnViewportCount() As Integer
+            Return If(_active Is Nothing, 0, _active.ColumnViewports.Count)
+        End Function
+        ''' <summary>Splits before the row pane and/or the column pane of the given index (-1: none).</summary>
+        Public Sub AddViewport(ByVal rowViewportIndex As Integer, ByVal columnViewportIndex As Integer)
+            If rowViewportIndex >= 0 Then _active.RowViewports.Insert(Math.Min(rowViewportIndex, _active.RowViewports.Count), New Viewport())
+            If columnViewportIndex >= 0 Then _active.ColumnViewports.Insert(Math.Min(columnViewportIndex, _active.ColumnViewports.Count), New Viewport())
+            Invalidate()
+        End Sub
+        ''' <summary>Removes a row and/or column pane; -1 removes every pane but the first.</summary>
+        Public Sub RemoveViewport(ByVal rowViewportIndex As Integer, ByVal columnViewportIndex As Integer)
+            For Each panes As List(Of Viewport) In {_active.RowViewports, _active.ColumnViewports}
+                Dim index As Integer = If(panes Is _active.RowViewports, rowViewportIndex, columnViewportIndex)
+                If index = -1 Then
+                    panes.RemoveRange(1, panes.Count - 1)
+                ElseIf index < panes.Count AndAlso panes.Count > 1 Then
+                    panes.RemoveAt(index)
+                End If
+            Next
+            Invalidate()
+        End Sub
+        Public Function GetViewportTopRow(ByVal rowViewportIndex As Integer) As Integer
+            Return _active.RowViewports(rowViewportIndex).Start
+        End Function
+        Public Sub SetViewportTopRow(ByVal rowViewportIndex As Integer, ByVal row As Integer)
+            _active.RowViewports(rowViewportIndex).Start = row : Invalidate()
+        End Sub
+        Public Function GetViewportLeftColumn(ByVal columnViewportIndex As Integer) As Integer
+            Return _active.ColumnViewports(columnViewportIndex).Start
+        End Function
+        Public Sub SetViewportLeftColumn(ByVal columnViewportIndex As Integer, ByVal column As Integer)
+            _active.ColumnViewports(columnViewportIndex).Start = column : Invalidate()
+        End Sub
+        Public Function GetViewportPreferredHeight(ByVal rowViewportIndex As Integer) As Integer
+            Return _active.RowViewports(rowViewportIndex).PreferredSize
+        End Function
+        Public Sub SetViewportPreferredHeight(ByVal rowViewportIndex As Integer, ByVal height As Integer)
+            _active.RowViewports(rowViewportIndex).PreferredSize = height : Invalidate()
+        End Sub
+        Public Function GetViewportPreferredWidth(ByVal columnViewportIndex As Integer) As Integer
+            Return _active.ColumnViewports(columnViewportIndex).PreferredSize
+        End Function
+        Public Sub SetViewportPreferredWidth(ByVal columnViewportIndex As Integer, ByVal width As Integer)
+            _active.ColumnViewports(columnViewportIndex).PreferredSize = width : Invalidate()
+        End Sub
+        ''' <summary>The last row that the pane shows, from its top row, its height (or the control's) and the row heights.</summary>
+        Public Function GetViewportBottomRow(ByVal rowViewportIndex As Integer) As Integer
+            Dim pane As Viewport = _active.RowViewports(rowViewportIndex)
+            Return LastShown(_active.DataArea.Rows, pane.Start, If(pane.PreferredSize > 0, pane.PreferredSize, ClientSize.Height))
+        End Function
+        ''' <summary>The last column that the pane shows, from its left column, its width (or the control's) and the column widths.</summary>
+        Public Function GetViewportRightColumn(ByVal columnViewportIndex As Integer) As Integer
+            Dim pane As Viewport = _active.ColumnViewports(columnViewportIndex)
+            Return LastShown(_active.DataArea.Columns, pane.Start, If(pane.PreferredSize > 0, pane.PreferredSize, ClientSize.Width))
+        End Function
+        Private Function LastShown(ByVal axis As Axis, ByVal first As Integer, ByVal extent As Integer) As Integer
+            Dim used As Single = 0, last As Integer = first
+            For i As Integer = first To axis.Count - 1
+                If Not axis.Visible(i) Then Continue For
+                used += axis.Size(i) * _active.ZoomFactor
+                last = i
+                If used >= extent Then Exit For
+            Next
+            Return Math.Min(last, axis.Count - 1)
+        End Function
+
         ' ---- raisers for the input work
         Protected Friend Overridable Sub OnSelectionChanging(ByVal e As SelectionChangingEventArgs)
             RaiseEvent SelectionChanging(Me, e)
@@ -195,6 +289,20 @@ Namespace FarPoint.Win.Spread
         Friend Sub New(ByVal owner As FpSpread)
             Me.owner = owner
         End Sub
+        ''' <summary>Setting a larger count adds blank sheets named SheetN; a smaller one removes sheets from the end.</summary>
+        Public Shadows Property Count() As Integer
+            Get
+                Return MyBase.Count
+            End Get
+            Set(ByVal value As Integer)
+                Do While MyBase.Count < value
+                    Add(New SheetView() With {.SheetName = "Sheet" & (MyBase.Count + 1)})
+                Loop
+                Do While MyBase.Count > Math.Max(0, value)
+                    RemoveAt(MyBase.Count - 1)
+                Loop
+            End Set
+        End Property
         Public Overloads Function Add(ByVal sheet As SheetView) As Integer
             MyBase.Add(sheet)
             Return Count - 1
@@ -227,6 +335,12 @@ Namespace FarPoint.Win.Spread
             owner.OnSheetsChanged(0)
             RaiseEvent Changed(Me, New CollectionChangeEventArgs(CollectionChangeAction.Refresh, Nothing))
         End Sub
+    End Class
+
+    ''' <summary>A pane of a sheet: its first row (column) and its preferred height (width), -1 for the rest of the control.</summary>
+    Friend Class Viewport
+        Public Start As Integer
+        Public PreferredSize As Integer = -1
     End Class
 
     ''' <summary>A key with its modifiers.</summary>

@@ -13,9 +13,10 @@ Namespace FarPoint.Win.Spread.Model
         Public ReadOnly Property Column() As Integer
         Public ReadOnly Property RowCount() As Integer
         Public ReadOnly Property ColumnCount() As Integer
+        ''' <summary>Whether the range holds the cell; -2 for row or column leaves that axis unchecked.</summary>
         Friend Function Contains(ByVal row As Integer, ByVal column As Integer) As Boolean
-            Return (Me.Row = -1 OrElse (row >= Me.Row AndAlso row < Me.Row + RowCount)) AndAlso
-                   (Me.Column = -1 OrElse (column >= Me.Column AndAlso column < Me.Column + ColumnCount))
+            Return (row = -2 OrElse Me.Row = -1 OrElse (row >= Me.Row AndAlso row < Me.Row + RowCount)) AndAlso
+                   (column = -2 OrElse Me.Column = -1 OrElse (column >= Me.Column AndAlso column < Me.Column + ColumnCount))
         End Function
     End Class
 
@@ -190,5 +191,20 @@ Namespace FarPoint.Win.Spread.Model
                 Return sheet.SelectionModel
             End Get
         End Property
+    End Class
+End Namespace
+
+Namespace FarPoint.Win.Spread
+    ''' <summary>One key of a sort: the column (or row) compared, the order, and an optional comparer of two values.</summary>
+    Public Class SortInfo
+        Public Sub New(ByVal index As Integer, ByVal ascending As Boolean)
+            Me.New(index, ascending, Nothing)
+        End Sub
+        Public Sub New(ByVal index As Integer, ByVal ascending As Boolean, ByVal comparer As System.Collections.IComparer)
+            Me.Index = index : Me.Ascending = ascending : Me.Comparer = comparer
+        End Sub
+        Public ReadOnly Property Index() As Integer
+        Public ReadOnly Property Ascending() As Boolean
+        Public ReadOnly Property Comparer() As System.Collections.IComparer
     End Class
 End Namespace

@@ -1,6 +1,7 @@
 ' Stand-in for the spreadsheet control library (written from this repository's callers): the sheet.
 Imports System.Collections.Generic
 Imports System.Data
+Imports System.ComponentModel
 Imports FarPoint.Win.Spread.Model
 
 Namespace FarPoint.Win.Spread
@@ -9,10 +10,13 @@ Namespace FarPoint.Win.Spread
     ''' spans, selections, active cell and settings. Cells, Rows, Columns, headers and Models are views onto it.
     ''' </summary>
     Partial Public Class SheetView
+        Implements ISupportInitialize
         Friend DataArea As CellArea
         Friend ColumnHeaderArea As CellArea
         Friend RowHeaderArea As CellArea
         Friend ReadOnly Selections As New List(Of CellRange)
+        Friend ReadOnly RowViewports As New List(Of Viewport) From {New Viewport()}
+        Friend ReadOnly ColumnViewports As New List(Of Viewport) From {New Viewport()}
         Friend ReadOnly SelectionModel As SheetSelectionModel
         ''' <summary>The control whose Sheets hold this sheet.</summary>
         Friend Owner As FpSpread
@@ -37,16 +41,22 @@ Namespace FarPoint.Win.Spread
             Me.New()
         End Sub
 
-        ''' <summary>Builds an empty store with the default counts and sizes.</summary>
+        ''' <summary>Builds the store once; Reset empties it in place, so the models and their listeners stay.</summary>
         Private Sub Init()
-            Dim rows As New Axis(200, 20), cols As New Axis(26, 64)
+            Dim rows As New Axis(0, 0), cols As New Axis(0, 0)
             DataArea = New CellArea(rows, cols)
-            ColumnHeaderArea = New CellArea(New Axis(1, 20), cols)
-            RowHeaderArea = New CellArea(rows, New Axis(1, 40))
+            ColumnHeaderArea = New CellArea(New Axis(0, 0), cols)
+            RowHeaderArea = New CellArea(rows, New Axis(0, 0))
             _models = New SheetModels(Me)
+            HookAreas()
+            Clear()
+        End Sub
+        ''' <summary>An empty store with the default counts and sizes.</summary>
+        Private Sub Clear()
+            DataArea.Rows.Reset(200, 20) : DataArea.Columns.Reset(26, 64)
+            ColumnHeaderArea.Rows.Reset(1, 20) : RowHeaderArea.Columns.Reset(1, 40)
             For Each a As CellArea In {DataArea, ColumnHeaderArea, RowHeaderArea}
-                Dim area As CellArea = a
-                area.DefaultStyle.Notify = Sub() area.Style.Raise(SheetStyleModelEventType.ChangeAll)
+                a.Clear()
             Next
             _printInfo = New PrintInfo()
             Selections.Clear()
@@ -57,7 +67,7 @@ Namespace FarPoint.Win.Spread
         Public Sub Reset()
             Dim name As String = SheetName
             Settings.Clear()
-            Init()
+            Clear()
             Settings("SheetName") = name
             OnChanged("Reset")
         End Sub
@@ -149,15 +159,21 @@ Namespace FarPoint.Win.Spread
         End Property
 
         ' ---- active cell
-        Public ReadOnly Property ActiveRowIndex() As Integer
+        Public Property ActiveRowIndex() As Integer
             Get
                 Return _activeRow
             End Get
+            Set(ByVal value As Integer)
+                SetActiveCell(value, _activeColumn)
+            End Set
         End Property
-        Public ReadOnly Property ActiveColumnIndex() As Integer
+        Public Property ActiveColumnIndex() As Integer
             Get
                 Return _activeColumn
             End Get
+            Set(ByVal value As Integer)
+                SetActiveCell(_activeRow, value)
+            End Set
         End Property
         Public Sub SetActiveCell(ByVal row As Integer, ByVal column As Integer)
             If row = _activeRow AndAlso column = _activeColumn Then Return
@@ -217,6 +233,13 @@ Namespace FarPoint.Win.Spread
             Selections.Add(New CellRange(row, column, rowCount, columnCount))
             OnChanged("Selection")
         End Sub
+        ''' <summary>Whether a selection holds the cell; a row (column) of -1 asks for every row (column) selected.</summary>
+        Public Function IsSelected(ByVal row As Integer, ByVal column As Integer) As Boolean
+            For Each r As CellRange In Selections
+                If If(row = -1, r.Row = -1, r.Contains(row, -2)) AndAlso If(column = -1, r.Column = -1, r.Contains(-2, column)) Then Return True
+            Next
+            Return False
+        End Function
         Public Sub ClearSelection()
             Selections.Clear()
             OnChanged("Selection")
@@ -498,5 +521,141 @@ Namespace FarPoint.Win.Spread
             End Set
         End Property
 
+        Public Property DataAutoSizeColumns() As Boolean
+            Get
+                Return GetSetting(Of Boolean)("DataAutoSizeColumns", True)
+            End Get
+            Set(ByVal value As Boolean)
+                SetSetting("DataAutoSizeColumns", value)
+            End Set
+        End Property
+        Public Property ReferenceStyle() As Model.ReferenceStyle
+            Get
+                Return GetSetting(Of Model.ReferenceStyle)("ReferenceStyle", Model.ReferenceStyle.A1)
+            End Get
+            Set(ByVal value As Model.ReferenceStyle)
+                SetSetting("ReferenceStyle", value)
+            End Set
+        End Property
+        Public Property AutoCalculation() As Boolean
+            Get
+                Return GetSetting(Of Boolean)("AutoCalculation", True)
+            End Get
+            Set(ByVal value As Boolean)
+                SetSetting("AutoCalculation", value)
+            End Set
+        End Property
+        Public Property Iteration() As Boolean
+            Get
+                Return GetSetting(Of Boolean)("Iteration", False)
+            End Get
+            Set(ByVal value As Boolean)
+                SetSetting("Iteration", value)
+            End Set
+        End Property
+        Public Property MaximumChange() As Double
+            Get
+                Return GetSetting(Of Double)("MaximumChange", 0.001)
+            End Get
+            Set(ByVal value As Double)
+                SetSetting("MaximumChange", value)
+            End Set
+        End Property
+        Public Property MaximumIterations() As Integer
+            Get
+                Return GetSetting(Of Integer)("MaximumIterations", 100)
+            End Get
+            Set(ByVal value As Integer)
+                SetSetting("MaximumIterations", value)
+            End Set
+        End Property
+        Public Property GrayAreaBackColor() As Color
+            Get
+                Return GetSetting(Of Color)("GrayAreaBackColor", SystemColors.ControlDark)
+            End Get
+            Set(ByVal value As Color)
+                SetSetting("GrayAreaBackColor", value)
+            End Set
+        End Property
+        Public Property LockBackColor() As Color
+            Get
+                Return GetSetting(Of Color)("LockBackColor", Color.Empty)
+            End Get
+            Set(ByVal value As Color)
+                SetSetting("LockBackColor", value)
+            End Set
+        End Property
+        Public Property LockForeColor() As Color
+            Get
+                Return GetSetting(Of Color)("LockForeColor", Color.Empty)
+            End Get
+            Set(ByVal value As Color)
+                SetSetting("LockForeColor", value)
+            End Set
+        End Property
+        Public Property SelectionBackColor() As Color
+            Get
+                Return GetSetting(Of Color)("SelectionBackColor", Color.Empty)
+            End Get
+            Set(ByVal value As Color)
+                SetSetting("SelectionBackColor", value)
+            End Set
+        End Property
+        Public Property SelectionForeColor() As Color
+            Get
+                Return GetSetting(Of Color)("SelectionForeColor", Color.Empty)
+            End Get
+            Set(ByVal value As Color)
+                SetSetting("SelectionForeColor", value)
+            End Set
+        End Property
+        Public Property ColumnHeaderAutoText() As HeaderAutoText
+            Get
+                Return GetSetting(Of HeaderAutoText)("ColumnHeaderAutoText", HeaderAutoText.Letters)
+            End Get
+            Set(ByVal value As HeaderAutoText)
+                SetSetting("ColumnHeaderAutoText", value)
+            End Set
+        End Property
+        Public Property RowHeaderAutoText() As HeaderAutoText
+            Get
+                Return GetSetting(Of HeaderAutoText)("RowHeaderAutoText", HeaderAutoText.Numbers)
+            End Get
+            Set(ByVal value As HeaderAutoText)
+                SetSetting("RowHeaderAutoText", value)
+            End Set
+        End Property
+        Public Property ColumnHeaderAutoTextIndex() As Integer
+            Get
+                Return GetSetting(Of Integer)("ColumnHeaderAutoTextIndex", -1)
+            End Get
+            Set(ByVal value As Integer)
+                SetSetting("ColumnHeaderAutoTextIndex", value)
+            End Set
+        End Property
+        Public Property RowHeaderAutoTextIndex() As Integer
+            Get
+                Return GetSetting(Of Integer)("RowHeaderAutoTextIndex", -1)
+            End Get
+            Set(ByVal value As Integer)
+                SetSetting("RowHeaderAutoTextIndex", value)
+            End Set
+        End Property
+        Public Property StartingColumnNumber() As Integer
+            Get
+                Return GetSetting(Of Integer)("StartingColumnNumber", 1)
+            End Get
+            Set(ByVal value As Integer)
+                SetSetting("StartingColumnNumber", value)
+            End Set
+        End Property
+        Public Property StartingRowNumber() As Integer
+            Get
+                Return GetSetting(Of Integer)("StartingRowNumber", 1)
+            End Get
+            Set(ByVal value As Integer)
+                SetSetting("StartingRowNumber", value)
+            End Set
+        End Property
     End Class
 End Namespace

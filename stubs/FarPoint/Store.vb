@@ -11,7 +11,12 @@ Namespace FarPoint.Win.Spread
         Public Note As String
         Public Tag As Object
         Public StyleName As String = ""
-        Public ReadOnly Style As New StyleInfo()
+        Public Style As New StyleInfo()
+        Public Function Copy() As CellData
+            Dim d As CellData = CType(MemberwiseClone(), CellData)
+            d.Style = New StyleInfo(Style)
+            Return d
+        End Function
     End Class
 
     ''' <summary>One row's or column's own settings.</summary>
@@ -24,7 +29,12 @@ Namespace FarPoint.Win.Spread
         Public DataField As String
         Public AllowAutoSort As Boolean
         Public Formula As String
-        Public ReadOnly Style As New StyleInfo()
+        Public Style As New StyleInfo()
+        Public Function Copy() As AxisData
+            Dim d As AxisData = CType(MemberwiseClone(), AxisData)
+            d.Style = New StyleInfo(Style)
+            Return d
+        End Function
     End Class
 
     ''' <summary>The rows or the columns of an area: count, default size and each item's settings.</summary>
@@ -33,11 +43,25 @@ Namespace FarPoint.Win.Spread
         Public DefaultSize As Single
         Public ReadOnly Items As New Dictionary(Of Integer, AxisData)
         ''' <summary>Index -1: the settings of every item at once.</summary>
-        Public ReadOnly AllItems As New AxisData()
+        Public AllItems As New AxisData()
         Public ReadOnly Model As New SheetAxisModel()
 
         Public Sub New(ByVal count As Integer, ByVal defaultSize As Single)
             Me.Count = count : Me.DefaultSize = defaultSize
+        End Sub
+        ''' <summary>Back to count items of the default size with no settings.</summary>
+        Public Sub Reset(ByVal count As Integer, ByVal defaultSize As Single)
+            Me.Count = count : Me.DefaultSize = defaultSize
+            Items.Clear() : AllItems = New AxisData()
+        End Sub
+        Public Sub CopyFrom(ByVal source As Axis)
+            Count = source.Count : DefaultSize = source.DefaultSize
+            Items.Clear()
+            For Each kv As KeyValuePair(Of Integer, AxisData) In source.Items
+                Items(kv.Key) = kv.Value.Copy()
+            Next
+            AllItems = source.AllItems.Copy()
+            Model.Raise()
         End Sub
         Public Function Item(ByVal index As Integer, ByVal create As Boolean) As AxisData
             If index < 0 Then Return AllItems
@@ -138,7 +162,17 @@ Namespace FarPoint.Win.Spread
             Data.Raise()
         End Sub
         Public Sub Clear()
-            Cells.Clear() : Spans.Clear()
+            Cells.Clear() : Spans.Clear() : DefaultStyle.Bag.Clear()
+        End Sub
+        ''' <summary>Takes a copy of another area's cells, spans and default style (not of its axes).</summary>
+        Public Sub CopyFrom(ByVal source As CellArea)
+            Clear()
+            For Each kv As KeyValuePair(Of Point, CellData) In source.Cells
+                Cells(kv.Key) = kv.Value.Copy()
+            Next
+            Spans.AddRange(source.Spans)
+            DefaultStyle.CopyFrom(source.DefaultStyle)
+            Data.Raise()
         End Sub
     End Class
 End Namespace

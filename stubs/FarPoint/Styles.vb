@@ -230,4 +230,57 @@ Namespace FarPoint.Win
         End Sub
         Public ReadOnly Property Type() As BevelBorderType
     End Class
+
+    ''' <summary>The line styles of a border side.</summary>
+    Public Enum ComplexBorderSideStyle
+        None
+        HairLine
+        Dotted
+        DashDotDot
+        DashDot
+        Dashed
+        ThinLine
+        MediumDashDotDot
+        SlantedDashDot
+        MediumDashDot
+        MediumDashed
+        MediumLine
+        ThickLine
+        DoubleLine
+    End Enum
+
+    ''' <summary>One side of a ComplexBorder: its line style and colour.</summary>
+    Public Class ComplexBorderSide
+        Public Sub New(ByVal style As ComplexBorderSideStyle)
+            Me.New(style, Color.Black)
+        End Sub
+        Public Sub New(ByVal style As ComplexBorderSideStyle, ByVal color As Color)
+            Me.Style = style : Me.Color = color
+        End Sub
+        Public ReadOnly Property Style() As ComplexBorderSideStyle
+        Public ReadOnly Property Color() As Color
+    End Class
+
+    ''' <summary>A border with its own style on each side.</summary>
+    Public Class ComplexBorder
+        Implements IBorder
+        Public Sub New(ByVal side As ComplexBorderSide)
+            Me.New(side, side, side, side)
+        End Sub
+        Public Sub New(ByVal left As ComplexBorderSide, ByVal top As ComplexBorderSide, ByVal right As ComplexBorderSide, ByVal bottom As ComplexBorderSide)
+            Me.Left = left : Me.Top = top : Me.Right = right : Me.Bottom = bottom
+        End Sub
+        Public ReadOnly Property Left() As ComplexBorderSide
+        Public ReadOnly Property Top() As ComplexBorderSide
+        Public ReadOnly Property Right() As ComplexBorderSide
+        Public ReadOnly Property Bottom() As ComplexBorderSide
+    End Class
+
+    ''' <summary>An image with how it is placed in a cell.</summary>
+    Public Class Picture
+    End Class
+
+    ''' <summary>The images of a check box cell's states.</summary>
+    Public Class CheckBoxPicture
+    End Class
 End Namespace

@@ -31,6 +31,10 @@ Namespace FarPoint.Win.Spread
             Write(Sub(d) d.Style.Bag(key) = value, True)
         End Sub
 
+        ''' <summary>Repaints the control that shows the cell.</summary>
+        Public Sub Invalidate()
+            If Sheet.Owner IsNot Nothing Then Sheet.Owner.Invalidate()
+        End Sub
         Public ReadOnly Property Row() As Row
             Get
                 Return New Row(Sheet, Area, Row1, Row2)
@@ -256,6 +260,10 @@ Namespace FarPoint.Win.Spread
             Write(Sub(d) d.Style.Bag(key) = value, True)
         End Sub
 
+        ''' <summary>Repaints the control that shows the row or column.</summary>
+        Public Sub Invalidate()
+            If Sheet.Owner IsNot Nothing Then Sheet.Owner.Invalidate()
+        End Sub
         Public ReadOnly Property Index() As Integer
             Get
                 Return Index1

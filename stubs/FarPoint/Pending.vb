@@ -1,0 +1,72 @@
+' Stand-in for the spreadsheet control library (written from this repository's callers):
+' members whose work is still to be written (files, clipboard, text import, printing, tab strip
+' geometry). Each is declared as its callers use it and fails plainly until then; the work that
+' replaces them goes in its own Partial files and these declarations are removed.
+Imports System.IO
+Imports FarPoint.Win.Spread.Model
+
+Namespace FarPoint.Win.Spread
+    Partial Public Class FpSpread
+        Private Shared Function Pending(ByVal what As String) As Exception
+            Return New NotImplementedException("Not yet in the spreadsheet stand-in: " & what)
+        End Function
+        Public Function Save(ByVal fileName As String, ByVal dataOnly As Boolean) As Boolean
+            Throw Pending("Save")
+        End Function
+        Public Function Save(ByVal stream As Stream, ByVal dataOnly As Boolean) As Boolean
+            Throw Pending("Save")
+        End Function
+        Public Function Open(ByVal fileName As String) As Boolean
+            Throw Pending("Open")
+        End Function
+        Public Function Open(ByVal stream As Stream) As Boolean
+            Throw Pending("Open")
+        End Function
+        Public Function IsSpreadXmlFile(ByVal fileName As String) As Boolean
+            Throw Pending("IsSpreadXmlFile")
+        End Function
+        Public Function IsSpreadSSFile(ByVal fileName As String) As Boolean
+            Throw Pending("IsSpreadSSFile")
+        End Function
+        Public Function IsExcelFile(ByVal fileName As String) As Boolean
+            Throw Pending("IsExcelFile")
+        End Function
+        Public Function OpenExcel(ByVal fileName As String) As Boolean
+            Throw Pending("OpenExcel")
+        End Function
+        Public Function SaveExcel(ByVal fileName As String) As Boolean
+            Throw Pending("SaveExcel")
+        End Function
+        Public Sub PrintSheet(ByVal sheetIndex As Integer)
+            Throw Pending("PrintSheet")
+        End Sub
+        Public Function GetPrintPreview() As PrintPreviewDialog
+            Throw Pending("GetPrintPreview")
+        End Function
+        Public Function GetSheetTabRectangle(ByVal sheetIndex As Integer) As Rectangle
+            Throw Pending("GetSheetTabRectangle")
+        End Function
+    End Class
+
+    Partial Public Class SheetView
+        Public Sub ClipboardCut()
+            Throw FpSpreadPending("ClipboardCut")
+        End Sub
+        Public Sub ClipboardCopy()
+            Throw FpSpreadPending("ClipboardCopy")
+        End Sub
+        Public Sub ClipboardPaste(ByVal options As ClipboardPasteOptions)
+            Throw FpSpreadPending("ClipboardPaste")
+        End Sub
+        Public Sub LoadTextFile(ByVal fileName As String, ByVal unformatted As Boolean, ByVal headers As IncludeHeaders, ByVal rowDelimiter As String, ByVal columnDelimiter As String, ByVal cellDelimiter As String)
+            Throw FpSpreadPending("LoadTextFile")
+        End Sub
+        Private Shared Function FpSpreadPending(ByVal what As String) As Exception
+            Return New NotImplementedException("Not yet in the spreadsheet stand-in: " & what)
+        End Function
+    End Class
+
+    ''' <summary>Cells put on the clipboard by the control (their clipboard format).</summary>
+    Partial Public Class CellInfoRange
+    End Class
+End Namespace
