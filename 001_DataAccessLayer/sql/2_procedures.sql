@@ -2,7 +2,8 @@
 -- calls it, its parameters named as the code's without "@". A writer's int result is the procedure's return
 -- value (0 = done); a reader returns the rows and columns that the code reads. Writers named 登録 insert
 -- their row or update it when it is there. Values are used by position ($n): the names match columns.
--- Not kept (the code gives them no meaning that a table holds): @処理区分, @F選択区分, @分析銘柄CD, @率選択.
+-- Not kept (the code gives them no meaning that a table holds): f_日時's @処理区分, @F選択区分, @分析銘柄CD, @率選択
+-- and f_選択銘柄's @処理区分.
 
 -- m_銘柄: the stock master. Each write stamps 取引日時 with the time it was made.
 CREATE OR REPLACE FUNCTION usp_T0_m_銘柄_読込(銘柄CD int)

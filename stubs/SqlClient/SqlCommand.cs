@@ -14,7 +14,6 @@ namespace System.Data.SqlClient
 {
     public class SqlCommand : IDisposable
     {
-        public SqlCommand() { }
         public SqlCommand(string commandText, SqlConnection connection) { CommandText = commandText; Connection = connection; }
 
         public string CommandText { get; set; }
@@ -66,7 +65,7 @@ namespace System.Data.SqlClient
             else
             {
                 sql = Regex.Replace(CommandText, @"^\s*EXEC(UTE)?\s+([\w.\[\]]+)\s*(.*)$", m =>
-                    "SELECT * FROM " + m.Groups[2].Value + "(" + Regex.Replace(m.Groups[3].Value, @"@(\w+)\s*=(?!>)", "$1 =>") + ")",
+                    "SELECT * FROM " + m.Groups[2].Value.Replace("[", "").Replace("]", "") + "(" + Regex.Replace(m.Groups[3].Value, @"@(\w+)\s*=(?!>)", "$1 =>") + ")",
                     RegexOptions.IgnoreCase | RegexOptions.Singleline);
                 sql = Regex.Replace(sql, @"^\s*DELETE\s+(?!FROM\b)", "DELETE FROM ", RegexOptions.IgnoreCase);
                 sql = Regex.Replace(sql, @"DROP\s+DATABASE\s+(?:'((?:[^']|'')*)'|\[([^\]]*)\])", m =>

@@ -11,8 +11,8 @@ namespace System.Data.SqlClient
 {
     public class SqlParameter
     {
-        public SqlParameter(string parameterName, object value) { ParameterName = parameterName; Value = value; }
-        public SqlParameter(string parameterName, SqlDbType dbType, int size) { ParameterName = parameterName; SqlDbType = dbType; Size = size; }
+        internal SqlParameter(string parameterName, object value) { ParameterName = parameterName; Value = value; }
+        internal SqlParameter(string parameterName, SqlDbType dbType, int size) { ParameterName = parameterName; SqlDbType = dbType; Size = size; }
 
         public string ParameterName { get; set; }
         public SqlDbType? SqlDbType { get; set; }
