@@ -278,9 +278,23 @@ Namespace FarPoint.Win
 
     ''' <summary>An image with how it is placed in a cell.</summary>
     Public Class Picture
+        Public Property Image() As Image
+        Public Property AlignHorz() As FarPoint.Win.Spread.CellHorizontalAlignment
+        Public Property AlignVert() As FarPoint.Win.Spread.CellVerticalAlignment
+        Public Property Style() As FarPoint.Win.Spread.CellType.RenderStyle
+        Public Property TransparencyColor() As Color = Color.Empty
     End Class
 
-    ''' <summary>The images of a check box cell's states.</summary>
+    ''' <summary>The images of a check box (or option) in each state: checked, unchecked, indeterminate; normal, pressed, disabled.</summary>
     Public Class CheckBoxPicture
+        Public Property TrueNormal() As Image
+        Public Property TruePressed() As Image
+        Public Property TrueDisabled() As Image
+        Public Property FalseNormal() As Image
+        Public Property FalsePressed() As Image
+        Public Property FalseDisabled() As Image
+        Public Property IndeterminateNormal() As Image
+        Public Property IndeterminatePressed() As Image
+        Public Property IndeterminateDisabled() As Image
     End Class
 End Namespace
