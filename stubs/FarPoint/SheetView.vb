@@ -81,10 +81,10 @@ Namespace FarPoint.Win.Spread
             Settings(key) = value
             OnChanged(key)
         End Sub
-        ''' <summary>Raises PropertyChanged and Changed for a sheet setting.</summary>
-        Friend Sub OnChanged(ByVal propertyName As String)
+        ''' <summary>Raises PropertyChanged and, for a change of content or settings (not of the active cell or selection), Changed.</summary>
+        Friend Sub OnChanged(ByVal propertyName As String, Optional ByVal contentChanged As Boolean = True)
             RaiseEvent PropertyChanged(Me, New SheetViewPropertyChangeEventArgs(propertyName))
-            RaiseEvent Changed(Me, New SheetViewEventArgs(Me))
+            If contentChanged Then RaiseEvent Changed(Me, New SheetViewEventArgs(Me))
         End Sub
         Friend Sub OnCellChanged()
             RaiseEvent CellChanged(Me, New SheetViewEventArgs(Me))
@@ -178,7 +178,7 @@ Namespace FarPoint.Win.Spread
         Public Sub SetActiveCell(ByVal row As Integer, ByVal column As Integer)
             If row = _activeRow AndAlso column = _activeColumn Then Return
             _activeRow = row : _activeColumn = column
-            OnChanged("ActiveCell")
+            OnChanged("ActiveCell", False)
         End Sub
         Public ReadOnly Property ActiveCell() As Cell
             Get
@@ -231,7 +231,7 @@ Namespace FarPoint.Win.Spread
         End Function
         Public Sub AddSelection(ByVal row As Integer, ByVal column As Integer, ByVal rowCount As Integer, ByVal columnCount As Integer)
             Selections.Add(New CellRange(row, column, rowCount, columnCount))
-            OnChanged("Selection")
+            OnChanged("Selection", False)
         End Sub
         ''' <summary>Whether a selection holds the cell; a row (column) of -1 asks for every row (column) selected.</summary>
         Public Function IsSelected(ByVal row As Integer, ByVal column As Integer) As Boolean
@@ -242,7 +242,7 @@ Namespace FarPoint.Win.Spread
         End Function
         Public Sub ClearSelection()
             Selections.Clear()
-            OnChanged("Selection")
+            OnChanged("Selection", False)
         End Sub
 
         ' ---- spans
@@ -426,7 +426,7 @@ Namespace FarPoint.Win.Spread
         End Property
         Public Property Protect() As Boolean
             Get
-                Return GetSetting(Of Boolean)("Protect", True)
+                Return GetSetting(Of Boolean)("Protect", False)
             End Get
             Set(ByVal value As Boolean)
                 SetSetting("Protect", value)
