@@ -202,7 +202,7 @@ Public Class HeaderEditForm
         ' Edits go to this private copy first; the original sheet is overwritten only in
         ' SaveHeaderInfoToSelection.
         HiddenSpread.ActiveSheet.CopyFrom(spread.ActiveSheet)
-        HiddenSpread.ActiveSheet.ResetOverrides()
+        CType(HiddenSpread.ActiveSheet, SheetViewWrapper).ResetOverrides()
         ' The grids share the original named styles so StyleName and ParentStyleName values
         ' resolve while editing.
         HiddenSpread.NamedStyles = spread.NamedStyles
@@ -479,7 +479,7 @@ Public Class HeaderEditForm
         spread.ActiveSheet.CopyFrom(HiddenSpread.ActiveSheet)
         ' The original sheet is replaced by the hidden copy; its selection policy and sheet names
         ' are then restored from the values saved earlier.
-        spread.ActiveSheet.ResetOverrides()
+        CType(spread.ActiveSheet, SheetViewWrapper).ResetOverrides()
         spread.ActiveSheet.SelectionPolicy = Me.selPolicy
         spread.IgnoreSheetChangedEvent = False
 

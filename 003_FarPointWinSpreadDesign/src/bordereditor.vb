@@ -1031,6 +1031,20 @@ Public Class BorderEditor
 
 #End Region
 
+    ''' <summary>
+    ''' A custom border is the picked line style and colour on every side of the target, applied
+    ''' as one border over the dialog's start and counts. The four sides are marked Custom, so
+    ''' PreviewUpdate leaves the preview control and its custom border alone.
+    ''' </summary>
+    Private Sub Custom_Border_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        noBorders = False
+        nTop = LineStyle.Custom
+        nBottom = LineStyle.Custom
+        nLeft = LineStyle.Custom
+        nRight = LineStyle.Custom
+        prvw.CustomBorderInternal = New ComplexBorder(New ComplexBorderSide(CType(selStyle, Short), StyleColor.BackColor))
+    End Sub
+
     Private Sub Clear_Border_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BorderClear_BorderBtn.Click
         ' The clear is applied before the result is set, so the caller sees Cancel although the
         ' sheet's borders have already been removed.
