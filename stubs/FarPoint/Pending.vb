@@ -49,24 +49,11 @@ Namespace FarPoint.Win.Spread
     End Class
 
     Partial Public Class SheetView
-        Public Sub ClipboardCut()
-            Throw FpSpreadPending("ClipboardCut")
-        End Sub
-        Public Sub ClipboardCopy()
-            Throw FpSpreadPending("ClipboardCopy")
-        End Sub
-        Public Sub ClipboardPaste(ByVal options As ClipboardPasteOptions)
-            Throw FpSpreadPending("ClipboardPaste")
-        End Sub
         Public Sub LoadTextFile(ByVal fileName As String, ByVal unformatted As Boolean, ByVal headers As IncludeHeaders, ByVal rowDelimiter As String, ByVal columnDelimiter As String, ByVal cellDelimiter As String)
             Throw FpSpreadPending("LoadTextFile")
         End Sub
         Private Shared Function FpSpreadPending(ByVal what As String) As Exception
             Return New NotImplementedException("Not yet in the spreadsheet stand-in: " & what)
         End Function
-    End Class
-
-    ''' <summary>Cells put on the clipboard by the control (their clipboard format).</summary>
-    Partial Public Class CellInfoRange
     End Class
 End Namespace
