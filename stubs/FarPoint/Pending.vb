@@ -37,12 +37,6 @@ Namespace FarPoint.Win.Spread
         Public Function SaveExcel(ByVal fileName As String) As Boolean
             Throw Pending("SaveExcel")
         End Function
-        Public Sub PrintSheet(ByVal sheetIndex As Integer)
-            Throw Pending("PrintSheet")
-        End Sub
-        Public Function GetPrintPreview() As PrintPreviewDialog
-            Throw Pending("GetPrintPreview")
-        End Function
         Public Function GetSheetTabRectangle(ByVal sheetIndex As Integer) As Rectangle
             Throw Pending("GetSheetTabRectangle")
         End Function
