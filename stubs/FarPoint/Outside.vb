@@ -49,14 +49,52 @@ Namespace FarPoint.Win.Spread.Design.Formula
 End Namespace
 
 Namespace FarPoint.Win.Spread
-    ''' <summary>A window that applies one of a few named colour skins to the active sheet.</summary>
+    ''' <summary>
+    ''' A window that lists a few named skins (colours of cells, headers and grid lines) and, on OK,
+    ''' applies the chosen one to the active sheet, or to every sheet, of the control it is given.
+    ''' </summary>
     Public Class SheetSkinsForm
         Inherits Form
         Public ReadOnly HelpBtn As New Button() With {.Text = "Help"}
         Private ReadOnly spread As FpSpread
+        Private ReadOnly list As New ListBox() With {.Bounds = New Rectangle(12, 12, 200, 120)}
+        Private ReadOnly allSheets As New CheckBox() With {.Text = "Apply to all sheets", .Bounds = New Rectangle(12, 138, 200, 22)}
+        ''' <summary>Per skin: cell back and fore colours, header back and fore colours, grid line colour.</summary>
+        Private Shared ReadOnly skins As New Dictionary(Of String, Color()) From {
+            {"Default", {Color.Empty, Color.Empty, SystemColors.Control, SystemColors.ControlText, Color.LightGray}},
+            {"Classic", {Color.White, Color.Black, Color.Silver, Color.Black, Color.Gray}},
+            {"Ocean", {Color.AliceBlue, Color.Navy, Color.SteelBlue, Color.White, Color.LightSteelBlue}},
+            {"Forest", {Color.Honeydew, Color.DarkGreen, Color.SeaGreen, Color.White, Color.DarkSeaGreen}},
+            {"Sand", {Color.Cornsilk, Color.SaddleBrown, Color.Tan, Color.Black, Color.BurlyWood}},
+            {"Midnight", {Color.FromArgb(32, 32, 48), Color.White, Color.Black, Color.Gold, Color.DimGray}}}
+
         Public Sub New(ByVal spread As FpSpread)
             Me.spread = spread
             Text = "Sheet Skins"
+            FormBorderStyle = FormBorderStyle.FixedDialog
+            MaximizeBox = False : MinimizeBox = False
+            ClientSize = New Size(310, 172)
+            list.Items.AddRange(New List(Of String)(skins.Keys).ToArray())
+            list.SelectedIndex = 0
+            Dim ok As New Button() With {.Text = "OK", .DialogResult = DialogResult.OK, .Bounds = New Rectangle(224, 12, 75, 26)}
+            Dim cancel As New Button() With {.Text = "Cancel", .DialogResult = DialogResult.Cancel, .Bounds = New Rectangle(224, 44, 75, 26)}
+            HelpBtn.Bounds = New Rectangle(224, 76, 75, 26)
+            AddHandler ok.Click, Sub() Apply(skins(CStr(list.SelectedItem)))
+            Controls.AddRange(New Control() {list, allSheets, ok, cancel, HelpBtn})
+            AcceptButton = ok : CancelButton = cancel
+            KeyPreview = True
+        End Sub
+        Private Sub Apply(ByVal c As Color())
+            For Each sheet As SheetView In spread.Sheets
+                If Not allSheets.Checked AndAlso sheet IsNot spread.ActiveSheet Then Continue For
+                sheet.DefaultStyle.BackColor = c(0) : sheet.DefaultStyle.ForeColor = c(1)
+                For Each header As StyleInfo In {sheet.ColumnHeader.DefaultStyle, sheet.RowHeader.DefaultStyle}
+                    header.BackColor = c(2) : header.ForeColor = c(3)
+                Next
+                sheet.HorizontalGridLine = New GridLine(GridLineType.Flat, c(4), Color.Empty, Color.Empty, 1)
+                sheet.VerticalGridLine = New GridLine(GridLineType.Flat, c(4), Color.Empty, Color.Empty, 1)
+            Next
+            spread.Invalidate()
         End Sub
     End Class
 End Namespace
