@@ -126,13 +126,11 @@ Namespace FarPoint.Win.Spread
         Public Property CellNoteIndicatorVisible() As Boolean = True
         Public Property DataSource() As Object
 
-        ' ---- editing (the editor itself is part of the input work)
+        ' ---- editing (the editor is in Input.vb)
         Public Property EditMode() As Boolean
+        ''' <summary>Ends editing the active cell, keeping what was typed (EditModeOff).</summary>
         Public Sub StopCellEditing()
-            If EditMode Then
-                EditMode = False
-                OnEditModeOff(EventArgs.Empty)
-            End If
+            EndEdit(True)
         End Sub
 
         ''' <summary>The key map for a focus mode and operation mode.</summary>

@@ -37,9 +37,6 @@ Namespace FarPoint.Win.Spread
         Public Function SaveExcel(ByVal fileName As String) As Boolean
             Throw Pending("SaveExcel")
         End Function
-        Public Function GetSheetTabRectangle(ByVal sheetIndex As Integer) As Rectangle
-            Throw Pending("GetSheetTabRectangle")
-        End Function
     End Class
 
     Partial Public Class SheetView
