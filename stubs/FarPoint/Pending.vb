@@ -10,27 +10,6 @@ Namespace FarPoint.Win.Spread
         Private Shared Function Pending(ByVal what As String) As Exception
             Return New NotImplementedException("Not yet in the spreadsheet stand-in: " & what)
         End Function
-        Public Function Save(ByVal fileName As String, ByVal dataOnly As Boolean) As Boolean
-            Throw Pending("Save")
-        End Function
-        Public Function Save(ByVal stream As Stream, ByVal dataOnly As Boolean) As Boolean
-            Throw Pending("Save")
-        End Function
-        Public Function Open(ByVal fileName As String) As Boolean
-            Throw Pending("Open")
-        End Function
-        Public Function Open(ByVal stream As Stream) As Boolean
-            Throw Pending("Open")
-        End Function
-        Public Function IsSpreadXmlFile(ByVal fileName As String) As Boolean
-            Throw Pending("IsSpreadXmlFile")
-        End Function
-        Public Function IsSpreadSSFile(ByVal fileName As String) As Boolean
-            Throw Pending("IsSpreadSSFile")
-        End Function
-        Public Function IsExcelFile(ByVal fileName As String) As Boolean
-            Throw Pending("IsExcelFile")
-        End Function
         Public Function OpenExcel(ByVal fileName As String) As Boolean
             Throw Pending("OpenExcel")
         End Function

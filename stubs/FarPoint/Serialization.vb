@@ -231,4 +231,135 @@ Namespace FarPoint.Win.Spread
             Next
         End Sub
     End Class
+
+    Partial Public Class FpSpread
+        ''' <summary>Writes the control (its settings, named styles and sheets) to a file; False when the file can't be written.</summary>
+        Public Function Save(ByVal fileName As String, ByVal dataOnly As Boolean) As Boolean
+            Try
+                Using fs As New FileStream(fileName, FileMode.Create)
+                    Return Save(fs, dataOnly)
+                End Using
+            Catch ex As Exception When TypeOf ex Is IOException OrElse TypeOf ex Is UnauthorizedAccessException
+                Return False
+            End Try
+        End Function
+        ''' <summary>Writes the control to the stream and leaves the stream open at its end. With dataOnly only the sheets' names, counts and cell data.</summary>
+        Public Function Save(ByVal stream As Stream, ByVal dataOnly As Boolean) As Boolean
+            Dim w As New XmlTextWriter(stream, New Text.UTF8Encoding(False)) With {.Formatting = Formatting.Indented}
+            w.WriteStartDocument()
+            w.WriteStartElement("Spread")
+            SpreadXml.WriteClass(w, [GetType]())
+            w.WriteAttributeString("dataOnly", dataOnly.ToString())
+            If Not dataOnly Then
+                w.WriteStartElement("Settings")
+                For Each p As PropertyInfo In SettingProperties()
+                    SpreadXml.WriteValue(w, p.Name, p.GetValue(Me, Nothing))
+                Next
+                w.WriteEndElement()
+                SpreadXml.WriteValue(w, "NamedStyles", _namedStyles)
+            End If
+            For Each s As SheetView In _sheets
+                w.WriteStartElement("Sheet")
+                s.WriteXml(w, dataOnly)
+                w.WriteEndElement()
+            Next
+            w.WriteEndElement()
+            w.WriteEndDocument()
+            w.Flush()
+            Return True
+        End Function
+        ''' <summary>The control's own settings: its read-write properties whose values are written as text.</summary>
+        Private Shared Function SettingProperties() As List(Of PropertyInfo)
+            Dim list As New List(Of PropertyInfo)
+            For Each p As PropertyInfo In GetType(FpSpread).GetProperties(BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.DeclaredOnly)
+                If p.CanRead AndAlso p.CanWrite AndAlso p.GetIndexParameters().Length = 0 AndAlso TypeDescriptor.GetConverter(p.PropertyType).CanConvertFrom(GetType(String)) Then list.Add(p)
+            Next
+            Return list
+        End Function
+
+        ''' <summary>Loads a file written by Save; False (and the control unchanged) when it is not such a file.</summary>
+        Public Function Open(ByVal fileName As String) As Boolean
+            Try
+                Using fs As New FileStream(fileName, FileMode.Open, FileAccess.Read)
+                    Return Open(fs)
+                End Using
+            Catch ex As Exception When TypeOf ex Is IOException OrElse TypeOf ex Is UnauthorizedAccessException
+                Return False
+            End Try
+        End Function
+        ''' <summary>
+        ''' Loads XML written by Save from the stream's position. Data-only XML puts its cell data into
+        ''' the sheets there are (which keep their settings) and adds or removes sheets to its count.
+        ''' False, with the control unchanged, when the stream holds no such XML or names a class that can't be had.
+        ''' </summary>
+        Public Function Open(ByVal stream As Stream) As Boolean
+            Dim root As XmlElement, sheets As New List(Of SheetView)
+            Try
+                Dim doc As New XmlDocument()
+                doc.Load(stream)
+                root = doc.DocumentElement
+                If root.Name <> "Spread" OrElse Not GetType(FpSpread).IsAssignableFrom(SpreadXml.ClassOf(root)) Then Return False
+                For Each e As XmlElement In root.SelectNodes("Sheet")
+                    Dim s As SheetView = CType(Activator.CreateInstance(SpreadXml.ClassOf(e)), SheetView)
+                    s.ReadXml(e)
+                    sheets.Add(s)
+                Next
+            Catch ex As Exception When TypeOf ex Is XmlException OrElse TypeOf ex Is TypeLoadException OrElse TypeOf ex Is IOException OrElse TypeOf ex Is InvalidCastException OrElse
+                                         TypeOf ex Is MissingMemberException OrElse TypeOf ex Is FormatException OrElse TypeOf ex Is ArgumentException
+                Return False
+            End Try
+            If root.GetAttribute("dataOnly") = "True" Then
+                For i As Integer = 0 To sheets.Count - 1
+                    If i < _sheets.Count Then _sheets(i).MergeDataFrom(sheets(i)) Else _sheets.Add(sheets(i))
+                Next
+                _sheets.Count = sheets.Count
+                Return True
+            End If
+            _sheets.Clear()
+            _namedStyles.Clear()
+            If root("NamedStyles") IsNot Nothing Then
+                For Each ns As NamedStyle In CType(SpreadXml.ReadValue(root("NamedStyles")), NamedStyleCollection)
+                    _namedStyles.Add(ns)
+                Next
+            End If
+            _sheets.AddRange(sheets.ToArray())
+            Dim settings As XmlElement = root("Settings")
+            For Each p As PropertyInfo In SettingProperties()
+                If settings IsNot Nothing AndAlso settings(p.Name) IsNot Nothing Then p.SetValue(Me, SpreadXml.ReadValue(settings(p.Name)), Nothing)
+            Next
+            Invalidate()
+            Return True
+        End Function
+
+        ''' <summary>Whether the file holds the XML that Save writes.</summary>
+        Public Function IsSpreadXmlFile(ByVal fileName As String) As Boolean
+            Try
+                Using r As XmlReader = XmlReader.Create(fileName)
+                    Return r.MoveToContent() = XmlNodeType.Element AndAlso r.Name = "Spread" AndAlso r.GetAttribute("class") IsNot Nothing
+                End Using
+            Catch ex As Exception When TypeOf ex Is XmlException OrElse TypeOf ex Is IOException OrElse TypeOf ex Is UnauthorizedAccessException
+                Return False
+            End Try
+        End Function
+        ''' <summary>
+        ''' Whether the file is a spreadsheet in the control's older binary format: binary content (a zero
+        ''' byte in its first block) that is not an Excel file. That format can't be read here: Open returns False on it.
+        ''' </summary>
+        Public Function IsSpreadSSFile(ByVal fileName As String) As Boolean
+            Dim head As Byte() = FileHead(fileName, 512)
+            Return head IsNot Nothing AndAlso Array.IndexOf(head, CByte(0)) >= 0 AndAlso Not IsExcelFile(fileName)
+        End Function
+        ''' <summary>Up to count bytes from the file's start; Nothing when it can't be read.</summary>
+        Private Shared Function FileHead(ByVal fileName As String, ByVal count As Integer) As Byte()
+            Try
+                Using fs As New FileStream(fileName, FileMode.Open, FileAccess.Read)
+                    Dim b(count - 1) As Byte
+                    ReDim Preserve b(fs.Read(b, 0, count) - 1)
+                    Return b
+                End Using
+            Catch ex As Exception When TypeOf ex Is IOException OrElse TypeOf ex Is UnauthorizedAccessException
+                Return Nothing
+            End Try
+        End Function
+    End Class
 End Namespace
