@@ -197,26 +197,26 @@ Namespace FarPoint.Win.Spread
                 ys.Add(y) : y += ItemSize(sheet, True, r)
             Next
             ys.Add(y)
-            Dim headBack As Color = If(info.ShowShadows, SystemColors.Control, Color.White)
+            Dim headBack As Color = If(info.ShowShadows, SystemColors.Control, Color.White), frame As New Pen(Color.Gray, 0)
             Dim hy As Single = 0
             For Each hr As Integer In headRows
                 Dim h As Single = sheet.ColumnHeaderArea.Rows.Size(hr)
                 For j As Integer = 0 To p.Columns.Count - 1
-                    DrawCell(g, New RectangleF(xs(j), hy, xs(j + 1) - xs(j), h), sheet.GetColumnLabel(hr, p.Columns(j)), spread.Font, headBack, Color.Black, StringAlignment.Center, StringAlignment.Center, Pens.Gray)
+                    DrawCell(g, New RectangleF(xs(j), hy, xs(j + 1) - xs(j), h), sheet.GetColumnLabel(hr, p.Columns(j)), spread.Font, headBack, Color.Black, StringAlignment.Center, StringAlignment.Center, frame)
                 Next
-                If headCols.Count > 0 Then DrawCell(g, New RectangleF(0, hy, x0, h), "", spread.Font, headBack, Color.Black, 0, 0, Pens.Gray)
+                If headCols.Count > 0 Then DrawCell(g, New RectangleF(0, hy, x0, h), "", spread.Font, headBack, Color.Black, 0, 0, frame)
                 hy += h
             Next
             Dim hx As Single = 0
             For Each hc As Integer In headCols
                 Dim w As Single = sheet.RowHeaderArea.Columns.Size(hc)
                 For i As Integer = 0 To p.Rows.Count - 1
-                    DrawCell(g, New RectangleF(hx, ys(i), w, ys(i + 1) - ys(i)), sheet.GetRowLabel(p.Rows(i), hc), spread.Font, headBack, Color.Black, StringAlignment.Center, StringAlignment.Center, Pens.Gray)
+                    DrawCell(g, New RectangleF(hx, ys(i), w, ys(i + 1) - ys(i)), sheet.GetRowLabel(p.Rows(i), hc), spread.Font, headBack, Color.Black, StringAlignment.Center, StringAlignment.Center, frame)
                 Next
                 hx += w
             Next
             Dim gridH As GridLine = sheet.HorizontalGridLine, gridV As GridLine = sheet.VerticalGridLine
-            Dim penH As New Pen(gridH.Color), penV As New Pen(gridV.Color)
+            Dim penH As New Pen(gridH.Color, 0), penV As New Pen(gridV.Color, 0)
             For i As Integer = 0 To p.Rows.Count - 1
                 For j As Integer = 0 To p.Columns.Count - 1
                     Dim r As Integer = p.Rows(i), c As Integer = p.Columns(j)
@@ -246,7 +246,7 @@ Namespace FarPoint.Win.Spread
                 Next
             Next
             If info.ShowBorder Then g.DrawRectangle(Pens.Black, 0, 0, x, y)
-            penH.Dispose() : penV.Dispose()
+            penH.Dispose() : penV.Dispose() : frame.Dispose()
             g.Restore(state)
         End Sub
         Private Shared Sub DrawCell(ByVal g As Graphics, ByVal rect As RectangleF, ByVal text As String, ByVal font As Font, ByVal back As Color, ByVal fore As Color, ByVal h As StringAlignment, ByVal v As StringAlignment, ByVal frame As Pen)
