@@ -17,13 +17,4 @@ Namespace FarPoint.Win.Spread
             Throw Pending("SaveExcel")
         End Function
     End Class
-
-    Partial Public Class SheetView
-        Public Sub LoadTextFile(ByVal fileName As String, ByVal unformatted As Boolean, ByVal headers As IncludeHeaders, ByVal rowDelimiter As String, ByVal columnDelimiter As String, ByVal cellDelimiter As String)
-            Throw FpSpreadPending("LoadTextFile")
-        End Sub
-        Private Shared Function FpSpreadPending(ByVal what As String) As Exception
-            Return New NotImplementedException("Not yet in the spreadsheet stand-in: " & what)
-        End Function
-    End Class
 End Namespace
