@@ -124,8 +124,6 @@ Partial Class BorderEditor
         '
         'Preset_None
         '
-        Me.Preset_None.ImageIndex = 0
-        Me.Preset_None.ImageList = Me.ImageList1
         Me.Preset_None.Location = New System.Drawing.Point(40, 28)
         Me.Preset_None.Name = "Preset_None"
         Me.Preset_None.Size = New System.Drawing.Size(40, 40)
@@ -133,8 +131,6 @@ Partial Class BorderEditor
         '
         'Preset_Outline
         '
-        Me.Preset_Outline.ImageIndex = 5
-        Me.Preset_Outline.ImageList = Me.ImageList1
         Me.Preset_Outline.Location = New System.Drawing.Point(128, 28)
         Me.Preset_Outline.Name = "Preset_Outline"
         Me.Preset_Outline.Size = New System.Drawing.Size(40, 40)
@@ -142,8 +138,6 @@ Partial Class BorderEditor
         '
         'Preset_Inside
         '
-        Me.Preset_Inside.ImageIndex = 3
-        Me.Preset_Inside.ImageList = Me.ImageList1
         Me.Preset_Inside.Location = New System.Drawing.Point(216, 28)
         Me.Preset_Inside.Name = "Preset_Inside"
         Me.Preset_Inside.Size = New System.Drawing.Size(40, 40)
@@ -186,57 +180,51 @@ Partial Class BorderEditor
         '
         'Border_Top
         '
-        Me.Border_Top.ImageIndex = 0
-        Me.Border_Top.ImageList = Me.ImageList3
         Me.Border_Top.Location = New System.Drawing.Point(16, 120)
         Me.Border_Top.Name = "Border_Top"
         Me.Border_Top.Size = New System.Drawing.Size(28, 24)
         Me.Border_Top.TabIndex = 8
+        Me.Border_Top.Text = "T"
         '
         'Border_Horizontal
         '
-        Me.Border_Horizontal.ImageIndex = 6
-        Me.Border_Horizontal.ImageList = Me.ImageList1
         Me.Border_Horizontal.Location = New System.Drawing.Point(16, 183)
         Me.Border_Horizontal.Name = "Border_Horizontal"
         Me.Border_Horizontal.Size = New System.Drawing.Size(28, 24)
         Me.Border_Horizontal.TabIndex = 9
+        Me.Border_Horizontal.Text = "H"
         '
         'Border_Bottom
         '
-        Me.Border_Bottom.ImageIndex = 1
-        Me.Border_Bottom.ImageList = Me.ImageList3
         Me.Border_Bottom.Location = New System.Drawing.Point(16, 246)
         Me.Border_Bottom.Name = "Border_Bottom"
         Me.Border_Bottom.Size = New System.Drawing.Size(28, 24)
         Me.Border_Bottom.TabIndex = 10
+        Me.Border_Bottom.Text = "B"
         '
         'Border_Left
         '
-        Me.Border_Left.ImageIndex = 2
-        Me.Border_Left.ImageList = Me.ImageList3
         Me.Border_Left.Location = New System.Drawing.Point(56, 278)
         Me.Border_Left.Name = "Border_Left"
         Me.Border_Left.Size = New System.Drawing.Size(28, 24)
         Me.Border_Left.TabIndex = 11
+        Me.Border_Left.Text = "L"
         '
         'Border_Vertical
         '
-        Me.Border_Vertical.ImageIndex = 7
-        Me.Border_Vertical.ImageList = Me.ImageList1
         Me.Border_Vertical.Location = New System.Drawing.Point(142, 278)
         Me.Border_Vertical.Name = "Border_Vertical"
         Me.Border_Vertical.Size = New System.Drawing.Size(28, 24)
         Me.Border_Vertical.TabIndex = 12
+        Me.Border_Vertical.Text = "V"
         '
         'Border_Right
         '
-        Me.Border_Right.ImageIndex = 3
-        Me.Border_Right.ImageList = Me.ImageList3
         Me.Border_Right.Location = New System.Drawing.Point(228, 278)
         Me.Border_Right.Name = "Border_Right"
         Me.Border_Right.Size = New System.Drawing.Size(28, 24)
         Me.Border_Right.TabIndex = 13
+        Me.Border_Right.Text = "R"
         '
         'Border_Preview
         '
