@@ -1,8 +1,9 @@
 ' Stand-in for the spreadsheet control library (written from this repository's callers): the
 ' stand-in's own XML for sheets and objects. Each object is an element whose class attribute names
 ' its class (with an assembly attribute for a class outside this assembly and mscorlib); a value
-' that converts to text is that text, a list holds Item elements, a dictionary Entry elements
-' with Key and Value, and any other object one element per field that is set.
+' that converts to text is that text, an image PNG in base64, a list holds Item elements, a
+' dictionary Entry elements with Key and Value, a serializable framework object (number or date
+' formats, calendars) its binary form in base64, and any other object one element per field that is set.
 Imports System.Collections
 Imports System.Collections.Generic
 Imports System.ComponentModel
@@ -29,9 +30,9 @@ Namespace FarPoint.Win.Spread
         Private Shared Function IsText(ByVal t As Type) As Boolean
             Return t Is GetType(String) OrElse t Is GetType(Date) OrElse TypeDescriptor.GetConverter(t).CanConvertFrom(GetType(String))
         End Function
-        ''' <summary>Whether a value is written field by field (not text, image, list or dictionary).</summary>
+        ''' <summary>Whether a value is written field by field (not text, image, list, dictionary or serializable).</summary>
         Private Shared Function IsRecord(ByVal t As Type) As Boolean
-            Return Not IsText(t) AndAlso Not GetType(Image).IsAssignableFrom(t) AndAlso Not GetType(IEnumerable).IsAssignableFrom(t)
+            Return Not IsText(t) AndAlso Not GetType(Image).IsAssignableFrom(t) AndAlso Not GetType(IEnumerable).IsAssignableFrom(t) AndAlso Not t.IsSerializable
         End Function
         Private Shared Function Skipped(ByVal v As Object) As Boolean
             Return v Is Nothing OrElse TypeOf v Is [Delegate] OrElse TypeOf v Is IComponent
@@ -82,6 +83,12 @@ Namespace FarPoint.Win.Spread
                     For Each item As Object In CType(v, IEnumerable)
                         WriteValue(w, "Item", item)
                     Next
+                ElseIf t.IsSerializable Then
+                    Using ms As New MemoryStream()
+                        Dim f As New Runtime.Serialization.Formatters.Binary.BinaryFormatter()
+                        f.Serialize(ms, v)
+                        w.WriteString(Convert.ToBase64String(ms.ToArray()))
+                    End Using
                 Else
                     WriteFields(w, v, Nothing)
                 End If
@@ -129,6 +136,7 @@ Namespace FarPoint.Win.Spread
                 Next
                 Return l
             End If
+            If t.IsSerializable Then Return New Runtime.Serialization.Formatters.Binary.BinaryFormatter().Deserialize(New MemoryStream(Convert.FromBase64String(e.InnerText)))
             Dim obj As Object = Runtime.Serialization.FormatterServices.GetUninitializedObject(t)
             ReadFields(obj, e)
             Return obj
