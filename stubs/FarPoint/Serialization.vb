@@ -162,7 +162,7 @@ Namespace FarPoint.Win.Spread
     Partial Public Class SheetView
         Implements FarPoint.Win.ISerializeSupport
 
-        ''' <summary>Writes the sheet into the element the writer is in: its class, then its store and settings (with dataOnly only its name, sizes and cell data).</summary>
+        ''' <summary>Writes the sheet into the element the writer is in: its class, then its store and settings.</summary>
         Public Function Serialize(ByVal w As XmlTextWriter) As Boolean Implements FarPoint.Win.ISerializeSupport.Serialize
             WriteXml(w, False)
             Return True
@@ -276,11 +276,11 @@ Namespace FarPoint.Win.Spread
             w.Flush()
             Return True
         End Function
-        ''' <summary>The control's own settings: its read-write properties whose values are written as text.</summary>
+        ''' <summary>The control's own settings: its read-write properties whose values are written as text (not the passing edit state).</summary>
         Private Shared Function SettingProperties() As List(Of PropertyInfo)
             Dim list As New List(Of PropertyInfo)
             For Each p As PropertyInfo In GetType(FpSpread).GetProperties(BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.DeclaredOnly)
-                If p.CanRead AndAlso p.CanWrite AndAlso p.GetIndexParameters().Length = 0 AndAlso TypeDescriptor.GetConverter(p.PropertyType).CanConvertFrom(GetType(String)) Then list.Add(p)
+                If p.CanRead AndAlso p.CanWrite AndAlso p.GetIndexParameters().Length = 0 AndAlso p.Name <> "EditMode" AndAlso TypeDescriptor.GetConverter(p.PropertyType).CanConvertFrom(GetType(String)) Then list.Add(p)
             Next
             Return list
         End Function
