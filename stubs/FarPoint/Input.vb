@@ -98,7 +98,7 @@ Namespace FarPoint.Win.Spread
         ''' <summary>
         ''' A tab raises SheetTabClick (then, left and not cancelled, activates the sheet) or SheetTabDoubleClick.
         ''' A cell, header or the corner raises CellClick (or CellDoubleClick, which on a cell starts editing);
-        ''' then a left click selects it, Shift extending from the active cell and Ctrl adding a range, and starts a drag.
+        ''' then a left click selects it (not on a read-only sheet), Shift extending from the active cell and Ctrl adding a range, and starts a drag.
         ''' </summary>
         Protected Overrides Sub OnMouseDown(ByVal e As MouseEventArgs)
             MyBase.OnMouseDown(e)
@@ -126,7 +126,7 @@ Namespace FarPoint.Win.Spread
             End If
             Dim oldRow As Integer = s.ActiveRowIndex, oldColumn As Integer = s.ActiveColumnIndex
             OnCellClick(args)
-            If args.Cancel OrElse e.Button <> MouseButtons.Left Then
+            If args.Cancel OrElse e.Button <> MouseButtons.Left OrElse s.OperationMode = OperationMode.ReadOnly Then
                 Entered(oldRow, oldColumn)
                 Return
             End If

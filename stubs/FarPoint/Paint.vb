@@ -130,7 +130,7 @@ Namespace FarPoint.Win.Spread
                 frozen = Extent(shownColumns, 0, s.FrozenColumnCount).Y
                 If frozen > 0 Then g.DrawLine(Pens.Black, frozen - 1, 0, frozen - 1, bottom)
                 Dim active As Rectangle = CellRect(s.ActiveRowIndex, s.ActiveColumnIndex)
-                If active.Width > 0 AndAlso active.Height > 0 AndAlso s.ActiveRowIndex < s.RowCount AndAlso s.ActiveColumnIndex < s.ColumnCount Then
+                If active.Width > 0 AndAlso active.Height > 0 AndAlso s.ActiveRowIndex < s.RowCount AndAlso s.ActiveColumnIndex < s.ColumnCount AndAlso s.OperationMode <> OperationMode.ReadOnly Then
                     Using p As New Pen(Color.Black, 2)
                         g.DrawRectangle(p, active.X + 1, active.Y + 1, active.Width - 2, active.Height - 2)
                     End Using
