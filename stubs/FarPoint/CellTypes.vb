@@ -130,6 +130,16 @@ Namespace FarPoint.Win.Spread.CellType
         Public Property PictureDown() As Image
     End Class
 
+    ''' <summary>A cell showing an image, placed as the settings say.</summary>
+    Public Class ImageCellType
+        Implements ICellType
+        Public Property Image() As Image
+        Public Property Style() As RenderStyle
+        Public Property AlignHorz() As FarPoint.Win.Spread.CellHorizontalAlignment
+        Public Property AlignVert() As FarPoint.Win.Spread.CellVerticalAlignment
+        Public Property TransparencyColor() As Color = Color.Empty
+    End Class
+
     Public Class CheckBoxCellType
         Implements ICellType
         Public Property Caption() As String
