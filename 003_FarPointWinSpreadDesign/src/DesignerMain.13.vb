@@ -440,7 +440,7 @@ Partial Public Class DesignerMain
         ' Only Ctrl alone or Shift alone, which extend an existing selection, reach the type
         ' check. Plain clicks return here, and so does Ctrl+Shift together, because that
         ' combined value equals neither key.
-        If Control.ModifierKeys <> Keys.Control And Control.ModifierKeys <> Keys.Shift Then
+        If ModifierKeys <> Keys.Control And ModifierKeys <> Keys.Shift Then
             SetStatusBarSelection(cells, True)
             Return
         End If

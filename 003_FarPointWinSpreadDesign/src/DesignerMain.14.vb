@@ -80,7 +80,7 @@ Partial Public Class DesignerMain
             ' Only Ctrl alone or Shift alone passes these equality tests, so with both held the
             ' previous selection is replaced. Earlier objects are kept only when the grid already
             ' holds cells, judged by its first object.
-            If (Control.ModifierKeys = Keys.Control) Or (Control.ModifierKeys = Keys.Shift) Then
+            If (ModifierKeys = Keys.Control) Or (ModifierKeys = Keys.Shift) Then
                 If Not Me.propGrid.SelectedObjects Is Nothing Then
                     If (TypeOf propGrid.SelectedObjects(0) Is Cell) Then
                         iStart = propGrid.SelectedObjects.Length
@@ -109,7 +109,7 @@ Partial Public Class DesignerMain
             Dim objs(ColumnCount - 1) As Object
             iStart = 0
 
-            If (Control.ModifierKeys = Keys.Control) Or (Control.ModifierKeys = Keys.Shift) Then
+            If (ModifierKeys = Keys.Control) Or (ModifierKeys = Keys.Shift) Then
                 If Not Me.propGrid.SelectedObjects Is Nothing Then
                     If (TypeOf propGrid.SelectedObjects(0) Is Column) Then
                         iStart = propGrid.SelectedObjects.Length
@@ -132,7 +132,7 @@ Partial Public Class DesignerMain
             Dim objs(RowCount - 1) As Object
             iStart = 0
 
-            If (Control.ModifierKeys = Keys.Control) Or (Control.ModifierKeys = Keys.Shift) Then
+            If (ModifierKeys = Keys.Control) Or (ModifierKeys = Keys.Shift) Then
                 If Not Me.propGrid.SelectedObjects Is Nothing Then
                     If (TypeOf propGrid.SelectedObjects(0) Is Row) Then
                         iStart = propGrid.SelectedObjects.Length
@@ -191,7 +191,7 @@ Partial Public Class DesignerMain
                 ' Keys.Alt is combined with a Boolean here. True converts to -1 with every bit set
                 ' and False to 0, so the result is nonzero only when Alt is held and the column
                 ' allows auto sort.
-                If ((Control.ModifierKeys And Keys.Alt) And (CType(SpreadWrapper1, FpSpread).ActiveSheet.Columns(e.Column).AllowAutoSort = bTrue)) <> False Then
+                If ((ModifierKeys And Keys.Alt) And (CType(SpreadWrapper1, FpSpread).ActiveSheet.Columns(e.Column).AllowAutoSort = bTrue)) <> False Then
                     CType(SpreadWrapper1, FpSpread).ActiveSheet.SetActiveCell(0, e.Column)
                     CType(SpreadWrapper1, FpSpread).ActiveSheet.AddSelection(-1, e.Column, -1, 1)
 

@@ -350,7 +350,7 @@ Partial Public Class MainForm
         ' object already shown in the grid. Mixing types is refused and the selection change is
         ' cancelled. A -1 Row with a -1 RowCount means whole columns, and a -1 Column with a -1
         ' ColumnCount means whole rows.
-        If Control.ModifierKeys = Keys.Control Or Control.ModifierKeys = Keys.Shift Then
+        If ModifierKeys = Keys.Control Or ModifierKeys = Keys.Shift Then
             If propGrid.SelectedObjects Is Nothing Then Exit Sub
 
             If TempRange.RowCount <> -1 And TempRange.ColumnCount <> -1 And Not TypeOf propGrid.SelectedObjects(0) Is Cell Then
@@ -385,7 +385,7 @@ Partial Public Class MainForm
             Dim varSelection(RowCount * ColumnCount - 1) As Object
             Dim intIndex As Integer = 0
 
-            If Control.ModifierKeys = Keys.Control Or Control.ModifierKeys = Keys.Shift Then
+            If ModifierKeys = Keys.Control Or ModifierKeys = Keys.Shift Then
                 If Not propGrid.SelectedObjects Is Nothing Then
                     'Only add object to selection array if cell is currently selected in PropertyGrid also.
                     If Not TypeOf propGrid.SelectedObjects(0) Is Cell Then Exit Sub
@@ -412,7 +412,7 @@ Partial Public Class MainForm
             Dim varSelection(ColumnCount - 1) As Object
             Dim intIndex As Integer = 0
 
-            If Control.ModifierKeys = Keys.Control Or Control.ModifierKeys = Keys.Shift Then
+            If ModifierKeys = Keys.Control Or ModifierKeys = Keys.Shift Then
                 If Not propGrid.SelectedObjects Is Nothing Then
                     'Only add object to selection array if column is currently selected in PropertyGrid also.
                     If Not TypeOf propGrid.SelectedObjects(0) Is Column Then Exit Sub
@@ -433,7 +433,7 @@ Partial Public Class MainForm
             Dim varSelection(RowCount - 1) As Object
             Dim intIndex As Integer = 0
 
-            If Control.ModifierKeys = Keys.Control Or Control.ModifierKeys = Keys.Shift Then
+            If ModifierKeys = Keys.Control Or ModifierKeys = Keys.Shift Then
                 If Not propGrid.SelectedObjects Is Nothing Then
                     'Only add object to selection array if row is currently selected in PropertyGrid also.
                     If Not TypeOf propGrid.SelectedObjects(0) Is Row Then Exit Sub

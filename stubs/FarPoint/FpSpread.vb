@@ -59,7 +59,7 @@ Namespace FarPoint.Win.Spread
                 If value >= 0 AndAlso value < _sheets.Count Then Activate(_sheets(value))
             End Set
         End Property
-        ''' <summary>Makes a sheet the active one, raising ActiveSheetChanging (which may cancel) and ActiveSheetChanged.</summary>
+        ''' <summary>Makes a sheet the active one, raising ActiveSheetChanging (which may cancel) and ActiveSheetChanged (not between BeginInit and EndInit).</summary>
         Private Sub Activate(ByVal sheet As SheetView)
             If sheet Is _active Then Return
             Dim e As New ActiveSheetChangingEventArgs(_sheets.IndexOf(sheet))
@@ -68,7 +68,7 @@ Namespace FarPoint.Win.Spread
                 If e.Cancel AndAlso _sheets.Contains(_active) Then Return
             End If
             _active = sheet
-            RaiseEvent ActiveSheetChanged(Me, EventArgs.Empty)
+            If Initializing = 0 Then RaiseEvent ActiveSheetChanged(Me, EventArgs.Empty)
             Invalidate()
         End Sub
         ''' <summary>Called by Sheets after each change: a new owner for added sheets, and a valid active sheet.</summary>
