@@ -31,10 +31,16 @@ done
 
 dotnet build Enterprise.sln -nologo -v q
 status=0
+log=$(mktemp)
 for p in tests/*.Tests/*.csproj; do
-  [ -e "$p" ] && { dotnet test "$p" --no-build -nologo -v q || status=1; }
+  dotnet test "$p" --no-build -nologo -v q | tee -a "$log" || status=1
 done
 for d in tests/*.Tests/bin/Debug/net48/*.Tests.dll; do
-  [ -e "$d" ] && { xvfb-run -a mono "$(ls ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe)" "$d" || status=1; }
+  xvfb-run -a mono ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe "$d" -parallel none | tee -a "$log" || status=1
 done
+# One closing line over both runners.
+passed=$(grep -oE 'Passed: +[0-9]+' "$log" | awk '{s+=$2} END {print s+0}')
+failed=$(grep -oE 'Failed: +[0-9]+' "$log" | awk '{s+=$2} END {print s+0}')
+total=$(grep -oE 'Total: [0-9]+, Errors: [0-9]+, Failed: [0-9]+' "$log" | awk -F'[:,]' '{t+=$2; e+=$4; f+=$6} END {print t-e-f+0}')
+echo "$((passed + total)) passed, $failed failed"
 exit $status
