@@ -9,6 +9,7 @@ Public Class MainFormTests
 
     ''' <summary>Clicks a toolbar button as the ToolBar reports it.</summary>
     Private Shared Sub Press(ByVal w As MainForm, ByVal b As ToolBarButton)
+        If b.Style = ToolBarButtonStyle.ToggleButton Then b.Pushed = Not b.Pushed
         GetType(ToolBar).GetMethod("OnButtonClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(w.toolBar, {New ToolBarButtonClickEventArgs(b)})
     End Sub
 
@@ -18,6 +19,16 @@ Public Class MainFormTests
                                           Dim all = f.Controls.Cast(Of Control)()
                                           all.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = file
                                           all.OfType(Of Button)().First(Function(b) b.Text = "Open" OrElse b.Text = "Save").PerformClick()
+                                      End Sub)
+    End Function
+
+    ''' <summary>Answers the next font or colour dialog: sets one of its controls (a field of the dialog), then clicks its OK.</summary>
+    Private Shared Function AnswerCommon(ByVal field As String, ByVal setup As Action(Of Control)) As IDisposable
+        Return WhenOpen("DialogForm", Sub(f)
+                                          Const all = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+                                          Dim owner As Object = f.GetType().GetField("owner", all).GetValue(f)
+                                          setup(CType(owner.GetType().GetField(field, all).GetValue(owner), Control))
+                                          CType(owner.GetType().GetField("okButton", all).GetValue(owner), Button).PerformClick()
                                       End Sub)
     End Function
 
@@ -44,12 +55,20 @@ Public Class MainFormTests
         Return t
     End Function
 
-    ''' <summary>Selects one block of the active sheet, its first cell active.</summary>
+    ''' <summary>Selects one block of the active sheet with the mouse, as a user does: press on its first cell (a header for -1), drag to its last.</summary>
     Private Shared Sub Sel(ByVal w As MainForm, ByVal row As Integer, ByVal col As Integer, ByVal rows As Integer, ByVal cols As Integer)
         Dim sheet = w.SpreadWrapper1.ActiveSheet
-        sheet.ClearSelection()
-        sheet.SetActiveCell(Math.Max(row, 0), Math.Max(col, 0))
-        sheet.AddSelection(row, col, rows, cols)
+        Dim at = Function(r As Integer, c As Integer)
+                     Dim x = Enumerable.Range(0, sheet.RowHeader.ColumnCount).Sum(Function(i) sheet.RowHeader.Columns(i).Width)
+                     Dim y = Enumerable.Range(0, sheet.ColumnHeader.RowCount).Sum(Function(i) sheet.ColumnHeader.Rows(i).Height)
+                     x = If(c = -1, x / 2, x + Enumerable.Range(0, c).Where(Function(i) sheet.Columns(i).Visible).Sum(Function(i) sheet.Columns(i).Width) + 3)
+                     y = If(r = -1, y / 2, y + Enumerable.Range(0, r).Where(Function(i) sheet.Rows(i).Visible).Sum(Function(i) sheet.Rows(i).Height) + 3)
+                     Return New MouseEventArgs(MouseButtons.Left, 1, CInt(x), CInt(y), 0)
+                 End Function
+        Raise(w.SpreadWrapper1, "OnMouseDown", at(row, col))
+        Dim last = at(If(row = -1, -1, row + rows - 1), If(col = -1, -1, col + cols - 1))
+        Raise(w.SpreadWrapper1, "OnMouseMove", last)
+        Raise(w.SpreadWrapper1, "OnMouseUp", last)
     End Sub
 
     ''' <summary>Calls a control's or menu item's protected On... method, as its event would.</summary>
@@ -237,6 +256,111 @@ Public Class MainFormTests
             End Using
             Assert.Equal(1, w.SpreadWrapper1.Sheets.Count)
             Assert.NotEqual("Costs", w.SpreadWrapper1.ActiveSheet.SheetName)
+        End Using
+    End Sub
+
+    <Fact> Public Sub M6_RowsAndColumnsInsertDeleteSizeAutoFitAndHeaders()
+        Using w As MainForm = Open(New MainForm())
+            Dim sheet = w.SpreadWrapper1.ActiveSheet
+            sheet.Cells(1, 0).Value = "r1"
+            Sel(w, 1, -1, 2, -1)
+            w.MenuFormatRowsInsert.PerformClick()
+            Assert.Equal("r1", sheet.Cells(3, 0).Value)
+            w.MenuFormatRowsDelete.PerformClick()
+            Assert.Equal("r1", sheet.Cells(1, 0).Value)
+            Using Answer("RowHeightDlg", Sub(f) Find(Of TextBox)(f, "InputRowHeight").Text = "33", "RowHeightOK")
+                w.MenuFormatRowsHeight.PerformClick()
+            End Using
+            Assert.Equal({33.0F, 33.0F}, {sheet.Rows(1).Height, sheet.Rows(2).Height})
+            sheet.Cells(1, 0).Font = New Font(FontFamily.GenericSansSerif, 30)
+            w.MenuFormatRowsAutoFit.PerformClick()
+            Assert.Equal(sheet.GetPreferredRowHeight(1), sheet.Rows(1).Height)
+            Assert.True(sheet.Rows(1).Height > 33)
+            Sel(w, -1, 2, -1, 1)
+            w.MenuFormatColumnsInsert.PerformClick()
+            w.MenuFormatColumnsDelete.PerformClick()
+            Using Answer("RowHeightDlg", Sub(f) Find(Of TextBox)(f, "InputRowHeight").Text = "120", "RowHeightOK")
+                w.MenuFormatColumnsWidth.PerformClick()
+            End Using
+            Assert.Equal(120.0F, sheet.Columns(2).Width)
+            sheet.Cells(0, 2).Value = "x"
+            w.MenuFormatColumnsAutoFit.PerformClick()
+            Assert.Equal(sheet.GetPreferredColumnWidth(2), sheet.Columns(2).Width)
+            Using h = Answer("HeaderEditForm", Sub(f)
+                                               CType(f, HeaderEditForm).FpSpread1.ActiveSheet.Cells(0, 0).Text = "Qty"
+                                               Find(Of TextBox)(f, "SizeTextBox").Text = "40"
+                                           End Sub, "HeaderOKBtn"), a = AnswerMessageBox(DialogResult.Yes)
+                w.MenuFormatColumnsHeaders.PerformClick()
+            End Using
+            sheet = w.SpreadWrapper1.ActiveSheet
+            Assert.Equal("Qty", sheet.ColumnHeader.Cells(0, 2).Text)
+            Assert.Equal(40.0F, sheet.ColumnHeader.Rows(0).Height)
+        End Using
+    End Sub
+
+    <Fact> Public Sub M6_HiddenRowsAndColumnsAreUnhiddenOnlyWhereAsked()
+        Using w As MainForm = Open(New MainForm())
+            Dim sheet = w.SpreadWrapper1.ActiveSheet
+            Dim shown = Function() Enumerable.Range(0, 6).Select(Function(i) sheet.Rows(i).Visible).ToArray()
+            Sel(w, 1, -1, 2, -1)
+            w.MenuFormatRowsHide.PerformClick()
+            Sel(w, 4, -1, 1, -1)
+            w.MenuFormatRowsHide.PerformClick()
+            Using Answer("TextInput", Sub(f) Find(Of TextBox)(f, "TextInputInputBox").Text = "2", "TextInputOkBtn")
+                w.MenuRowsUnhideSpecific.PerformClick()
+            End Using
+            Assert.Equal({True, False, True, True, False, True}, shown())
+            Sel(w, 0, -1, 4, -1)
+            w.MenuRowsUnhideLast.PerformClick()
+            Assert.Equal({True, True, True, True, False, True}, shown())
+            w.MenuRowsUnhideAll.PerformClick()
+            Assert.All(shown(), Sub(v) Assert.True(v))
+            Sel(w, -1, 3, -1, 2)
+            w.MenuFormatColumnsHide.PerformClick()
+            Using Answer("TextInput", Sub(f) Find(Of TextBox)(f, "TextInputInputBox").Text = "E", "TextInputOkBtn")
+                w.MenuColumnsUnhideSpecific.PerformClick()
+            End Using
+            Assert.Equal({False, True}, {sheet.Columns(3).Visible, sheet.Columns(4).Visible})
+            w.MenuColumnsUnhideAll.PerformClick()
+            Assert.True(sheet.Columns(3).Visible)
+        End Using
+    End Sub
+
+    <Fact> Public Sub M7_SortFontColoursAlignmentAndSpan()
+        Using w As MainForm = Open(New MainForm())
+            Dim sheet = w.SpreadWrapper1.ActiveSheet
+            Dim col = Function() Enumerable.Range(0, 3).Select(Function(r) CInt(sheet.Cells(r, 0).Value)).ToArray()
+            sheet.Cells(0, 0).Value = 3 : sheet.Cells(1, 0).Value = 1 : sheet.Cells(2, 0).Value = 2
+            Sel(w, 0, 0, 3, 2)
+            Assert.True(w.tbSortAscending.Enabled)
+            Press(w, w.tbSortDescending)
+            Assert.Equal({3, 2, 1}, col())
+            Using Answer("SortDlg", Sub(f) f.Text = "", "SortOK")
+                w.MenuFormatSortDlg.PerformClick()
+            End Using
+            Assert.Equal({1, 2, 3}, col())
+            Sel(w, 1, 1, 1, 1)
+            Using AnswerCommon("fontsizeListBox", Sub(c) CType(c, ListBox).SelectedItem = CType(c, ListBox).Items.Cast(Of Object)().First(Function(i) i.ToString() = "20"))
+                Press(w, w.tbFont)
+            End Using
+            Assert.Equal(20.0F, sheet.Cells(1, 1).Font.Size)
+            Using AnswerCommon("selectedColorPanel", Sub(c) c.BackColor = Color.Green)
+                Press(w, w.tbBackColor)
+            End Using
+            Using AnswerCommon("selectedColorPanel", Sub(c) c.BackColor = Color.Blue)
+                Press(w, w.tbForeColor)
+            End Using
+            Assert.Equal({Color.Green, Color.Blue}, {sheet.Cells(1, 1).BackColor, sheet.Cells(1, 1).ForeColor})
+            Press(w, w.tbRight)
+            Assert.Equal(CellHorizontalAlignment.Right, sheet.Cells(1, 1).HorizontalAlignment)
+            Press(w, w.tbCenter)
+            Assert.Equal(CellHorizontalAlignment.Center, sheet.Cells(1, 1).HorizontalAlignment)
+            Assert.False(w.tbRight.Pushed)
+            Sel(w, 0, 0, 2, 2)
+            Press(w, w.tbSpan)
+            Assert.Equal({2, 2}, {sheet.Cells(0, 0).RowSpan, sheet.Cells(0, 0).ColumnSpan})
+            Press(w, w.tbSpan)
+            Assert.Equal(1, sheet.Cells(0, 0).RowSpan)
         End Using
     End Sub
 End Class
