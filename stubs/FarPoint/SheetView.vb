@@ -141,6 +141,7 @@ Namespace FarPoint.Win.Spread
                 SetSetting("SheetName", value)
             End Set
         End Property
+        <DefaultValue(200)>
         Public Property RowCount() As Integer
             Get
                 Return DataArea.Rows.Count
@@ -149,6 +150,7 @@ Namespace FarPoint.Win.Spread
                 DataArea.Rows.Count = value : DataArea.Rows.Model.Raise() : OnChanged("RowCount")
             End Set
         End Property
+        <DefaultValue(26)>
         Public Property ColumnCount() As Integer
             Get
                 Return DataArea.Columns.Count

@@ -363,4 +363,45 @@ Public Class MainFormTests
             Assert.Equal(1, sheet.Cells(0, 0).RowSpan)
         End Using
     End Sub
+
+    ''' <summary>The property grid's row of the given label, at any depth.</summary>
+    Private Shared Function Item(ByVal grid As PropertyGrid, ByVal label As String) As GridItem
+        Dim root = grid.SelectedGridItem
+        Do While root.Parent IsNot Nothing
+            root = root.Parent
+        Loop
+        Dim find As Func(Of GridItem, GridItem) = Function(g) If(g.Label = label, g, g.GridItems.Cast(Of GridItem)().Select(find).FirstOrDefault(Function(x) x IsNot Nothing))
+        Return find(root)
+    End Function
+
+    <Fact> Public Sub M8_AboutPropertyGridSelectorEditResetAndHelpTopics()
+        Using w As MainForm = Open(New MainForm())
+            Dim about As String = Nothing
+            Using WhenOpen("AboutDialog", Sub(f)
+                                              about = f.Text
+                                              f.Close()
+                                          End Sub)
+                w.MenuHelpAbout.PerformClick()
+            End Using
+            Assert.Equal("About Spread Designer for Windows Forms", about)
+            w.SelectedObject.SelectedIndex = 1
+            Raise(w.SelectedObject, "OnSelectionChangeCommitted", EventArgs.Empty)
+            Assert.Same(w.SpreadWrapper1.ActiveSheet, w.propGrid.SelectedObject)
+            Dim rows = Item(w.propGrid, "RowCount")
+            rows.GetType().GetMethod("SetValue").Invoke(rows, {7, Nothing})
+            Assert.Equal(7, w.SpreadWrapper1.ActiveSheet.RowCount)
+            w.propGrid.SelectedGridItem = rows
+            w.PGContextReset.PerformClick()
+            Assert.Equal(200, w.SpreadWrapper1.ActiveSheet.RowCount)
+            w.MenuHelpFile.PerformClick()
+            Dim seen As New List(Of String)
+            Using AnswerBoxes(seen)
+                Raise(w.propGrid, "OnHelpRequested", New HelpEventArgs(Point.Empty))
+                Raise(w.SpreadWrapper1, "OnHelpRequested", New HelpEventArgs(Point.Empty))
+            End Using
+            Assert.Equal(2, seen.Count)
+            Assert.Contains("SpWin.chm::/FarPoint.Win.Spread~FarPoint.Win.Spread.SheetView~RowCount.html", seen(0))
+            Assert.Contains("SpWin.chm::/FarPoint.Win.Spread~FarPoint.Win.Spread.SheetView.html", seen(1))
+        End Using
+    End Sub
 End Class
