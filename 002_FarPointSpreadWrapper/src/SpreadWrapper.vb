@@ -624,6 +624,10 @@ Public Class SpreadWrapper
         myAutoClipboard = MyBase.AutoClipboard
         myAllowUserFormulas = MyBase.AllowUserFormulas
         mySelectionBlockOptions = MyBase.SelectionBlockOptions
+
+        For sheetIndex As Integer = 0 To Me.Sheets.Count - 1
+            CType(Me.Sheets(sheetIndex), SheetViewWrapper).SetOverridesFromBase()
+        Next
     End Sub
 
     ''' <summary>
