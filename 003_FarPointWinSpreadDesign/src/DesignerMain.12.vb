@@ -119,12 +119,10 @@ Partial Public Class DesignerMain
                         ' itself is shown.
                         If cr.Row = -1 And cr.Column = -1 Then
                             ChangeSelectedObject(SelectedItem.Sheet)
-                        ElseIf cr.Row = -1 Then
-                            ChangeSelectedObject(SelectedItem.SelectedItem, SpreadWrapper1.ActiveSheet.Rows(cr.Row))
-                        ElseIf cr.Column = -1 Then
-                            ChangeSelectedObject(SelectedItem.SelectedItem, SpreadWrapper1.ActiveSheet.Columns(cr.Column))
                         Else
-                            ChangeSelectedObject(SelectedItem.SelectedItem, SpreadWrapper1.ActiveSheet.Cells(cr.Row, cr.Column))
+                            ' Columns, rows or cells go into the grid, toolbar and status bar as a
+                            ' selection change puts them.
+                            SelectionChangedUpdate(cr.Row, cr.RowCount, cr.Column, cr.ColumnCount)
                         End If
                     Else
                         ' An empty sheet has no active cell to show, so the grid is left

@@ -628,10 +628,11 @@ Partial Public Class DesignerMain
         End If
         If e.ChangedItem.Label = "SheetName" And cboSelect.SelectedIndex = 1 Then
             ' A blank sheet name is refused and the old name written back. Leaving here also skips
-            ' setting isDirty.
+            ' setting isDirty. The old name is the one the status bar shows as "Sheet(name)":
+            ' Mono's grid hands the new value as e.OldValue.
             If (e.ChangedItem.Value = "") Then
                 MessageBox.Show(common.rm.GetString("BlankSheetNameError"), common.rm.GetString("DesignerErrorTitle"), MessageBoxButtons.OK, MessageBoxIcon.Information)
-                CType(SpreadWrapper1, FpSpread).ActiveSheet.SheetName = CType(e.OldValue, String)
+                CType(SpreadWrapper1, FpSpread).ActiveSheet.SheetName = sbpSelect.Text.Substring(6, sbpSelect.Text.Length - 7)
                 Exit Sub
             End If
             sbpSelect.Text = "Sheet(" & CType(SpreadWrapper1, FpSpread).ActiveSheet.SheetName & ")"

@@ -1,0 +1,242 @@
+Imports System.Reflection
+Imports FarPoint.Win.Spread
+Imports FarPoint.Win.Spread.Design
+Imports Xunit
+
+''' <summary>D14-D21: sheets, spread settings, freeze, sort, formula bar, property grid, help, status bar.</summary>
+Public Class DesignerMainSheetTests
+    Private Shared Sub Raise(ByVal target As Object, ByVal method As String, ByVal e As EventArgs)
+        Dim m As MethodInfo = Nothing, t As Type = target.GetType()
+        Do While m Is Nothing
+            m = t.GetMethod(method, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.DeclaredOnly)
+            t = t.BaseType
+        Loop
+        m.Invoke(target, {e})
+    End Sub
+    Private Shared Sub Press(ByVal bar As ToolBar, ByVal button As ToolBarButton)
+        Raise(bar, "OnButtonClick", New ToolBarButtonClickEventArgs(button))
+    End Sub
+    Private Shared Sub MouseAt(ByVal spread As FpSpread, ByVal p As Point, Optional ByVal clicks As Integer = 1)
+        Dim e As New MouseEventArgs(MouseButtons.Left, clicks, p.X, p.Y, 0)
+        Raise(spread, "OnMouseDown", e)
+        Raise(spread, "OnMouseUp", e)
+        Application.DoEvents()
+    End Sub
+    ''' <summary>Clicks the middle of a data cell of the active sheet (no scrolling, zoom 1).</summary>
+    Private Shared Sub ClickCell(ByVal spread As FpSpread, ByVal row As Integer, ByVal column As Integer)
+        Dim s As SheetView = spread.ActiveSheet, x As Single = s.RowHeader.Columns(0).Width, y As Single = s.ColumnHeader.Rows(0).Height
+        For c As Integer = 0 To column - 1 : x += s.Columns(c).Width : Next
+        For r As Integer = 0 To row - 1 : y += s.Rows(r).Height : Next
+        MouseAt(spread, New Point(CInt(x + s.Columns(column).Width / 2), CInt(y + s.Rows(row).Height / 2)))
+    End Sub
+    Private Shared Function Column0(ByVal s As SheetView) As Object()
+        Return Enumerable.Range(0, 3).Select(Function(r) s.GetValue(r, 0)).ToArray()
+    End Function
+
+    ''' <summary>The property grid's row of a property, found from the grid's root.</summary>
+    Private Shared Function GridRow(ByVal grid As PropertyGrid, ByVal label As String) As GridItem
+        Dim root As GridItem = grid.SelectedGridItem
+        Do While root.Parent IsNot Nothing : root = root.Parent : Loop
+        Dim all As New List(Of GridItem) From {root}
+        For i As Integer = 0 To Integer.MaxValue
+            If i = all.Count Then Return Nothing
+            If all(i).Label = label AndAlso all(i).GridItemType = GridItemType.Property Then Return all(i)
+            all.AddRange(all(i).GridItems.Cast(Of GridItem)())
+        Next
+        Return Nothing
+    End Function
+    ''' <summary>Types a value into a property's row as the grid's editor does when the edit ends.</summary>
+    Private Shared Sub Edit(ByVal grid As PropertyGrid, ByVal label As String, ByVal value As Object)
+        Dim row As GridItem = GridRow(grid, label)
+        row.Select()
+        row.GetType().GetMethod("SetValue").Invoke(row, {value, Nothing})
+        Application.DoEvents()
+    End Sub
+
+    <Fact> Public Sub PropertyGridShowsTheChosenItemEditsItRefusesABlankSheetNameAndResets()
+        Using w As DesignerMain = Open(New DesignerMain())
+            Dim sw As FpSpread = w.SpreadWrapper1, g As PropertyGrid = w.propGrid
+            ClickCell(sw, 1, 1)
+            w.cboSelect.SelectedIndex = 0
+            Assert.Same(sw, g.SelectedObject)
+            Edit(g, "BackColor", Color.Red)
+            Assert.Equal(Color.Red, sw.BackColor)
+            CType(GetType(DesignerMain).GetProperty("PGContextReset", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(w), MenuItem).PerformClick()
+            Assert.NotEqual(Color.Red, sw.BackColor)
+            w.cboSelect.SelectedIndex = 1
+            Assert.Same(sw.ActiveSheet, g.SelectedObject)
+            Edit(g, "SheetName", "Data")
+            Assert.Equal({"Data", "Sheet(Data)"}, {sw.ActiveSheet.SheetName, w.sbpSelect.Text})
+            Using AnswerMessageBox(DialogResult.OK)
+                Edit(g, "SheetName", "")
+            End Using
+            Assert.Equal("Data", sw.ActiveSheet.SheetName)
+            sw.ActiveSheet.AddSelection(1, 1, 1, 1)
+            w.cboSelect.SelectedIndex = 2
+            Assert.Equal({1, 1}, {CType(g.SelectedObject, Cell).Row.Index, CType(g.SelectedObject, Cell).Column.Index})
+        End Using
+    End Sub
+
+    <Fact> Public Sub SheetsAreAddedActivatedRenamedAndDeletedFromTheSheetMenuAndTabs()
+        Using w As DesignerMain = Open(New DesignerMain())
+            Dim sw As FpSpread = w.SpreadWrapper1
+            w.menuFormat_SheetAdd.PerformClick()
+            Assert.Equal(2, sw.Sheets.Count)
+            Assert.Equal(1, sw.ActiveSheetIndex)
+            Raise(w.menuFormat_Sheet, "OnPopup", EventArgs.Empty)
+            w.menuFormat_SheetActivate.MenuItems(0).PerformClick()
+            Assert.Equal(0, sw.ActiveSheetIndex)
+            w.menuFormat_SheetRename.PerformClick()
+            w.RenameTextBox.Text = "Prices"
+            Raise(w.RenameTextBox, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+            Assert.Equal("Prices", sw.Sheets(0).SheetName)
+            Dim tab As Point = sw.GetSheetTabRectangle(1).Location + New Size(3, 3)
+            MouseAt(sw, tab) : MouseAt(sw, tab, 2)
+            w.RenameTextBox.Text = "Costs"
+            Raise(w.RenameTextBox, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+            w.menuFormat_SheetRename.PerformClick()
+            w.RenameTextBox.Text = ""
+            Raise(w.RenameTextBox, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+            Assert.Equal({"Prices", "Costs"}, {sw.Sheets(0).SheetName, sw.Sheets(1).SheetName})
+            Using AnswerMessageBox(DialogResult.Yes)
+                w.menuFormat_SheetDelete.PerformClick()
+            End Using
+            Assert.Equal(1, sw.Sheets.Count)
+        End Using
+    End Sub
+
+    <Fact> Public Sub SheetSettingsPrintSettingsAndSkinApplyToTheActiveSheet()
+        Using w As DesignerMain = Open(New DesignerMain())
+            Dim s As SheetView = w.SpreadWrapper1.ActiveSheet
+            Using WhenOpen("SheetSettingsDlg", Sub(f)
+                                                   CType(f, SheetSettingsDlg).sht_gen_RowCount.Value = 7
+                                                   CType(f, SheetSettingsDlg).sht_btn_OK.PerformClick()
+                                               End Sub)
+                w.menuFormat_SheetSettings.PerformClick()
+            End Using
+            Assert.Equal(7, s.RowCount)
+            Using WhenOpen("PrintOptionsDlg", Sub(f)
+                                                  Find(Of CheckBox)(f, "prt_Out_ShowGrid").Checked = Not s.PrintInfo.ShowGrid
+                                                  Find(Of Button)(f, "prt_OKButton").PerformClick()
+                                              End Sub)
+                Dim grid As Boolean = s.PrintInfo.ShowGrid
+                w.menuFormat_SheetPrintOptions.PerformClick()
+                Assert.NotEqual(grid, s.PrintInfo.ShowGrid)
+            End Using
+            Using WhenOpen("SheetSkinsForm", Sub(f)
+                                                 f.Controls.OfType(Of ListBox)().First().SelectedItem = "Ocean"
+                                                 CType(f.AcceptButton, Button).PerformClick()
+                                             End Sub)
+                w.menuFormat_SheetSkinDesigner.PerformClick()
+            End Using
+            Assert.Equal(Color.AliceBlue, s.DefaultStyle.BackColor)
+        End Using
+    End Sub
+
+    <Fact> Public Sub SpreadSettingsApplyToTheControl()
+        Using w As DesignerMain = Open(New DesignerMain())
+            Dim fill As Boolean = w.SpreadWrapper1.AllowDragFill
+            Using WhenOpen("SpreadOptionsDlg", Sub(f)
+                                                   Find(Of CheckBox)(f, "spOpt_Gen_AllowDragFill").Checked = Not fill
+                                                   Find(Of Button)(f, "spOpt_OK").PerformClick()
+                                               End Sub)
+                w.menuFormat_SpreadOptions.PerformClick()
+            End Using
+            Assert.Equal(Not fill, w.SpreadWrapper1.AllowDragFill)
+        End Using
+    End Sub
+
+    <Fact> Public Sub FreezeFramesThroughTheClickedCellAndUnfreezes()
+        Using w As DesignerMain = Open(New DesignerMain())
+            Dim s As SheetView = w.SpreadWrapper1.ActiveSheet
+            ClickCell(w.SpreadWrapper1, 2, 1)
+            w.menuFormat_FrozenFrame.PerformClick()
+            Assert.Equal({3, 2}, {s.FrozenRowCount, s.FrozenColumnCount})
+            w.menuFormat_UnfrozenFrame.PerformClick()
+            Assert.Equal({0, 0}, {s.FrozenRowCount, s.FrozenColumnCount})
+        End Using
+    End Sub
+
+    <Fact> Public Sub SortDialogAndSortButtonsOrderTheSelection()
+        Using w As DesignerMain = Open(New DesignerMain())
+            Dim s As SheetView = w.SpreadWrapper1.ActiveSheet
+            s.SetValue(0, 0, 3) : s.SetValue(1, 0, 1) : s.SetValue(2, 0, 2)
+            s.ClearSelection() : s.AddSelection(0, 0, 3, 1)
+            Press(w.tbGeneral, w.tbnSortAsc)
+            Assert.Equal(New Object() {1, 2, 3}, Column0(s))
+            Press(w.tbGeneral, w.tbnSortDec)
+            Assert.Equal(New Object() {3, 2, 1}, Column0(s))
+            Using WhenOpen("SortDlg", Sub(f)
+                                          Dim d As SortDlg = CType(f, SortDlg)
+                                          d.Key1.SelectedIndex = 1 : d.Key1Asc.Checked = True
+                                          d.SortOK.PerformClick()
+                                      End Sub)
+                w.menuFormat_Sort.PerformClick()
+            End Using
+            Assert.Equal(New Object() {1, 2, 3}, Column0(s))
+            s.AddSelection(0, 1, 1, 1)
+            Using AnswerMessageBox(DialogResult.OK)
+                Press(w.tbGeneral, w.tbnSortDec)
+            End Using
+            Assert.Equal(New Object() {1, 2, 3}, Column0(s))
+        End Using
+    End Sub
+
+    <Fact> Public Sub FormulaBarSetsCancelsAndTakesTheFormulaEditorsText()
+        Using w As DesignerMain = Open(New DesignerMain())
+            Dim s As SheetView = w.SpreadWrapper1.ActiveSheet
+            ClickCell(w.SpreadWrapper1, 1, 1)
+            w.txtEdit.Text = "=SUM(A1:A2)"
+            Raise(w.txtEdit, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+            Assert.Equal("SUM(A1:A2)", s.Cells(1, 1).Formula)
+            Using WhenOpen("FormulaEditorUI", Sub(f)
+                                                  f.Controls.OfType(Of TextBox)().First().Text = "A1*2"
+                                                  CType(f.AcceptButton, Button).PerformClick()
+                                              End Sub)
+                Press(w.tbFormula, w.tbnEdit)
+            End Using
+            Assert.Equal("=A1*2", w.txtEdit.Text)
+            Press(w.tbFormula, w.tbnSet)
+            Assert.Equal("A1*2", s.Cells(1, 1).Formula)
+            Press(w.tbFormula, w.tbnCancel)
+            Assert.Equal("", w.txtEdit.Text)
+        End Using
+    End Sub
+
+    <Fact> Public Sub HelpAboutShowsAboutJpAndHelpReturns()
+        Using w As DesignerMain = Open(New DesignerMain())
+            Dim shown As Boolean
+            Using WhenOpen("AboutJp", Sub(f)
+                                          shown = True
+                                          f.Close()
+                                      End Sub)
+                w.menuHelp_About.PerformClick()
+            End Using
+            Assert.True(shown)
+            ' No help viewer here: Mono's Help.ShowHelp says so in a message box, once per request.
+            Dim told As Integer
+            For Each ask As Action In {Sub() w.menuHelp_GetHelp.PerformClick(), Sub() Raise(w, "OnKeyDown", New KeyEventArgs(Keys.F1))}
+                Using WhenOpen("MessageBoxForm", Sub(f)
+                                                     told += 1
+                                                     f.DialogResult = DialogResult.OK
+                                                 End Sub)
+                    ask()
+                End Using
+            Next
+            Assert.Equal(2, told)
+        End Using
+    End Sub
+
+    <Fact> Public Sub StatusBarAndToolbarFollowTheClickedCell()
+        Using w As DesignerMain = Open(New DesignerMain())
+            Dim s As SheetView = w.SpreadWrapper1.ActiveSheet
+            s.Cells(1, 2).Font = New Font(w.SpreadWrapper1.Font, FontStyle.Bold)
+            s.Cells(1, 2).HorizontalAlignment = CellHorizontalAlignment.Center
+            ClickCell(w.SpreadWrapper1, 1, 2)
+            Assert.Equal({"Cells", "Selection (1,2)(1,2)", "C2"}, {w.sbpSelect.Text, w.sbpRange.Text, w.lblCellPos.Text})
+            Assert.Equal({True, False, True, False}, {w.tbnBold.Pushed, w.tbnItalic.Pushed, w.tbnCenter.Pushed, w.tbnLeft.Pushed})
+            ClickCell(w.SpreadWrapper1, 0, 0)
+            Assert.Equal({False, False}, {w.tbnBold.Pushed, w.tbnCenter.Pushed})
+        End Using
+    End Sub
+End Class
