@@ -518,6 +518,7 @@ Partial Public Class MainForm
 
         ms.Seek(0, System.IO.SeekOrigin.Begin)
         w.Open(ms)
+        If w.Sheets.Count > DS.Length Then ReDim Preserve DS(w.Sheets.Count)
         For i = 0 To w.Sheets.Count - 1
             w.Sheets(i).DataSource = DS(i)
         Next i

@@ -91,6 +91,15 @@ Public Class MainFormTests
                 w.MenuFileOpen.PerformClick()
             End Using
             Assert.Equal("kept", w.SpreadWrapper1.ActiveSheet.Cells(2, 1).Value)
+            Dim xls = Path.Combine(dir, "a.xls")
+            Using AnswerFile(xls)
+                Press(w, w.tbSave)
+            End Using
+            Using a = AnswerBoxes(New List(Of String)), b = AnswerFile(xls)
+                w.MenuFileReset.PerformClick()
+                Press(w, w.tbOpen)
+            End Using
+            Assert.Equal("kept", w.SpreadWrapper1.ActiveSheet.Cells(2, 1).Text)
         End Using
     End Sub
 
@@ -133,8 +142,11 @@ Public Class MainFormTests
                 End Using
                 Assert.Equal("data", w.SpreadWrapper1.ActiveSheet.Cells(0, 0).Value)
                 w.SpreadWrapper1.ActiveSheet.Cells(0, 0).Value = "exit"
+                w.MenuSheetsAdd.PerformClick()
+                w.MenuSheetsAdd.PerformClick()
                 w.MenuFileApplyExit.PerformClick()
-                Assert.Equal("exit", host.Spread.ActiveSheet.Cells(0, 0).Value)
+                Assert.Equal(3, host.Spread.Sheets.Count)
+                Assert.Equal("exit", host.Spread.Sheets(0).Cells(0, 0).Value)
                 Assert.False(w.Visible)
             End Using
         End Using
@@ -168,6 +180,10 @@ Public Class MainFormTests
         Dim saved = Path.Combine(dir, "exit.xml"), seen As New List(Of String)
         Using w As MainForm = Open(New MainForm())
             w.SpreadWrapper1.ActiveSheet.Cells(0, 0).Value = "unsaved"
+            Using AnswerMessageBox(DialogResult.Cancel)
+                w.MenuFileExit.PerformClick()
+            End Using
+            Assert.True(w.Visible)
             Using a = AnswerBoxes(seen), b = AnswerFile(saved)
                 w.MenuFileExit.PerformClick()
             End Using
