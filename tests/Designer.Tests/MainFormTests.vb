@@ -71,6 +71,21 @@ Public Class MainFormTests
         Raise(w.SpreadWrapper1, "OnMouseUp", last)
     End Sub
 
+    ''' <summary>Chooses a menu item as a user does: each menu above it opens (its Popup runs) and must be enabled, then the item.</summary>
+    Friend Shared Sub Pick(ByVal item As MenuItem)
+        Dim chain As New List(Of MenuItem)
+        Dim m As Menu = item
+        Do While TypeOf m Is MenuItem
+            chain.Insert(0, CType(m, MenuItem))
+            m = CType(m, MenuItem).Parent
+        Loop
+        For Each i In chain
+            Assert.True(i.Enabled, i.Text & " is disabled")
+            If i IsNot item Then Raise(i, "OnPopup", EventArgs.Empty)
+        Next
+        item.PerformClick()
+    End Sub
+
     ''' <summary>Calls a control's or menu item's protected On... method, as its event would.</summary>
     Private Shared Sub Raise(ByVal target As Object, ByVal method As String, ByVal e As EventArgs)
         target.GetType().GetMethod(method, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance, Nothing, {e.GetType()}, Nothing).Invoke(target, {e})
@@ -81,14 +96,14 @@ Public Class MainFormTests
         Using w As MainForm = Open(New MainForm())
             w.SpreadWrapper1.ActiveSheet.Cells(2, 1).Value = "kept"
             Using AnswerFile(file)
-                w.MenuFileSave.PerformClick()
+                Pick(w.MenuFileSave)
             End Using
             Using AnswerMessageBox(DialogResult.Yes)
                 Press(w, w.tbReset)
             End Using
             Assert.Null(w.SpreadWrapper1.ActiveSheet.Cells(2, 1).Value)
             Using a = AnswerMessageBox(DialogResult.Yes), b = AnswerFile(file)
-                w.MenuFileOpen.PerformClick()
+                Pick(w.MenuFileOpen)
             End Using
             Assert.Equal("kept", w.SpreadWrapper1.ActiveSheet.Cells(2, 1).Value)
             Dim xls = Path.Combine(dir, "a.xls")
@@ -96,7 +111,7 @@ Public Class MainFormTests
                 Press(w, w.tbSave)
             End Using
             Using a = AnswerBoxes(New List(Of String)), b = AnswerFile(xls)
-                w.MenuFileReset.PerformClick()
+                Pick(w.MenuFileReset)
                 Press(w, w.tbOpen)
             End Using
             Assert.Equal("kept", w.SpreadWrapper1.ActiveSheet.Cells(2, 1).Text)
@@ -109,12 +124,12 @@ Public Class MainFormTests
         File.WriteAllText(bad, "not a layout")
         Using w As MainForm = Open(New MainForm())
             Using a = Answer("TextOptionsDlg", Sub(f) f.Text = "", "TextOptionsOKBtn"), b = AnswerFile(csv)
-                w.MenuFileOpen.PerformClick()
+                Pick(w.MenuFileOpen)
             End Using
             Assert.Equal("y", w.SpreadWrapper1.ActiveSheet.Cells(1, 1).Text)
             Dim seen As New List(Of String)
             Using a = AnswerBoxes(seen), b = AnswerFile(bad)
-                w.MenuFileOpen.PerformClick()
+                Pick(w.MenuFileOpen)
             End Using
             Assert.Equal("Unable to load external file.", seen.Last())
             Assert.Equal("y", w.SpreadWrapper1.ActiveSheet.Cells(1, 1).Text)
@@ -127,24 +142,24 @@ Public Class MainFormTests
                 Dim sheet = w.SpreadWrapper1.ActiveSheet
                 sheet.Cells(0, 0).Value = "all"
                 sheet.Columns(0).Width = 150
-                w.MenuFileApplyAll.PerformClick()
+                Pick(w.MenuFileApplyAll)
                 Assert.Equal("all", host.Spread.ActiveSheet.Cells(0, 0).Value)
                 Assert.Equal(150.0F, host.Spread.ActiveSheet.Columns(0).Width)
                 sheet = w.SpreadWrapper1.ActiveSheet
                 sheet.Cells(0, 0).Value = "data"
                 sheet.Columns(0).Width = 40
-                w.MenuFileApplyData.PerformClick()
+                Pick(w.MenuFileApplyData)
                 Assert.Equal("data", host.Spread.ActiveSheet.Cells(0, 0).Value)
                 Assert.Equal(150.0F, host.Spread.ActiveSheet.Columns(0).Width)
                 w.SpreadWrapper1.ActiveSheet.Cells(0, 0).Value = "dropped"
                 Using AnswerMessageBox(DialogResult.Yes)
-                    w.MenuFileRevert.PerformClick()
+                    Pick(w.MenuFileRevert)
                 End Using
                 Assert.Equal("data", w.SpreadWrapper1.ActiveSheet.Cells(0, 0).Value)
                 w.SpreadWrapper1.ActiveSheet.Cells(0, 0).Value = "exit"
-                w.MenuSheetsAdd.PerformClick()
-                w.MenuSheetsAdd.PerformClick()
-                w.MenuFileApplyExit.PerformClick()
+                Pick(w.MenuSheetsAdd)
+                Pick(w.MenuSheetsAdd)
+                Pick(w.MenuFileApplyExit)
                 Assert.Equal(3, host.Spread.Sheets.Count)
                 Assert.Equal("exit", host.Spread.Sheets(0).Cells(0, 0).Value)
                 Assert.False(w.Visible)
@@ -161,15 +176,15 @@ Public Class MainFormTests
                                                  shown = CType(f, PreviewDlg).FpSpread1.ActiveSheet.Cells(1, 1).Value
                                                  f.Close()
                                              End Sub)
-                    w.MenuFilePreview.PerformClick()
+                    Pick(w.MenuFilePreview)
                 End Using
                 Assert.Equal("seen", shown)
                 Assert.True(w.SpreadWrapper1.Visible)
-                If w.MenuPrefsApplySplits.Checked Then w.MenuPrefsApplySplits.PerformClick()
+                If w.MenuPrefsApplySplits.Checked Then Pick(w.MenuPrefsApplySplits)
                 w.SpreadWrapper1.AddViewport(0, -1)
-                w.MenuFileApplyAll.PerformClick()
+                Pick(w.MenuFileApplyAll)
                 Assert.Equal(1, host.Spread.GetRowViewportCount())
-                w.MenuPrefsApplySplits.PerformClick()
+                Pick(w.MenuPrefsApplySplits)
                 Press(w, w.tbApply)
                 Assert.Equal(2, host.Spread.GetRowViewportCount())
             End Using
@@ -181,18 +196,18 @@ Public Class MainFormTests
         Using w As MainForm = Open(New MainForm())
             w.SpreadWrapper1.ActiveSheet.Cells(0, 0).Value = "unsaved"
             Using AnswerMessageBox(DialogResult.Cancel)
-                w.MenuFileExit.PerformClick()
+                Pick(w.MenuFileExit)
             End Using
             Assert.True(w.Visible)
             Using a = AnswerBoxes(seen), b = AnswerFile(saved)
-                w.MenuFileExit.PerformClick()
+                Pick(w.MenuFileExit)
             End Using
             Assert.True(File.Exists(saved))
         End Using
         Using host As HostExample.HostForm = Open(New HostExample.HostForm())
             Using a = AnswerBoxes(seen), b = WhenOpen("MainForm", Sub(f)
                                                                       CType(f, MainForm).SpreadWrapper1.ActiveSheet.Cells(0, 0).Value = "applied"
-                                                                      CType(f, MainForm).MenuFileExit.PerformClick()
+                                                                      Pick(CType(f, MainForm).MenuFileExit)
                                                                   End Sub)
                 host.MainFormButton.PerformClick()
             End Using
@@ -208,10 +223,10 @@ Public Class MainFormTests
             sheet.Cells(0, 0).BackColor = Color.Red
             sheet.Cells(0, 1).Formula = "A1*2"
             Sel(w, 0, 0, 1, 2)
-            w.MenuEditCopy.PerformClick()
+            Pick(w.MenuEditCopy)
             Dim paste = Sub(row As Integer, item As MenuItem)
                             Sel(w, row, 0, 1, 1)
-                            item.PerformClick()
+                            Pick(item)
                         End Sub
             paste(2, w.MenuEditPasteAll)
             paste(3, w.MenuEditPasteData)
@@ -222,18 +237,18 @@ Public Class MainFormTests
             Assert.Equal({Color.Red, Color.Empty, Color.Red, Color.Empty, Color.Empty}, Enumerable.Range(2, 5).Select(Function(r) sheet.Cells(r, 0).BackColor).ToArray())
             Assert.Equal({"A1*2", "", "", "A1*2", "$B$1"}, Enumerable.Range(2, 5).Select(Function(r) If(sheet.Cells(r, 1).Formula, "")).ToArray())
             Sel(w, 0, 0, 1, 1)
-            w.MenuEditCut.PerformClick()
+            Pick(w.MenuEditCut)
             paste(8, w.MenuEditPasteAll)
             Assert.Null(sheet.Cells(0, 0).Value)
             Assert.Equal(5, sheet.Cells(8, 0).Value)
             Sel(w, 2, 0, 2, 2)
-            w.MenuEditClear.PerformClick()
+            Pick(w.MenuEditClear)
             Assert.Null(sheet.Cells(3, 0).Value)
             Assert.Equal("5", sheet.Cells(5, 0).Text)
-            w.MenuEditSelectAllSheet.PerformClick()
+            Pick(w.MenuEditSelectAllSheet)
             Dim whole = sheet.GetSelection(0)
             Assert.Equal({-1, -1, -1, -1}, {whole.Row, whole.Column, whole.RowCount, whole.ColumnCount})
-            w.MenuEditSelectAllData.PerformClick()
+            Pick(w.MenuEditSelectAllData)
             Dim picked = Enumerable.Range(0, sheet.SelectionCount).Select(Function(i) sheet.GetSelection(i)).ToArray()
             Assert.Equal(3, picked.Length)
             Assert.All(picked, Sub(r) Assert.NotNull(sheet.Cells(r.Row, r.Column).Value))
@@ -243,21 +258,21 @@ Public Class MainFormTests
     <Fact> Public Sub M5_SpreadOptionsAndSheetsAddActivateRenamePrintOptionsSkinDelete()
         Using w As MainForm = Open(New MainForm())
             Using Answer("SpreadOptionsDlg", Sub(f) Find(Of CheckBox)(f, "spOpt_Gen_AllowDragDrop").Checked = True, "spOpt_OK")
-                w.MenuFormatSpreadOptions.PerformClick()
+                Pick(w.MenuFormatSpreadOptions)
             End Using
             Assert.True(w.SpreadWrapper1.AllowDragDrop)
-            w.MenuSheetsAdd.PerformClick()
+            Pick(w.MenuSheetsAdd)
             Assert.Equal(2, w.SpreadWrapper1.Sheets.Count)
             Assert.IsType(Of FarPoint.SpreadWrapper.SheetViewWrapper)(w.SpreadWrapper1.ActiveSheet)
             Raise(w.MenuSheetsActivateSheet, "OnPopup", EventArgs.Empty)
             w.MenuSheetsActivateSheet.MenuItems(0).PerformClick()
             Assert.Equal(0, w.SpreadWrapper1.ActiveSheetIndex)
-            w.MenuSheetsRename.PerformClick()
+            Pick(w.MenuSheetsRename)
             w.RenameTextBox.Text = "Costs"
             Raise(w.RenameTextBox, "OnKeyDown", New KeyEventArgs(Keys.Enter))
             Assert.Equal("Costs", w.SpreadWrapper1.ActiveSheet.SheetName)
             Using Answer("PrintOptionsDlg", Sub(f) Find(Of TextBox)(f, "prt_Gen_JobName").Text = "job7", "prt_OKButton")
-                w.MenuSheetsPrintOptions.PerformClick()
+                Pick(w.MenuSheetsPrintOptions)
             End Using
             Assert.Equal("job7", w.SpreadWrapper1.ActiveSheet.PrintInfo.JobName)
             Using WhenOpen("SheetSkinsForm", Sub(f)
@@ -268,7 +283,7 @@ Public Class MainFormTests
             End Using
             Assert.Equal(Color.AliceBlue, w.SpreadWrapper1.ActiveSheet.DefaultStyle.BackColor)
             Using AnswerMessageBox(DialogResult.Yes)
-                w.MenuSheetsDelete.PerformClick()
+                Pick(w.MenuSheetsDelete)
             End Using
             Assert.Equal(1, w.SpreadWrapper1.Sheets.Count)
             Assert.NotEqual("Costs", w.SpreadWrapper1.ActiveSheet.SheetName)
@@ -280,33 +295,33 @@ Public Class MainFormTests
             Dim sheet = w.SpreadWrapper1.ActiveSheet
             sheet.Cells(1, 0).Value = "r1"
             Sel(w, 1, -1, 2, -1)
-            w.MenuFormatRowsInsert.PerformClick()
+            Pick(w.MenuFormatRowsInsert)
             Assert.Equal("r1", sheet.Cells(3, 0).Value)
-            w.MenuFormatRowsDelete.PerformClick()
+            Pick(w.MenuFormatRowsDelete)
             Assert.Equal("r1", sheet.Cells(1, 0).Value)
             Using Answer("RowHeightDlg", Sub(f) Find(Of TextBox)(f, "InputRowHeight").Text = "33", "RowHeightOK")
-                w.MenuFormatRowsHeight.PerformClick()
+                Pick(w.MenuFormatRowsHeight)
             End Using
             Assert.Equal({33.0F, 33.0F}, {sheet.Rows(1).Height, sheet.Rows(2).Height})
             sheet.Cells(1, 0).Font = New Font(FontFamily.GenericSansSerif, 30)
-            w.MenuFormatRowsAutoFit.PerformClick()
+            Pick(w.MenuFormatRowsAutoFit)
             Assert.Equal(sheet.GetPreferredRowHeight(1), sheet.Rows(1).Height)
             Assert.True(sheet.Rows(1).Height > 33)
             Sel(w, -1, 2, -1, 1)
-            w.MenuFormatColumnsInsert.PerformClick()
-            w.MenuFormatColumnsDelete.PerformClick()
+            Pick(w.MenuFormatColumnsInsert)
+            Pick(w.MenuFormatColumnsDelete)
             Using Answer("RowHeightDlg", Sub(f) Find(Of TextBox)(f, "InputRowHeight").Text = "120", "RowHeightOK")
-                w.MenuFormatColumnsWidth.PerformClick()
+                Pick(w.MenuFormatColumnsWidth)
             End Using
             Assert.Equal(120.0F, sheet.Columns(2).Width)
             sheet.Cells(0, 2).Value = "x"
-            w.MenuFormatColumnsAutoFit.PerformClick()
+            Pick(w.MenuFormatColumnsAutoFit)
             Assert.Equal(sheet.GetPreferredColumnWidth(2), sheet.Columns(2).Width)
             Using h = Answer("HeaderEditForm", Sub(f)
                                                CType(f, HeaderEditForm).FpSpread1.ActiveSheet.Cells(0, 0).Text = "Qty"
                                                Find(Of TextBox)(f, "SizeTextBox").Text = "40"
                                            End Sub, "HeaderOKBtn"), a = AnswerMessageBox(DialogResult.Yes)
-                w.MenuFormatColumnsHeaders.PerformClick()
+                Pick(w.MenuFormatColumnsHeaders)
             End Using
             sheet = w.SpreadWrapper1.ActiveSheet
             Assert.Equal("Qty", sheet.ColumnHeader.Cells(0, 2).Text)
@@ -319,25 +334,25 @@ Public Class MainFormTests
             Dim sheet = w.SpreadWrapper1.ActiveSheet
             Dim shown = Function() Enumerable.Range(0, 6).Select(Function(i) sheet.Rows(i).Visible).ToArray()
             Sel(w, 1, -1, 2, -1)
-            w.MenuFormatRowsHide.PerformClick()
+            Pick(w.MenuFormatRowsHide)
             Sel(w, 4, -1, 1, -1)
-            w.MenuFormatRowsHide.PerformClick()
+            Pick(w.MenuFormatRowsHide)
             Using Answer("TextInput", Sub(f) Find(Of TextBox)(f, "TextInputInputBox").Text = "2", "TextInputOkBtn")
-                w.MenuRowsUnhideSpecific.PerformClick()
+                Pick(w.MenuRowsUnhideSpecific)
             End Using
             Assert.Equal({True, False, True, True, False, True}, shown())
             Sel(w, 0, -1, 4, -1)
-            w.MenuRowsUnhideLast.PerformClick()
+            Pick(w.MenuRowsUnhideLast)
             Assert.Equal({True, True, True, True, False, True}, shown())
-            w.MenuRowsUnhideAll.PerformClick()
+            Pick(w.MenuRowsUnhideAll)
             Assert.All(shown(), Sub(v) Assert.True(v))
             Sel(w, -1, 3, -1, 2)
-            w.MenuFormatColumnsHide.PerformClick()
+            Pick(w.MenuFormatColumnsHide)
             Using Answer("TextInput", Sub(f) Find(Of TextBox)(f, "TextInputInputBox").Text = "E", "TextInputOkBtn")
-                w.MenuColumnsUnhideSpecific.PerformClick()
+                Pick(w.MenuColumnsUnhideSpecific)
             End Using
             Assert.Equal({False, True}, {sheet.Columns(3).Visible, sheet.Columns(4).Visible})
-            w.MenuColumnsUnhideAll.PerformClick()
+            Pick(w.MenuColumnsUnhideAll)
             Assert.True(sheet.Columns(3).Visible)
         End Using
     End Sub
@@ -352,7 +367,7 @@ Public Class MainFormTests
             Press(w, w.tbSortDescending)
             Assert.Equal({3, 2, 1}, col())
             Using Answer("SortDlg", Sub(f) f.Text = "", "SortOK")
-                w.MenuFormatSortDlg.PerformClick()
+                Pick(w.MenuFormatSortDlg)
             End Using
             Assert.Equal({1, 2, 3}, col())
             Sel(w, 1, 1, 1, 1)
@@ -397,7 +412,7 @@ Public Class MainFormTests
                                               about = f.Text
                                               f.Close()
                                           End Sub)
-                w.MenuHelpAbout.PerformClick()
+                Pick(w.MenuHelpAbout)
             End Using
             Assert.Equal("About Spread Designer for Windows Forms", about)
             w.SelectedObject.SelectedIndex = 1
@@ -409,7 +424,7 @@ Public Class MainFormTests
             w.propGrid.SelectedGridItem = rows
             w.PGContextReset.PerformClick()
             Assert.Equal(200, w.SpreadWrapper1.ActiveSheet.RowCount)
-            w.MenuHelpFile.PerformClick()
+            Pick(w.MenuHelpFile)
             Dim seen As New List(Of String)
             Using AnswerBoxes(seen)
                 Raise(w.propGrid, "OnHelpRequested", New HelpEventArgs(Point.Empty))

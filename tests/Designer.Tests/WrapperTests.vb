@@ -16,7 +16,7 @@ Public Class WrapperTests
                 Assert.Equal({TabStripPolicy.Never, TabStripPolicy.Always}, {sw.TabStripPolicy, base.TabStripPolicy})
                 sw.AllowDragDrop = False
                 sw.TabStripPolicy = TabStripPolicy.AsNeeded
-                w.MenuFileApplyAll.PerformClick()
+                MainFormTests.Pick(w.MenuFileApplyAll)
                 Assert.False(host.Spread.AllowDragDrop)
                 Assert.Equal({TabStripPolicy.AsNeeded, TabStripPolicy.Always}, {host.Spread.TabStripPolicy, base.TabStripPolicy})
             End Using
@@ -46,7 +46,7 @@ Public Class WrapperTests
                 Assert.Equal({"copied", 99.0F}, {sheet.Cells(1, 1).Value, sheet.Columns(1).Width})
                 Assert.Equal({False, True}, {sheet.ColumnHeaderVisible, CType(sheet, SheetView).ColumnHeaderVisible})
                 Assert.Equal({OperationMode.RowMode, OperationMode.Normal}, {sheet.OperationMode, CType(sheet, SheetView).OperationMode})
-                w.MenuFileApplyAll.PerformClick()
+                MainFormTests.Pick(w.MenuFileApplyAll)
             End Using
             Assert.False(host.Spread.ActiveSheet.ColumnHeaderVisible)
             Assert.Equal(OperationMode.RowMode, host.Spread.ActiveSheet.OperationMode)
@@ -71,7 +71,7 @@ Public Class WrapperTests
                                              f.Controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = file
                                              f.Controls.OfType(Of Button)().First(Function(b) b.Text = "Save").PerformClick()
                                          End Sub)
-                w.MenuFileSave.PerformClick()
+                MainFormTests.Pick(w.MenuFileSave)
             End Using
         End Using
         Dim text = IO.File.ReadAllText(file)
