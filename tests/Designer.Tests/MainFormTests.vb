@@ -9,6 +9,7 @@ Public Class MainFormTests
 
     ''' <summary>Clicks a toolbar button as the ToolBar reports it.</summary>
     Private Shared Sub Press(ByVal w As MainForm, ByVal b As ToolBarButton)
+        Assert.True(b.Enabled AndAlso b.Visible, b.Tag & " can't be pressed")
         If b.Style = ToolBarButtonStyle.ToggleButton Then b.Pushed = Not b.Pushed
         GetType(ToolBar).GetMethod("OnButtonClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(w.toolBar, {New ToolBarButtonClickEventArgs(b)})
     End Sub
@@ -55,18 +56,20 @@ Public Class MainFormTests
         Return t
     End Function
 
+    ''' <summary>The mouse over a cell of the active sheet (a header for -1), pressed with the given button.</summary>
+    Private Shared Function At(ByVal w As MainForm, ByVal r As Integer, ByVal c As Integer, Optional ByVal button As MouseButtons = MouseButtons.Left) As MouseEventArgs
+        Dim sheet = w.SpreadWrapper1.ActiveSheet
+        Dim x = Enumerable.Range(0, sheet.RowHeader.ColumnCount).Sum(Function(i) sheet.RowHeader.Columns(i).Width)
+        Dim y = Enumerable.Range(0, sheet.ColumnHeader.RowCount).Sum(Function(i) sheet.ColumnHeader.Rows(i).Height)
+        x = If(c = -1, x / 2, x + Enumerable.Range(0, c).Where(Function(i) sheet.Columns(i).Visible).Sum(Function(i) sheet.Columns(i).Width) + 3)
+        y = If(r = -1, y / 2, y + Enumerable.Range(0, r).Where(Function(i) sheet.Rows(i).Visible).Sum(Function(i) sheet.Rows(i).Height) + 3)
+        Return New MouseEventArgs(button, 1, CInt(x), CInt(y), 0)
+    End Function
+
     ''' <summary>Selects one block of the active sheet with the mouse, as a user does: press on its first cell (a header for -1), drag to its last.</summary>
     Private Shared Sub Sel(ByVal w As MainForm, ByVal row As Integer, ByVal col As Integer, ByVal rows As Integer, ByVal cols As Integer)
-        Dim sheet = w.SpreadWrapper1.ActiveSheet
-        Dim at = Function(r As Integer, c As Integer)
-                     Dim x = Enumerable.Range(0, sheet.RowHeader.ColumnCount).Sum(Function(i) sheet.RowHeader.Columns(i).Width)
-                     Dim y = Enumerable.Range(0, sheet.ColumnHeader.RowCount).Sum(Function(i) sheet.ColumnHeader.Rows(i).Height)
-                     x = If(c = -1, x / 2, x + Enumerable.Range(0, c).Where(Function(i) sheet.Columns(i).Visible).Sum(Function(i) sheet.Columns(i).Width) + 3)
-                     y = If(r = -1, y / 2, y + Enumerable.Range(0, r).Where(Function(i) sheet.Rows(i).Visible).Sum(Function(i) sheet.Rows(i).Height) + 3)
-                     Return New MouseEventArgs(MouseButtons.Left, 1, CInt(x), CInt(y), 0)
-                 End Function
-        Raise(w.SpreadWrapper1, "OnMouseDown", at(row, col))
-        Dim last = at(If(row = -1, -1, row + rows - 1), If(col = -1, -1, col + cols - 1))
+        Raise(w.SpreadWrapper1, "OnMouseDown", At(w, row, col))
+        Dim last = At(w, If(row = -1, -1, row + rows - 1), If(col = -1, -1, col + cols - 1))
         Raise(w.SpreadWrapper1, "OnMouseMove", last)
         Raise(w.SpreadWrapper1, "OnMouseUp", last)
     End Sub
@@ -433,6 +436,30 @@ Public Class MainFormTests
             Assert.Equal(2, seen.Count)
             Assert.Contains("SpWin.chm::/FarPoint.Win.Spread~FarPoint.Win.Spread.SheetView~RowCount.html", seen(0))
             Assert.Contains("SpWin.chm::/FarPoint.Win.Spread~FarPoint.Win.Spread.SheetView.html", seen(1))
+        End Using
+    End Sub
+
+    <Fact> Public Sub M6_ContextMenuActsOnTheRightClickedRowOrColumn()
+        Using w As MainForm = Open(New MainForm())
+            Dim sheet = w.SpreadWrapper1.ActiveSheet
+            sheet.Cells(1, 1).Value = "b2"
+            Dim context = Sub(r As Integer, c As Integer, item As MenuItem)
+                              Raise(w.SpreadWrapper1, "OnMouseDown", At(w, r, c, MouseButtons.Right))
+                              Raise(w.SpreadContextMenu, "OnPopup", EventArgs.Empty)
+                              Assert.True(item.Visible AndAlso item.Enabled, item.Text)
+                              item.PerformClick()
+                          End Sub
+            context(1, -1, w.ContextInsert)
+            Assert.Equal("b2", sheet.Cells(2, 1).Value)
+            context(0, -1, w.ContextDelete)
+            Assert.Equal("b2", sheet.Cells(1, 1).Value)
+            context(-1, 1, w.ContextInsert)
+            Assert.Equal("b2", sheet.Cells(1, 2).Value)
+            context(-1, 0, w.ContextHide)
+            Assert.Equal({False, True}, {sheet.Columns(0).Visible, sheet.Rows(0).Visible})
+            context(-1, 1, w.ContextUnHide)
+            w.ContextUnhideAll.PerformClick()
+            Assert.True(sheet.Columns(0).Visible)
         End Using
     End Sub
 End Class
