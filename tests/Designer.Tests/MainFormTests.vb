@@ -251,6 +251,14 @@ Public Class MainFormTests
             Pick(w.MenuEditSelectAllSheet)
             Dim whole = sheet.GetSelection(0)
             Assert.Equal({-1, -1, -1, -1}, {whole.Row, whole.Column, whole.RowCount, whole.ColumnCount})
+            Using AnswerMessageBox(DialogResult.No)
+                Pick(w.MenuEditSelectAllCells)
+            End Using
+            Assert.Equal(-1, sheet.GetSelection(0).RowCount)
+            Using AnswerMessageBox(DialogResult.Yes)
+                Pick(w.MenuEditSelectAllCells)
+            End Using
+            Assert.Equal({0, 200, 26}, {sheet.GetSelection(0).Row, sheet.GetSelection(0).RowCount, sheet.GetSelection(0).ColumnCount})
             Pick(w.MenuEditSelectAllData)
             Dim picked = Enumerable.Range(0, sheet.SelectionCount).Select(Function(i) sheet.GetSelection(i)).ToArray()
             Assert.Equal(3, picked.Length)
