@@ -630,7 +630,7 @@ Partial Public Class DesignerMain
                     End If
                 Next
             End If
-            SpreadWrapper1.IgnoreSheetChangedEvent = True
+            SpreadWrapper1.IgnoreSheetChangedEvent = False
             ' The sheet-changed handler runs once here, after every visibility change has been
             ' made. It runs even when nothing was selected.
             SpreadWrapper1_SheetChanged(SpreadWrapper1, EventArgs.Empty)

@@ -102,6 +102,15 @@ Partial Public Class DesignerMain
             menuFormat_Columns.Visible = False
             menuFormat_Cells.Visible = False
 
+            menuFormat_RowsUnHide.Enabled = False
+
+            For i = 0 To SpreadWrapper1.ActiveSheet.RowCount - 1
+                If SpreadWrapper1.ActiveSheet.Rows(i).Visible = False Then
+                    menuFormat_RowsUnHide.Enabled = True
+                    Exit For
+                End If
+            Next i
+
             If SpreadWrapper1.ActiveSheet.FrozenRowCount > 0 Then
                 menuFormat_UnfrozenFrame.Enabled = True
                 menuFormat_FrozenFrame.Enabled = False
@@ -113,15 +122,6 @@ Partial Public Class DesignerMain
             menuFormat_Rows.Visible = False
             menuFormat_Columns.Visible = False
             menuFormat_Cells.Visible = True
-
-            menuFormat_RowsUnHide.Enabled = False
-
-            For i = 0 To SpreadWrapper1.ActiveSheet.RowCount - 1
-                If SpreadWrapper1.ActiveSheet.Rows(i).Visible = False Then
-                    menuFormat_RowsUnHide.Enabled = True
-                    Exit For
-                End If
-            Next i
 
             ' For a cell selection, the frame counts as frozen only when both rows and columns are
             ' frozen.

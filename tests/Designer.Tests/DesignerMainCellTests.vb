@@ -1,0 +1,362 @@
+Imports System.Reflection
+Imports FarPoint.Win.Spread
+Imports FarPoint.Win.Spread.Design
+Imports Xunit
+
+''' <summary>D7, D9-D13: DesignerMain's edit, cell, format, row/column and header jobs.</summary>
+Public Class DesignerMainCellTests
+    Private Const Inst As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance
+
+    ''' <summary>Clicks a toolbar button as the ToolBar does: a toggle button flips first.</summary>
+    Private Shared Sub Press(ByVal b As ToolBarButton)
+        Assert.True(b.Enabled AndAlso b.Parent.Enabled, b.Tag & " offered")
+        If b.Style = ToolBarButtonStyle.ToggleButton Then b.Pushed = Not b.Pushed
+        GetType(ToolBar).GetMethod("OnButtonClick", Inst).Invoke(b.Parent, {New ToolBarButtonClickEventArgs(b)})
+    End Sub
+
+    ''' <summary>Opens the item's menus (their Popup handlers run), then clicks it, which must be offered.</summary>
+    Private Shared Sub Choose(ByVal item As MenuItem)
+        Dim chain As New List(Of Menu)
+        Dim m As Menu = item.Parent
+        While m IsNot Nothing
+            chain.Insert(0, m)
+            m = If(TypeOf m Is MenuItem, CType(m, MenuItem).Parent, Nothing)
+        End While
+        chain.Add(item)
+        For Each p As Menu In chain
+            If TypeOf p Is MenuItem Then Assert.True(CType(p, MenuItem).Enabled AndAlso CType(p, MenuItem).Visible, CType(p, MenuItem).Text & " offered")
+            If TypeOf p Is MenuItem OrElse TypeOf p Is ContextMenu Then p.GetType().GetMethod("OnPopup", Inst).Invoke(p, {EventArgs.Empty})
+        Next
+        item.PerformClick()
+    End Sub
+
+    ''' <summary>
+    ''' Presses a mouse button on the spread over a cell (row and column), a row header (column -1),
+    ''' a column header (row -1) or the corner (both -1), and lets it go over the cell toRow, toColumn.
+    ''' </summary>
+    Private Shared Sub Mouse(ByVal w As DesignerMain, ByVal row As Integer, ByVal column As Integer, Optional ByVal toRow As Integer = -2, Optional ByVal toColumn As Integer = -2, Optional ByVal button As MouseButtons = MouseButtons.Left)
+        Dim sw As FpSpread = w.SpreadWrapper1
+        Dim at = Function(r As Integer, c As Integer)
+                     sw.GetSheetTabRectangle(0)
+                     Dim rc As Rectangle = CType(GetType(FpSpread).GetMethod("CellRect", Inst).Invoke(sw, {Math.Max(r, 0), Math.Max(c, 0)}), Rectangle)
+                     Assert.True(rc.Width > 0 AndAlso rc.Height > 0, "cell shown")
+                     Return New Point(If(c < 0, 3, rc.X + rc.Width \ 2), If(r < 0, 3, rc.Y + rc.Height \ 2))
+                 End Function
+        Dim p As Point = at(row, column)
+        Dim q As Point = If(toRow = -2, p, at(toRow, toColumn))
+        GetType(Control).GetMethod("OnMouseDown", Inst).Invoke(sw, {New MouseEventArgs(button, 1, p.X, p.Y, 0)})
+        If q <> p Then GetType(Control).GetMethod("OnMouseMove", Inst).Invoke(sw, {New MouseEventArgs(button, 0, q.X, q.Y, 0)})
+        GetType(Control).GetMethod("OnMouseUp", Inst).Invoke(sw, {New MouseEventArgs(button, 1, q.X, q.Y, 0)})
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>Answers a dialog: sets it up, then clicks the named button.</summary>
+    Private Shared Function Answer(ByVal formType As String, ByVal setup As Action(Of Form), ByVal ok As String) As IDisposable
+        Return WhenOpen(formType, Sub(f)
+                                      setup(f)
+                                      Find(Of Button)(f, ok).PerformClick()
+                                  End Sub)
+    End Function
+
+    ''' <summary>Answers the next font or colour dialog: its component gets the value, then OK.</summary>
+    Private Shared Function AnswerCommon(ByVal setup As Action(Of Object)) As IDisposable
+        Return WhenOpen("DialogForm", Sub(f)
+                                          setup(f.GetType().GetField("owner", Inst).GetValue(f))
+                                          f.Controls.OfType(Of Button)().First(Function(b) b.Text = "OK").PerformClick()
+                                      End Sub)
+    End Function
+
+    ''' <summary>Answers every message box with the result while in use, keeping their texts.</summary>
+    Private Shared Function Boxes(ByVal seen As List(Of String), ByVal result As DialogResult) As IDisposable
+        Dim t As New System.Windows.Forms.Timer() With {.Interval = 20}
+        AddHandler t.Tick, Sub()
+                               For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
+                                   If f.GetType().Name = "MessageBoxForm" AndAlso f.Visible AndAlso f.DialogResult = DialogResult.None Then
+                                       seen.Add(CStr(f.GetType().GetField("msgbox_text", Inst).GetValue(f)))
+                                       f.DialogResult = result
+                                   End If
+                               Next
+                           End Sub
+        t.Start()
+        Return t
+    End Function
+
+    Private Shared Function Sides(ByVal c As Cell) As String
+        Dim b = TryCast(c.Border, FarPoint.Win.ComplexBorder)
+        If b Is Nothing Then Return "none"
+        Return String.Join(" ", {b.Left, b.Top, b.Right, b.Bottom}.Select(Function(x) If(x Is Nothing, "None", x.Style.ToString())))
+    End Function
+
+    Private Shared Function Range(ByVal s As SheetView, ByVal i As Integer) As Integer()
+        Dim r = s.GetSelection(i)
+        Return {r.Row, r.Column, r.RowCount, r.ColumnCount}
+    End Function
+
+    <Fact> Public Sub D7_CopyPasteCutAndClear()
+        Using w As DesignerMain = Open(New DesignerMain())
+            Dim s As SheetView = w.SpreadWrapper1.ActiveSheet
+            s.Cells(0, 0).Value = "a" : s.Cells(1, 0).Value = "b"
+            Mouse(w, 0, 0, 1, 0)
+            Choose(w.menuEdit_Copy)
+            Mouse(w, 0, 2)
+            Choose(w.menuEdit_PasteData)
+            Assert.Equal({"a", "b"}, {s.Cells(0, 2).Value, s.Cells(1, 2).Value})
+            Mouse(w, 0, 3)
+            Choose(w.menuContext_PasteAsLink)
+            Assert.Equal("$A$2", s.Cells(1, 3).Formula)
+            Mouse(w, 0, 2, 1, 2)
+            Press(w.tbnCut)
+            Assert.Null(s.Cells(0, 2).Value)
+            Mouse(w, 3, 1)
+            Press(w.tbnPaste)
+            Assert.Equal("b", s.Cells(4, 1).Value)
+            Mouse(w, 4, -1, button:=MouseButtons.Right)
+            Choose(w.menuContext_Clear)
+            Assert.Null(s.Cells(4, 1).Value)
+            Assert.Equal("a", s.Cells(0, 0).Value)
+        End Using
+    End Sub
+
+    <Fact> Public Sub D7_SelectAllCellsAsksFirstDataTakesTheDataCellsSheetTheSheet()
+        Using w As DesignerMain = Open(New DesignerMain())
+            Dim s As SheetView = w.SpreadWrapper1.ActiveSheet
+            s.Cells(0, 0).Value = "a" : s.Cells(3, 2).Value = "b"
+            Mouse(w, 5, 5)
+            Dim seen As New List(Of String)
+            Using Boxes(seen, DialogResult.No)
+                Choose(w.menuEdit_SelectAllCells)
+            End Using
+            Assert.Equal({5, 5, 1, 1}, Range(s, 0))
+            Using Boxes(seen, DialogResult.Yes)
+                Choose(w.menuEdit_SelectAllCells)
+            End Using
+            Assert.Equal(2, seen.Count)
+            Assert.Equal({0, 0, s.RowCount, s.ColumnCount}, Range(s, 0))
+            Choose(w.menuEdit_SelectAllData)
+            Assert.Equal({0, 0, 1, 1, 3, 2, 1, 1}, Range(s, 0).Concat(Range(s, 1)).ToArray())
+            Choose(w.menuEdit_SelectAllSheet)
+            Assert.Equal({-1, -1, -1, -1}, Range(s, 0))
+            Assert.Equal(2, seen.Count)
+        End Using
+    End Sub
+
+    <Fact> Public Sub D7_CutAndCopyWarnWhenMoreThanOneRangeIsSelected()
+        Using w As DesignerMain = Open(New DesignerMain())
+            Dim s As SheetView = w.SpreadWrapper1.ActiveSheet
+            s.Cells(0, 0).Value = "a" : s.Cells(3, 2).Value = "b"
+            Mouse(w, 0, 0)
+            s.AddSelection(3, 2, 1, 1)
+            Dim seen As New List(Of String)
+            Using Boxes(seen, DialogResult.OK)
+                Choose(w.menuEdit_Copy)
+                Choose(w.menuEdit_Cut)
+            End Using
+            Assert.Equal({common.rm.GetString("CopySelectionWarning"), common.rm.GetString("CutSelectionWarning")}, seen.ToArray())
+            Assert.Equal({"a", Nothing}, {s.Cells(0, 0).Value, s.Cells(3, 2).Value})
+        End Using
+    End Sub
+
+    <Fact> Public Sub D9_CurrencyOnAColumnThroughTheDialogThenClear()
+        Using w As DesignerMain = Open(New DesignerMain())
+            Dim s As SheetView = w.SpreadWrapper1.ActiveSheet
+            Mouse(w, -1, 1, button:=MouseButtons.Right)
+            Using Answer("CellTypeDlg", Sub(f) CType(f, CellTypeDlg).ct_cny_DecimalPlaces.Value = 3, "ct_OKButton")
+                Choose(w.menuContext_Currency)
+            End Using
+            Assert.Equal(3, CType(s.Columns(1).CellType, CellType.CurrencyCellType).DecimalPlaces)
+            Press(w.tbnCellClear)
+            Assert.Null(s.Columns(1).CellType)
+        End Using
+    End Sub
+
+    <Fact> Public Sub D9_TheDialogWritesRowsAndCellsWithTheirData()
+        Using w As DesignerMain = Open(New DesignerMain())
+            Dim s As SheetView = w.SpreadWrapper1.ActiveSheet
+            Mouse(w, 2, -1)
+            Using Answer("CellTypeDlg", Sub(f) Exit Sub, "ct_OKButton")
+                Press(w.tbnCellNumber)
+            End Using
+            Assert.IsType(Of CellType.NumberCellType)(s.Rows(2).CellType)
+            Mouse(w, 0, 0, 0, 1)
+            Using Answer("CellTypeDlg", Sub(f) CType(f, CellTypeDlg).ct_lbl_Caption.Text = "cap", "ct_OKButton")
+                Choose(w.menu_Celltypes_Label)
+            End Using
+            Assert.Equal({"cap", "cap"}, {s.Cells(0, 0).Value, s.Cells(0, 1).Value})
+            Assert.NotNull(s.Cells(0, 1).CellType)
+            Choose(w.menu_Celltypes_Clear)
+            Assert.Null(s.Cells(0, 1).CellType)
+        End Using
+    End Sub
+
+    <Fact> Public Sub D10_BordersOutlineInsideAndNone()
+        Using w As DesignerMain = Open(New DesignerMain())
+            Dim s As SheetView = w.SpreadWrapper1.ActiveSheet
+            Mouse(w, 1, 1, 2, 2)
+            Dim preset = Function(name As String) Answer("BorderEditor", Sub(f)
+                                                                             Find(Of ListView)(f, "ListView_Style").Items(1).Selected = True
+                                                                             Find(Of Button)(f, name).PerformClick()
+                                                                         End Sub, "BorderOkBtn")
+            Using preset("Preset_Outline")
+                Choose(w.menu_CellsBorders)
+            End Using
+            Assert.Equal({"HairLine HairLine None None", "None HairLine HairLine None", "None None HairLine HairLine"}, {Sides(s.Cells(1, 1)), Sides(s.Cells(1, 2)), Sides(s.Cells(2, 2))})
+            Using preset("Preset_Inside")
+                Press(w.tbnBorder)
+            End Using
+            Assert.Equal("HairLine HairLine HairLine HairLine", Sides(s.Cells(1, 1)))
+            Using preset("Preset_None")
+                Press(w.tbnBorder)
+            End Using
+            Assert.Equal("none", Sides(s.Cells(1, 1)))
+        End Using
+    End Sub
+
+    <Fact> Public Sub D10_SpanAndLockTheSelection()
+        Using w As DesignerMain = Open(New DesignerMain())
+            Dim s As SheetView = w.SpreadWrapper1.ActiveSheet
+            Mouse(w, 1, 1)
+            Press(w.tbnSpan)
+            Assert.False(w.tbnSpan.Pushed)
+            Mouse(w, 1, 1, 2, 2)
+            Press(w.tbnSpan)
+            Assert.Equal({2, 2}, {s.Cells(1, 1).RowSpan, s.Cells(1, 1).ColumnSpan})
+            Choose(w.menu_CellsSpan)
+            Assert.Equal({1, 1}, {s.Cells(1, 1).RowSpan, s.Cells(1, 1).ColumnSpan})
+            Choose(w.menu_CellsLock)
+            Assert.True(s.Cells(2, 2).Locked)
+            Mouse(w, -1, 3)
+            Press(w.tbnLock)
+            Assert.True(s.Columns(3).Locked)
+        End Using
+    End Sub
+
+    <Fact> Public Sub D11_FontColoursStyleAndAlignment()
+        Using w As DesignerMain = Open(New DesignerMain())
+            Dim s As SheetView = w.SpreadWrapper1.ActiveSheet
+            Mouse(w, 0, 0, 1, 1)
+            Using AnswerCommon(Sub(d) d.Font = New Font(FontFamily.GenericSerif, 14))
+                Press(w.tbnFont)
+            End Using
+            Using AnswerCommon(Sub(d) d.Color = Color.Red)
+                Press(w.tbnBackColor)
+            End Using
+            Using AnswerCommon(Sub(d) d.Color = Color.Blue)
+                Press(w.tbnForeColor)
+            End Using
+            Press(w.tbnBold) : Press(w.tbnItalic) : Press(w.tbnUdrLine) : Press(w.tbnItalic)
+            Dim f As Font = s.Cells(1, 1).Font
+            Assert.Equal({14.0F, 1, 0, 1}, {f.Size, CInt(f.Bold), CInt(f.Italic), CInt(f.Underline)}.Select(Function(v) CSng(Math.Abs(v))).ToArray())
+            Assert.Equal({Color.Red.ToArgb(), Color.Blue.ToArgb()}, {s.Cells(1, 1).BackColor.ToArgb(), s.Cells(1, 1).ForeColor.ToArgb()})
+            Press(w.tbnLeft)
+            Press(w.tbnRight)
+            Assert.Equal(CellHorizontalAlignment.Right, s.Cells(1, 1).HorizontalAlignment)
+            Assert.False(w.tbnLeft.Pushed)
+            Press(w.tbnRight)
+            Assert.Equal(CellHorizontalAlignment.General, s.Cells(0, 0).HorizontalAlignment)
+            Mouse(w, -1, 2)
+            Press(w.tbnCenter)
+            Assert.Equal(CellHorizontalAlignment.Center, s.Columns(2).HorizontalAlignment)
+        End Using
+    End Sub
+
+    <Fact> Public Sub D12_RowsInsertDeleteHeightAndHide()
+        Using w As DesignerMain = Open(New DesignerMain())
+            Dim s As SheetView = w.SpreadWrapper1.ActiveSheet
+            s.Cells(2, 0).Value = "x"
+            Mouse(w, 1, -1, button:=MouseButtons.Right)
+            Using Answer("TextInput", Sub(f) CType(f, TextInput).TextInputInputBox.Text = "2", "TextInputOkBtn")
+                Choose(w.menuContext_Insert)
+            End Using
+            Assert.Equal("x", s.Cells(4, 0).Value)
+            Using Answer("TextInput", Sub(f) CType(f, TextInput).TextInputInputBox.Text = "1", "TextInputOkBtn")
+                Choose(w.menuContext_Delete)
+            End Using
+            Assert.Equal("x", s.Cells(3, 0).Value)
+            Using Answer("RowHeightDlg", Sub(f) CType(f, RowHeightDlg).InputRowHeight.Text = "40", "RowHeightOK")
+                Choose(w.menuContext_RowHeight)
+            End Using
+            Assert.Equal(40.0F, s.Rows(1).Height)
+            Choose(w.menuContext_Hide)
+            Assert.False(s.Rows(1).Visible)
+        End Using
+    End Sub
+
+    <Fact> Public Sub D12_ColumnsInsertDeleteWidthAndAutoFit()
+        Using w As DesignerMain = Open(New DesignerMain())
+            Dim s As SheetView = w.SpreadWrapper1.ActiveSheet
+            s.Cells(0, 3).Value = "x"
+            s.Cells(0, 1).Value = "a text much wider than its column"
+            Mouse(w, -1, 2)
+            Using Answer("TextInput", Sub(f) CType(f, TextInput).TextInputInputBox.Text = "2", "TextInputOkBtn")
+                Choose(w.menuFormat_ColumnsInsert)
+            End Using
+            Assert.Equal("x", s.Cells(0, 5).Value)
+            Using Answer("TextInput", Sub(f) CType(f, TextInput).TextInputInputBox.Text = "3", "TextInputOkBtn")
+                Choose(w.menuFormat_ColumnsDelete)
+            End Using
+            Assert.Equal("x", s.Cells(0, 2).Value)
+            Using Answer("RowHeightDlg", Sub(f) CType(f, RowHeightDlg).InputRowHeight.Text = "90", "RowHeightOK")
+                Choose(w.menuFormat_ColumnsWidth)
+            End Using
+            Assert.Equal(90.0F, s.Columns(2).Width)
+            Mouse(w, -1, 1)
+            Dim before As Single = s.Columns(1).Width
+            Choose(w.menuFormat_ColumnsAutoFit)
+            Assert.True(s.Columns(1).Width > before)
+        End Using
+    End Sub
+
+    <Fact> Public Sub D12_HiddenRowsAndColumnsAreUnhiddenOnlyWhereAsked()
+        Using w As DesignerMain = Open(New DesignerMain())
+            Dim s As SheetView = w.SpreadWrapper1.ActiveSheet
+            Dim changes As Integer = 0
+            AddHandler w.SpreadWrapper1.SheetChanged, Sub() changes += 1
+            Mouse(w, 0, 0)
+            Choose(w.menuFormat_Cells)
+            For Each r As Integer In {1, 5}
+                Mouse(w, r, -1)
+                Choose(w.menuFormat_RowsHide)
+            Next
+            changes = 0
+            s.Cells(0, 0).Value = "typed"
+            Assert.True(changes > 0)
+            Mouse(w, 0, -1, 2, -1)
+            Choose(w.menuFormat_RowsUnHideSelection)
+            Assert.Equal({True, False}, {s.Rows(1).Visible, s.Rows(5).Visible})
+            Using Answer("TextInput", Sub(f) CType(f, TextInput).TextInputInputBox.Text = "6", "TextInputOkBtn")
+                Choose(w.menuFormat_RowsUnHideSpecific)
+            End Using
+            Assert.True(s.Rows(5).Visible)
+            Mouse(w, -1, 1, -1, 3)
+            Choose(w.menuFormat_ColumnsHide)
+            Mouse(w, -1, 0)
+            Using Answer("TextInput", Sub(f) CType(f, TextInput).TextInputInputBox.Text = "C", "TextInputOkBtn")
+                Choose(w.menuFormat_ColumnsUnHideSpecific)
+            End Using
+            Assert.Equal({False, True, False}, {s.Columns(1).Visible, s.Columns(2).Visible, s.Columns(3).Visible})
+            Mouse(w, -1, 0, button:=MouseButtons.Right)
+            Choose(w.menuContext_UnHideAllHidden)
+            Assert.Equal({True, True, True}, {s.Columns(1).Visible, s.Columns(2).Visible, s.Columns(3).Visible})
+        End Using
+    End Sub
+
+    <Fact> Public Sub D13_HeadersThroughTheHeaderEditor()
+        Using w As DesignerMain = Open(New DesignerMain())
+            Dim s As SheetView = w.SpreadWrapper1.ActiveSheet
+            Mouse(w, -1, 2)
+            Using a = Answer("HeaderEditForm", Sub(f)
+                                               CType(f, HeaderEditForm).FpSpread1.ActiveSheet.Cells(0, 0).Text = "Price"
+                                               CType(f, HeaderEditForm).SizeTextBox.Text = "30"
+                                           End Sub, "HeaderOKBtn"), b = AnswerMessageBox(DialogResult.Yes)
+                Choose(w.menuFormat_ColumnsHeaders)
+            End Using
+            Assert.Equal("Price", w.SpreadWrapper1.ActiveSheet.ColumnHeader.Cells(0, 2).Text)
+            Assert.Equal(30.0F, w.SpreadWrapper1.ActiveSheet.ColumnHeader.Rows(0).Height)
+            Mouse(w, 3, -1, 4, -1)
+            Using Answer("HeaderEditForm", Sub(f) CType(f, HeaderEditForm).FpSpread1.ActiveSheet.Cells(0, 0).Text = "Total", "HeaderOKBtn")
+                Choose(w.menuContext_Headers)
+            End Using
+            Assert.Equal("Total", w.SpreadWrapper1.ActiveSheet.RowHeader.Cells(3, 0).Text)
+        End Using
+    End Sub
+End Class
