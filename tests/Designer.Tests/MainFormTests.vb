@@ -15,7 +15,7 @@ Public Class MainFormTests
     End Sub
 
     ''' <summary>Answers the next open or save file dialog with a file name.</summary>
-    Private Shared Function AnswerFile(ByVal file As String) As IDisposable
+    Friend Shared Function AnswerFile(ByVal file As String) As IDisposable
         Return WhenOpen("DialogForm", Sub(f)
                                           Dim all = f.Controls.Cast(Of Control)()
                                           all.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = file
@@ -36,7 +36,7 @@ Public Class MainFormTests
     ''' <summary>Answers a dialog: sets it up, then clicks the named button.</summary>
     Private Shared Function Answer(ByVal formType As String, ByVal setup As Action(Of Form), ByVal ok As String) As IDisposable
         Return WhenOpen(formType, Sub(f)
-                                      setup(f)
+                                      If setup IsNot Nothing Then setup(f)
                                       Find(Of Button)(f, ok).PerformClick()
                                   End Sub)
     End Function
@@ -126,7 +126,7 @@ Public Class MainFormTests
         File.WriteAllText(csv, "1,x" & vbCr & "2,y")
         File.WriteAllText(bad, "not a layout")
         Using w As MainForm = Open(New MainForm())
-            Using a = Answer("TextOptionsDlg", Sub(f) f.Text = "", "TextOptionsOKBtn"), b = AnswerFile(csv)
+            Using a = Answer("TextOptionsDlg", Nothing, "TextOptionsOKBtn"), b = AnswerFile(csv)
                 Pick(w.MenuFileOpen)
             End Using
             Assert.Equal("y", w.SpreadWrapper1.ActiveSheet.Cells(1, 1).Text)
@@ -377,7 +377,7 @@ Public Class MainFormTests
             Assert.True(w.tbSortAscending.Enabled)
             Press(w, w.tbSortDescending)
             Assert.Equal({3, 2, 1}, col())
-            Using Answer("SortDlg", Sub(f) f.Text = "", "SortOK")
+            Using Answer("SortDlg", Nothing, "SortOK")
                 Pick(w.MenuFormatSortDlg)
             End Using
             Assert.Equal({1, 2, 3}, col())

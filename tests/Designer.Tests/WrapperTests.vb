@@ -67,10 +67,7 @@ Public Class WrapperTests
         Dim file = Path.Combine(Path.GetTempPath(), "w3" & Guid.NewGuid().ToString("N") & ".xml")
         Using w As MainForm = Open(New MainForm())
             w.SpreadWrapper1.ActiveSheet.Cells(0, 0).Value = "plain"
-            Using WhenOpen("DialogForm", Sub(f)
-                                             f.Controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = file
-                                             f.Controls.OfType(Of Button)().First(Function(b) b.Text = "Save").PerformClick()
-                                         End Sub)
+            Using MainFormTests.AnswerFile(file)
                 MainFormTests.Pick(w.MenuFileSave)
             End Using
         End Using
@@ -80,6 +77,14 @@ Public Class WrapperTests
             Assert.True(plain.Open(file))
             Assert.Equal(GetType(SheetView), plain.ActiveSheet.GetType())
             Assert.Equal("plain", plain.ActiveSheet.Cells(0, 0).Value)
+        End Using
+        Using host As HostExample.HostForm = Open(New HostExample.HostForm())
+            Using w As MainForm = Open(New MainForm(host.Spread))
+                w.SpreadWrapper1.ActiveSheet.Cells(0, 0).Value = "streamed"
+                MainFormTests.Pick(w.MenuFileApplyAll)
+            End Using
+            Assert.Equal(GetType(SheetView), host.Spread.ActiveSheet.GetType())
+            Assert.Equal("streamed", host.Spread.ActiveSheet.Cells(0, 0).Value)
         End Using
     End Sub
 End Class
