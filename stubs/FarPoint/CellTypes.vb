@@ -115,6 +115,9 @@ Namespace FarPoint.Win.Spread.CellType
 
     Public Class ButtonCellType
         Implements ICellType
+        Public Overrides Function ToString() As String
+            Return [GetType]().Name
+        End Function
         Public Property Text() As String
         Public Property TextDown() As String
         Public Property TextAlign() As ButtonTextAlign
@@ -133,6 +136,9 @@ Namespace FarPoint.Win.Spread.CellType
     ''' <summary>A cell showing an image, placed as the settings say.</summary>
     Public Class ImageCellType
         Implements ICellType
+        Public Overrides Function ToString() As String
+            Return [GetType]().Name
+        End Function
         Public Property Image() As Image
         Public Property Style() As RenderStyle
         Public Property AlignHorz() As FarPoint.Win.Spread.CellHorizontalAlignment
@@ -142,6 +148,9 @@ Namespace FarPoint.Win.Spread.CellType
 
     Public Class CheckBoxCellType
         Implements ICellType
+        Public Overrides Function ToString() As String
+            Return [GetType]().Name
+        End Function
         Public Property Caption() As String
         Public Property TextTrue() As String
         Public Property TextFalse() As String
@@ -154,6 +163,9 @@ Namespace FarPoint.Win.Spread.CellType
 
     Public Class ComboBoxCellType
         Implements ICellType
+        Public Overrides Function ToString() As String
+            Return [GetType]().Name
+        End Function
         Public Property Items() As String()
         Public Property Editable() As Boolean
         Public Property EditorValue() As EditorValue
@@ -170,6 +182,9 @@ Namespace FarPoint.Win.Spread.CellType
     ''' <summary>What the text-like cells share.</summary>
     Public MustInherit Class EditTextCellType
         Implements ICellType
+        Public Overrides Function ToString() As String
+            Return [GetType]().Name
+        End Function
         Public Property AcceptsArrowKeys() As AcceptsArrowKeys
         Public Property StringTrim() As StringTrimming
         Public Property TextOrientation() As TextOrientation
@@ -257,6 +272,9 @@ Namespace FarPoint.Win.Spread.CellType
 
     Public Class HyperLinkCellType
         Implements ICellType
+        Public Overrides Function ToString() As String
+            Return [GetType]().Name
+        End Function
         Public Property Text() As String
         Public Property Link() As String
         Public Property LinkArea() As LinkArea
@@ -267,6 +285,9 @@ Namespace FarPoint.Win.Spread.CellType
 
     Public Class MultiOptionCellType
         Implements ICellType
+        Public Overrides Function ToString() As String
+            Return [GetType]().Name
+        End Function
         Public Property Items() As String()
         Public Property Orientation() As Orientation
         Public Property TextAlign() As ButtonTextAlign
@@ -277,6 +298,9 @@ Namespace FarPoint.Win.Spread.CellType
 
     Public Class ProgressCellType
         Implements ICellType
+        Public Overrides Function ToString() As String
+            Return [GetType]().Name
+        End Function
         Public Property MinimumValue() As Integer
         Public Property MaximumValue() As Integer = 100
         Public Property Value() As Integer
@@ -289,6 +313,9 @@ Namespace FarPoint.Win.Spread.CellType
 
     Public Class SliderCellType
         Implements ICellType
+        Public Overrides Function ToString() As String
+            Return [GetType]().Name
+        End Function
         Public Property MinimumValue() As Integer
         Public Property MaximumValue() As Integer = 100
         Public Property Value() As Integer

@@ -164,7 +164,9 @@ Public Class DesignerMainCellTests
                 Choose(w.menuContext_Currency)
             End Using
             Assert.Equal(3, CType(s.Columns(1).CellType, CellType.CurrencyCellType).DecimalPlaces)
-            Press(w.tbnCellClear)
+            Mouse(w, -1, 1, button:=MouseButtons.Right)
+            Choose(w.menuContext_ClearCellType)
+            Assert.True(w.menuContext_Currency.Checked)
             Assert.Null(s.Columns(1).CellType)
         End Using
     End Sub
@@ -183,7 +185,7 @@ Public Class DesignerMainCellTests
             End Using
             Assert.Equal({"cap", "cap"}, {s.Cells(0, 0).Value, s.Cells(0, 1).Value})
             Assert.NotNull(s.Cells(0, 1).CellType)
-            Choose(w.menu_Celltypes_Clear)
+            Press(w.tbnCellClear)
             Assert.Null(s.Cells(0, 1).CellType)
         End Using
     End Sub
