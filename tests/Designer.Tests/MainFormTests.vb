@@ -190,6 +190,10 @@ Public Class MainFormTests
                 Pick(w.MenuPrefsApplySplits)
                 Press(w, w.tbApply)
                 Assert.Equal(2, host.Spread.GetRowViewportCount())
+                Pick(w.MenuFileExit)
+            End Using
+            Using w As MainForm = Open(New MainForm(host.Spread))
+                Assert.True(w.MenuPrefsApplySplits.Checked)
             End Using
         End Using
     End Sub
