@@ -364,6 +364,7 @@ Partial Public Class DesignerMain
             Else
                 common.ErrorCellRangesOnly()
                 Me.tbnSpan.Pushed = FALSE_
+                pushed = FALSE_
             End If
         ElseIf CType(SpreadWrapper1, FpSpread).ActiveSheet.SelectionCount = 0 Then
             ' With nothing selected only unmerging acts on the active cell. Pushing the button
@@ -380,6 +381,7 @@ Partial Public Class DesignerMain
         Else
             common.ErrorSingleSelectionOnly()
             Me.tbnSpan.Pushed = FALSE_
+            pushed = FALSE_
         End If
     End Sub
 
@@ -403,6 +405,7 @@ Partial Public Class DesignerMain
             If Me.tbnLock.Pushed = TRUE_ Then
                 Me.tbnLock.Pushed = FALSE_
             End If
+            pushed = FALSE_
             Exit Sub
         End If
 

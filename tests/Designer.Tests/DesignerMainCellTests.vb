@@ -232,6 +232,21 @@ Public Class DesignerMainCellTests
         End Using
     End Sub
 
+    <Fact> Public Sub D10_SpanAndLockRefuseSeveralRangesAndLeaveTheirButtonsUp()
+        Using w As DesignerMain = Open(New DesignerMain())
+            Dim s As SheetView = w.SpreadWrapper1.ActiveSheet
+            Mouse(w, 0, 0, 1, 1)
+            s.AddSelection(3, 3, 1, 1)
+            Dim seen As New List(Of String)
+            Using Boxes(seen, DialogResult.OK)
+                Press(w.tbnSpan)
+                Choose(w.menu_CellsLock)
+            End Using
+            Assert.Equal(2, seen.Count)
+            Assert.Equal({1, 0, 0}, {s.Cells(0, 0).RowSpan, CInt(s.Cells(0, 0).Locked), CInt(w.tbnSpan.Pushed Or w.tbnLock.Pushed)})
+        End Using
+    End Sub
+
     <Fact> Public Sub D11_FontColoursStyleAndAlignment()
         Using w As DesignerMain = Open(New DesignerMain())
             Dim s As SheetView = w.SpreadWrapper1.ActiveSheet
@@ -361,4 +376,5 @@ Public Class DesignerMainCellTests
             Assert.Equal("Total", w.SpreadWrapper1.ActiveSheet.RowHeader.Cells(3, 0).Text)
         End Using
     End Sub
+
 End Class
