@@ -22,12 +22,12 @@ Public Class DesignerMainSheetTests
         Raise(spread, "OnMouseUp", e)
         Application.DoEvents()
     End Sub
-    ''' <summary>Clicks the middle of a data cell of the active sheet (no scrolling, zoom 1).</summary>
+    ''' <summary>Clicks the middle of a data cell of the active sheet (no scrolling, zoom 1); -1 for a header.</summary>
     Private Shared Sub ClickCell(ByVal spread As FpSpread, ByVal row As Integer, ByVal column As Integer)
         Dim s As SheetView = spread.ActiveSheet, x As Single = s.RowHeader.Columns(0).Width, y As Single = s.ColumnHeader.Rows(0).Height
-        For c As Integer = 0 To column - 1 : x += s.Columns(c).Width : Next
-        For r As Integer = 0 To row - 1 : y += s.Rows(r).Height : Next
-        MouseAt(spread, New Point(CInt(x + s.Columns(column).Width / 2), CInt(y + s.Rows(row).Height / 2)))
+        x = If(column < 0, x / 2, x + Enumerable.Range(0, column).Sum(Function(c) s.Columns(c).Width) + s.Columns(column).Width / 2)
+        y = If(row < 0, y / 2, y + Enumerable.Range(0, row).Sum(Function(r) s.Rows(r).Height) + s.Rows(row).Height / 2)
+        MouseAt(spread, New Point(CInt(x), CInt(y)))
     End Sub
     Private Shared Function Column0(ByVal s As SheetView) As Object()
         Return Enumerable.Range(0, 3).Select(Function(r) s.GetValue(r, 0)).ToArray()
@@ -105,6 +105,24 @@ Public Class DesignerMainSheetTests
         End Using
     End Sub
 
+    <Fact> Public Sub DeletingTheLastSheetLeavesTheSpreadSelectedAndAddStartsAgain()
+        Using w As DesignerMain = Open(New DesignerMain())
+            Dim sw As FpSpread = w.SpreadWrapper1
+            Using AnswerMessageBox(DialogResult.No)
+                w.menuFormat_SheetDelete.PerformClick()
+            End Using
+            Assert.Equal(1, sw.Sheets.Count)
+            Using AnswerMessageBox(DialogResult.Yes)
+                w.menuFormat_SheetDelete.PerformClick()
+            End Using
+            Assert.Equal({0, 0}, {sw.Sheets.Count, w.cboSelect.SelectedIndex})
+            Assert.False(w.menuFormat_SheetDelete.Enabled)
+            w.menuFormat_SheetAdd.PerformClick()
+            Assert.Equal({1, 0}, {sw.Sheets.Count, sw.ActiveSheetIndex})
+            Assert.IsType(Of FarPoint.SpreadWrapper.SheetViewWrapper)(sw.ActiveSheet)
+        End Using
+    End Sub
+
     <Fact> Public Sub SheetSettingsPrintSettingsAndSkinApplyToTheActiveSheet()
         Using w As DesignerMain = Open(New DesignerMain())
             Dim s As SheetView = w.SpreadWrapper1.ActiveSheet
@@ -157,6 +175,22 @@ Public Class DesignerMainSheetTests
         End Using
     End Sub
 
+    <Fact> Public Sub FreezeOnAHeaderFreezesItsAxisOnlyAndOnTheSheetNothing()
+        Using w As DesignerMain = Open(New DesignerMain())
+            Dim s As SheetView = w.SpreadWrapper1.ActiveSheet
+            ClickCell(w.SpreadWrapper1, -1, 2)
+            w.menuFormat_FrozenFrame.PerformClick()
+            ClickCell(w.SpreadWrapper1, 1, -1)
+            w.menuFormat_FrozenFrame.PerformClick()
+            Assert.Equal({2, 3}, {s.FrozenRowCount, s.FrozenColumnCount})
+            w.menuFormat_UnfrozenFrame.PerformClick()
+            Assert.Equal({0, 3}, {s.FrozenRowCount, s.FrozenColumnCount})
+            w.cboSelect.SelectedIndex = 1
+            w.menuFormat_UnfrozenFrame.PerformClick()
+            Assert.Equal(3, s.FrozenColumnCount)
+        End Using
+    End Sub
+
     <Fact> Public Sub SortDialogAndSortButtonsOrderTheSelection()
         Using w As DesignerMain = Open(New DesignerMain())
             Dim s As SheetView = w.SpreadWrapper1.ActiveSheet
@@ -182,6 +216,22 @@ Public Class DesignerMainSheetTests
         End Using
     End Sub
 
+    <Fact> Public Sub SortDialogMovesEntireRowsWhenAsked()
+        Using w As DesignerMain = Open(New DesignerMain())
+            Dim s As SheetView = w.SpreadWrapper1.ActiveSheet
+            s.SetValue(0, 0, 2) : s.SetValue(1, 0, 1) : s.SetValue(0, 1, "b") : s.SetValue(1, 1, "a")
+            s.ClearSelection() : s.AddSelection(0, 0, 2, 1)
+            Using WhenOpen("SortDlg", Sub(f)
+                                          Dim d As SortDlg = CType(f, SortDlg)
+                                          d.Key1.SelectedIndex = 1 : d.MoveEntire.Checked = True
+                                          d.SortOK.PerformClick()
+                                      End Sub)
+                w.menuFormat_Sort.PerformClick()
+            End Using
+            Assert.Equal(New Object() {1, "a", 2, "b"}, {s.GetValue(0, 0), s.GetValue(0, 1), s.GetValue(1, 0), s.GetValue(1, 1)})
+        End Using
+    End Sub
+
     <Fact> Public Sub FormulaBarSetsCancelsAndTakesTheFormulaEditorsText()
         Using w As DesignerMain = Open(New DesignerMain())
             Dim s As SheetView = w.SpreadWrapper1.ActiveSheet
@@ -198,8 +248,24 @@ Public Class DesignerMainSheetTests
             Assert.Equal("=A1*2", w.txtEdit.Text)
             Press(w.tbFormula, w.tbnSet)
             Assert.Equal("A1*2", s.Cells(1, 1).Formula)
+            ClickCell(w.SpreadWrapper1, 1, 1)
+            Assert.Equal("=A1*2", w.txtEdit.Text)
             Press(w.tbFormula, w.tbnCancel)
-            Assert.Equal("", w.txtEdit.Text)
+            Assert.Equal({"", ""}, {w.txtEdit.Text, s.Cells(1, 1).Formula})
+        End Using
+    End Sub
+
+    <Fact> Public Sub FormulaBarSetsAWholeColumnAndLeavesAWholeSheetSelectionAlone()
+        Using w As DesignerMain = Open(New DesignerMain())
+            Dim s As SheetView = w.SpreadWrapper1.ActiveSheet
+            ClickCell(w.SpreadWrapper1, -1, 2)
+            w.txtEdit.Text = "=1+1"
+            Press(w.tbFormula, w.tbnSet)
+            Assert.Equal("1+1", s.Columns(2).Formula)
+            ClickCell(w.SpreadWrapper1, -1, -1)
+            w.txtEdit.Text = "=2"
+            Press(w.tbFormula, w.tbnSet)
+            Assert.Equal({"1+1", Nothing, ""}, {s.Columns(2).Formula, s.Columns(3).Formula, s.Cells(0, 0).Formula})
         End Using
     End Sub
 
@@ -237,6 +303,13 @@ Public Class DesignerMainSheetTests
             Assert.Equal({True, False, True, False}, {w.tbnBold.Pushed, w.tbnItalic.Pushed, w.tbnCenter.Pushed, w.tbnLeft.Pushed})
             ClickCell(w.SpreadWrapper1, 0, 0)
             Assert.Equal({False, False}, {w.tbnBold.Pushed, w.tbnCenter.Pushed})
+            s.ReferenceStyle = Model.ReferenceStyle.R1C1
+            ClickCell(w.SpreadWrapper1, -1, 2)
+            Assert.Equal({"Column", "Selection (-1,2)(-1,2)"}, {w.sbpSelect.Text, w.sbpRange.Text})
+            ClickCell(w.SpreadWrapper1, 3, -1)
+            Assert.Equal({"Row", "Selection (3,-1)(3,-1)", "R4C1"}, {w.sbpSelect.Text, w.sbpRange.Text, w.lblCellPos.Text})
+            ClickCell(w.SpreadWrapper1, -1, -1)
+            Assert.Equal({"Sheet(" & s.SheetName & ")", "R1C1"}, {w.sbpSelect.Text, w.lblCellPos.Text})
         End Using
     End Sub
 End Class
