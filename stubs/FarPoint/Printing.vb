@@ -13,6 +13,7 @@ Namespace FarPoint.Win.Spread
         ''' <summary>
         ''' Prints a sheet (-1: every sheet) or, with its PrintInfo.Preview, shows its pages in a print
         ''' preview window. PrintMessageBox is raised before (BeginPrinting True) and after (False).
+        ''' A printer that can't be had is reported in a message box.
         ''' </summary>
         Public Sub PrintSheet(ByVal sheetIndex As Integer)
             Dim list As New List(Of SheetView)
@@ -36,6 +37,8 @@ Namespace FarPoint.Win.Spread
                     End Using
                 End If
                 doc.Print()
+            Catch ex As InvalidPrinterException ' no printer to print on: the user is told, the program goes on
+                MessageBox.Show(FindForm(), ex.Message, doc.DocumentName)
             Finally
                 OnPrintMessageBox(New PrintMessageBoxEventArgs(False))
             End Try
