@@ -73,10 +73,12 @@ Public Class HeaderEditForm
 #Region "Methods"
 
     Private Sub HeaderNumberSpinScroll_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles HeaderNumberSpinScroll.ValueChanged
-        ' While dirty the grid holds unsaved edits, so it is not reloaded from the hidden copy
-        ' before UpdateSelectedCell saves them.
+        ' While dirty the grid holds unsaved edits of the header being left, so they are saved to
+        ' the hidden copy before the grid moves to the new one.
         If Not isDirty Then
             LoadHeaderInfoFromSelection()
+        Else
+            ApplyChanges(FpSpread1.ActiveSheet.ActiveRowIndex, FpSpread1.ActiveSheet.ActiveColumnIndex, False, True)
         End If
         If Not isRow Then
             'adjust the column names if needed
@@ -98,6 +100,8 @@ Public Class HeaderEditForm
     Private Sub IndexSpinScroll_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles IndexSpinScroll.ValueChanged
 		If Not isDirty Then
             LoadHeaderInfoFromSelection()
+        Else
+            ApplyChanges(FpSpread1.ActiveSheet.ActiveRowIndex, FpSpread1.ActiveSheet.ActiveColumnIndex, False, True)
         End If
         IndexTextBox.Text = IndexSpinScroll.Value.ToString
 
@@ -459,15 +463,14 @@ Public Class HeaderEditForm
     Private Sub SaveIndividualHeader(ByVal index1 As Integer, ByVal index2 As Integer)
 
         If isRow Then
-            ' The hidden cell comes from the current scroll values, while the grid cell comes from
-            ' the passed indices.
-            ApplyCellInfo(HiddenSpread.ActiveSheet.RowHeader.Cells(HeaderNumberSpinScroll.Value, IndexSpinScroll.Value), FpSpread1.ActiveSheet.Cells(index1, index2))
+            ' The grid cell at the passed indices is the header at the scroll minimums plus them.
+            ApplyCellInfo(HiddenSpread.ActiveSheet.RowHeader.Cells(index1 + HeaderNumberSpinScroll.Minimum, index2 + IndexSpinScroll.Minimum), FpSpread1.ActiveSheet.Cells(index1, index2))
             ' The size applies to the whole header column or row at this position, not to a single
             ' header.
-            HiddenSpread.ActiveSheet.RowHeader.Columns(IndexSpinScroll.Value).Width = FpSpread1.ActiveSheet.Cells(index1, index2).Column.Width
+            HiddenSpread.ActiveSheet.RowHeader.Columns(index2 + IndexSpinScroll.Minimum).Width = FpSpread1.ActiveSheet.Cells(index1, index2).Column.Width
         Else
-            ApplyCellInfo(HiddenSpread.ActiveSheet.ColumnHeader.Cells(IndexSpinScroll.Value, HeaderNumberSpinScroll.Value), FpSpread1.ActiveSheet.Cells(index1, index2))
-            HiddenSpread.ActiveSheet.ColumnHeader.Rows(IndexSpinScroll.Value).Height = FpSpread1.ActiveSheet.Cells(index1, index2).Row.Height
+            ApplyCellInfo(HiddenSpread.ActiveSheet.ColumnHeader.Cells(index1 + IndexSpinScroll.Minimum, index2 + HeaderNumberSpinScroll.Minimum), FpSpread1.ActiveSheet.Cells(index1, index2))
+            HiddenSpread.ActiveSheet.ColumnHeader.Rows(index1 + IndexSpinScroll.Minimum).Height = FpSpread1.ActiveSheet.Cells(index1, index2).Row.Height
         End If
     End Sub
 

@@ -377,4 +377,34 @@ Public Class DesignerMainCellTests
         End Using
     End Sub
 
+
+    ''' <summary>Sets a property of the header editor's chosen header through its property grid, as typed there.</summary>
+    Private Shared Sub SetInGrid(ByVal h As HeaderEditForm, ByVal label As String, ByVal value As Object)
+        Dim g As GridItem = h.PropertyGrid1.SelectedGridItem
+        While g.Parent IsNot Nothing : g = g.Parent : End While
+        Dim all As New List(Of GridItem) From {g}
+        For i As Integer = 0 To Integer.MaxValue
+            If i >= all.Count Then Exit For
+            all.AddRange(all(i).GridItems.Cast(Of GridItem)())
+        Next
+        Dim item As GridItem = all.First(Function(x) x.Label = label)
+        item.GetType().GetMethod("SetValue", Inst).Invoke(item, {value, Nothing})
+    End Sub
+
+    <Fact> Public Sub D13_AHeaderEditIsKeptWhenTheSpinnerMovesToTheNextHeader()
+        Using w As DesignerMain = Open(New DesignerMain())
+            Dim s As SheetView = w.SpreadWrapper1.ActiveSheet
+            Mouse(w, -1, 1, -1, 2)
+            Dim seen As New List(Of String)
+            Using a = Answer("HeaderEditForm", Sub(f)
+                                                   SetInGrid(CType(f, HeaderEditForm), "Text", "One")
+                                                   CType(f, HeaderEditForm).HeaderNumberSpinScroll.Value = 2
+                                                   SetInGrid(CType(f, HeaderEditForm), "Text", "Two")
+                                               End Sub, "HeaderOKBtn"), b = Boxes(seen, DialogResult.Yes)
+                Choose(w.menuFormat_ColumnsHeaders)
+            End Using
+            Assert.Equal({"One", "Two"}, {s.ColumnHeader.Cells(0, 1).Text, s.ColumnHeader.Cells(0, 2).Text})
+            Assert.Equal({common.rm.GetString("ApplyHeadersPrompt")}, seen.ToArray())
+        End Using
+    End Sub
 End Class
