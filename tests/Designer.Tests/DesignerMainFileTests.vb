@@ -47,6 +47,13 @@ Public Class DesignerMainFileTests
         Return seen
     End Function
 
+    ''' <summary>Types text into the active cell as a user does: a key starts the edit, the edit is committed.</summary>
+    Private Shared Sub TypeIn(ByVal spread As FpSpread, ByVal text As String)
+        GetType(Control).GetMethod("OnKeyPress", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(spread, {New KeyPressEventArgs(text(0))})
+        spread.Controls.OfType(Of TextBox)().First().Text = text
+        spread.StopCellEditing()
+    End Sub
+
     <Fact> Public Sub ResetAsksThenBlanksTheSheet()
         Using w As DesignerMain = Open(New DesignerMain())
             w.SpreadWrapper1.ActiveSheet.Cells(0, 0).Value = "kept"
@@ -105,11 +112,14 @@ Public Class DesignerMainFileTests
         Dim file As String = Path.Combine(folder, "data.csv")
         IO.File.WriteAllText(file, "a,""b,c""" & vbCr & "1,2")
         Using w As DesignerMain = Open(New DesignerMain())
+            w.menuFormat_SheetAdd.PerformClick()
+            Dim active As Integer = w.SpreadWrapper1.ActiveSheetIndex
             Using WhenOpen("TextOptionsDlg", Sub(f) CType(f, TextOptionsDlg).AcceptButton.PerformClick())
                 WithFile(w.menuFile_Open, file)
             End Using
-            Dim s As SheetView = w.SpreadWrapper1.ActiveSheet
+            Dim s As SheetView = w.SpreadWrapper1.Sheets(active)
             Assert.Equal({"a", "b,c", "1", "2"}, {s.Cells(0, 0).Text, s.Cells(0, 1).Text, s.Cells(1, 0).Text, s.Cells(1, 1).Text})
+            Assert.Equal("", w.SpreadWrapper1.Sheets(1 - active).Cells(0, 0).Text)
         End Using
     End Sub
 
@@ -124,13 +134,6 @@ Public Class DesignerMainFileTests
                 Assert.Null(w.SpreadWrapper1.ActiveSheet.Cells(0, 0).Value)
             Next
         End Using
-    End Sub
-
-    ''' <summary>Types text into the active cell as a user does: a key starts the edit, the edit is committed.</summary>
-    Private Shared Sub TypeIn(ByVal spread As FpSpread, ByVal text As String)
-        GetType(Control).GetMethod("OnKeyPress", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(spread, {New KeyPressEventArgs(text(0))})
-        spread.Controls.OfType(Of TextBox)().First().Text = text
-        spread.StopCellEditing()
     End Sub
 
     <Fact> Public Sub HostedApplyRaisesApplyingThenAppliedAndRevertReloads()
@@ -211,6 +214,7 @@ Public Class DesignerMainFileTests
     <Fact> Public Sub ExitAsksToSaveStandAloneAndToApplyHosted()
         Dim file As String = Path.Combine(folder, "exit.xml")
         Using w As DesignerMain = Open(New DesignerMain())
+            Assert.False(w.menuFile_ApplyExit.Enabled OrElse w.tbnApply.Enabled OrElse w.menuFile_PrefApplySplits.Enabled)
             TypeIn(w.SpreadWrapper1, "unsaved")
             Dim seen As New List(Of String)
             Using Messages(seen, DialogResult.Cancel)
