@@ -81,6 +81,20 @@ Public Class DesignerMainCellTests
         Return t
     End Function
 
+    ''' <summary>Sets a property of the header editor's chosen header through its property grid, as typed there.</summary>
+    Private Shared Sub SetInGrid(ByVal h As HeaderEditForm, ByVal label As String, ByVal value As Object)
+        Dim g As GridItem = h.PropertyGrid1.SelectedGridItem
+        While g.Parent IsNot Nothing : g = g.Parent : End While
+        Dim all As New List(Of GridItem) From {g}
+        Dim i As Integer = 0
+        Do While i < all.Count
+            all.AddRange(all(i).GridItems.Cast(Of GridItem)())
+            i += 1
+        Loop
+        Dim item As GridItem = all.First(Function(x) x.Label = label)
+        item.GetType().GetMethod("SetValue", Inst).Invoke(item, {value, Nothing})
+    End Sub
+
     Private Shared Function Sides(ByVal c As Cell) As String
         Dim b = TryCast(c.Border, FarPoint.Win.ComplexBorder)
         If b Is Nothing Then Return "none"
@@ -329,13 +343,13 @@ Public Class DesignerMainCellTests
             Dim changes As Integer = 0
             AddHandler w.SpreadWrapper1.SheetChanged, Sub() changes += 1
             Mouse(w, 0, 0)
-            Choose(w.menuFormat_Cells)
+            Choose(w.menuFormat_Cells) ' the Format menu seen with a cell selected and no row hidden
             For Each r As Integer In {1, 5}
                 Mouse(w, r, -1)
                 Choose(w.menuFormat_RowsHide)
             Next
             changes = 0
-            s.Cells(0, 0).Value = "typed"
+            s.Cells(0, 0).Value = "typed" ' sheet changes are reported again after the hiding
             Assert.True(changes > 0)
             Mouse(w, 0, -1, 2, -1)
             Choose(w.menuFormat_RowsUnHideSelection)
@@ -367,29 +381,16 @@ Public Class DesignerMainCellTests
                                            End Sub, "HeaderOKBtn"), b = AnswerMessageBox(DialogResult.Yes)
                 Choose(w.menuFormat_ColumnsHeaders)
             End Using
-            Assert.Equal("Price", w.SpreadWrapper1.ActiveSheet.ColumnHeader.Cells(0, 2).Text)
-            Assert.Equal(30.0F, w.SpreadWrapper1.ActiveSheet.ColumnHeader.Rows(0).Height)
+            Assert.Equal("Price", s.ColumnHeader.Cells(0, 2).Text)
+            Assert.Equal(30.0F, s.ColumnHeader.Rows(0).Height)
             Mouse(w, 3, -1, 4, -1)
             Using Answer("HeaderEditForm", Sub(f) CType(f, HeaderEditForm).FpSpread1.ActiveSheet.Cells(0, 0).Text = "Total", "HeaderOKBtn")
                 Choose(w.menuContext_Headers)
             End Using
-            Assert.Equal("Total", w.SpreadWrapper1.ActiveSheet.RowHeader.Cells(3, 0).Text)
+            Assert.Equal("Total", s.RowHeader.Cells(3, 0).Text)
         End Using
     End Sub
 
-
-    ''' <summary>Sets a property of the header editor's chosen header through its property grid, as typed there.</summary>
-    Private Shared Sub SetInGrid(ByVal h As HeaderEditForm, ByVal label As String, ByVal value As Object)
-        Dim g As GridItem = h.PropertyGrid1.SelectedGridItem
-        While g.Parent IsNot Nothing : g = g.Parent : End While
-        Dim all As New List(Of GridItem) From {g}
-        For i As Integer = 0 To Integer.MaxValue
-            If i >= all.Count Then Exit For
-            all.AddRange(all(i).GridItems.Cast(Of GridItem)())
-        Next
-        Dim item As GridItem = all.First(Function(x) x.Label = label)
-        item.GetType().GetMethod("SetValue", Inst).Invoke(item, {value, Nothing})
-    End Sub
 
     <Fact> Public Sub D13_AHeaderEditIsKeptWhenTheSpinnerMovesToTheNextHeader()
         Using w As DesignerMain = Open(New DesignerMain())
