@@ -402,7 +402,7 @@ Partial Public Class DesignerMain
         ' exceeds the limit that triggers the warning.
         For r = 0 To iLastNonEmptyRow
             For c = 0 To iLastNonEmptyColumn
-                If SpreadWrapper1.ActiveSheet.Cells(r, c).Value <> Nothing Then
+                If Not SpreadWrapper1.ActiveSheet.Cells(r, c).Value Is Nothing Then
                     iCount = iCount + 1
                     If iCount > maxItems Then
                         Exit For
@@ -419,7 +419,7 @@ Partial Public Class DesignerMain
             SpreadWrapper1.ActiveSheet.ClearSelection()
             For r = 0 To iLastNonEmptyRow
                 For c = 0 To iLastNonEmptyColumn
-                    If SpreadWrapper1.ActiveSheet.Cells(r, c).Value <> Nothing Then
+                    If Not SpreadWrapper1.ActiveSheet.Cells(r, c).Value Is Nothing Then
                         If SpreadWrapper1.ActiveSheet.Models.Selection.IsSelected(r, c) = False Then
                             ' Each data cell becomes its own 1 x 1 range, so the selection can be
                             ' scattered.

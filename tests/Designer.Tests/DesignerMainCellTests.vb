@@ -134,7 +134,7 @@ Public Class DesignerMainCellTests
     <Fact> Public Sub D7_SelectAllCellsAsksFirstDataTakesTheDataCellsSheetTheSheet()
         Using w As DesignerMain = Open(New DesignerMain())
             Dim s As SheetView = w.SpreadWrapper1.ActiveSheet
-            s.Cells(0, 0).Value = "a" : s.Cells(3, 2).Value = "b"
+            s.Cells(0, 0).Value = "a" : s.Cells(3, 2).Value = 0
             Mouse(w, 5, 5)
             Dim seen As New List(Of String)
             Using Boxes(seen, DialogResult.No)
@@ -408,4 +408,5 @@ Public Class DesignerMainCellTests
             Assert.Equal({common.rm.GetString("ApplyHeadersPrompt")}, seen.ToArray())
         End Using
     End Sub
+
 End Class
