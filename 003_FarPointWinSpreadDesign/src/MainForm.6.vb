@@ -660,7 +660,7 @@ Partial Public Class MainForm
             ' selection range, so empty cells are skipped.
             For intRow = 0 To intRowLast
                 For intColumn = 0 To intColumnLast
-                    If SpreadWrapper1.ActiveSheet.Cells(intRow, intColumn).Value <> Nothing Then
+                    If Not SpreadWrapper1.ActiveSheet.Cells(intRow, intColumn).Value Is Nothing Then
                         SpreadWrapper1.ActiveSheet.AddSelection(intRow, intColumn, 1, 1)
                     End If
                 Next intColumn

@@ -263,9 +263,10 @@ Public Class MainFormTests
                 Pick(w.MenuEditSelectAllCells)
             End Using
             Assert.Equal({0, 200, 26}, {sheet.GetSelection(0).Row, sheet.GetSelection(0).RowCount, sheet.GetSelection(0).ColumnCount})
+            sheet.Cells(9, 1).Value = 0
             Pick(w.MenuEditSelectAllData)
             Dim picked = Enumerable.Range(0, sheet.SelectionCount).Select(Function(i) sheet.GetSelection(i)).ToArray()
-            Assert.Equal(3, picked.Length)
+            Assert.Equal(4, picked.Length)
             Assert.All(picked, Sub(r) Assert.NotNull(sheet.Cells(r.Row, r.Column).Value))
         End Using
     End Sub
