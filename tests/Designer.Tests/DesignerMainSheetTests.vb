@@ -37,13 +37,12 @@ Public Class DesignerMainSheetTests
     Private Shared Function GridRow(ByVal grid As PropertyGrid, ByVal label As String) As GridItem
         Dim root As GridItem = grid.SelectedGridItem
         Do While root.Parent IsNot Nothing : root = root.Parent : Loop
-        Dim all As New List(Of GridItem) From {root}
-        For i As Integer = 0 To Integer.MaxValue
-            If i = all.Count Then Return Nothing
-            If all(i).Label = label AndAlso all(i).GridItemType = GridItemType.Property Then Return all(i)
+        Dim all As New List(Of GridItem) From {root}, i As Integer = 0
+        Do Until all(i).Label = label AndAlso all(i).GridItemType = GridItemType.Property
             all.AddRange(all(i).GridItems.Cast(Of GridItem)())
-        Next
-        Return Nothing
+            i += 1
+        Loop
+        Return all(i)
     End Function
     ''' <summary>Types a value into a property's row as the grid's editor does when the edit ends.</summary>
     Private Shared Sub Edit(ByVal grid As PropertyGrid, ByVal label As String, ByVal value As Object)
@@ -156,11 +155,13 @@ Public Class DesignerMainSheetTests
             Dim fill As Boolean = w.SpreadWrapper1.AllowDragFill
             Using WhenOpen("SpreadOptionsDlg", Sub(f)
                                                    Find(Of CheckBox)(f, "spOpt_Gen_AllowDragFill").Checked = Not fill
+                                                   Find(Of RadioButton)(f, "spOpt_Gen_TabStrip_Never").Checked = True
                                                    Find(Of Button)(f, "spOpt_OK").PerformClick()
                                                End Sub)
                 w.menuFormat_SpreadOptions.PerformClick()
             End Using
             Assert.Equal(Not fill, w.SpreadWrapper1.AllowDragFill)
+            Assert.Equal(TabStripPolicy.Never, w.SpreadWrapper1.TabStripPolicy)
         End Using
     End Sub
 
@@ -273,8 +274,8 @@ Public Class DesignerMainSheetTests
         Using w As DesignerMain = Open(New DesignerMain())
             Dim shown As Boolean
             Using WhenOpen("AboutJp", Sub(f)
-                                          shown = True
-                                          f.Close()
+                                          shown = f.Text = common.rm.GetString("AboutJp")
+                                          CType(f, AboutJp).button1.PerformClick()
                                       End Sub)
                 w.menuHelp_About.PerformClick()
             End Using
