@@ -214,6 +214,9 @@ Public Class DesignerMainSheetTests
                 Press(w.tbGeneral, w.tbnSortDec)
             End Using
             Assert.Equal(New Object() {1, 2, 3}, Column0(s))
+            ClickCell(w.SpreadWrapper1, -1, 0)
+            Press(w.tbGeneral, w.tbnSortDec)
+            Assert.Equal(New Object() {3, 2, 1}, Column0(s))
         End Using
     End Sub
 
