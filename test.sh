@@ -36,7 +36,7 @@ for p in tests/*.Tests/*.csproj; do
   dotnet test "$p" --no-build -nologo -v q | tee -a "$log" || status=1
 done
 for d in tests/*.Tests/bin/Debug/net48/*.Tests.dll; do
-  xvfb-run -a mono ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe "$d" -parallel none | tee -a "$log" || status=1
+  timeout 1200 xvfb-run -a mono ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe "$d" -parallel none | tee -a "$log" || status=1
 done
 # One closing line over both runners.
 passed=$(grep -oE 'Passed: +[0-9]+' "$log" | awk '{s+=$2} END {print s+0}')
