@@ -396,7 +396,7 @@ Partial Public Class CellTypeDlg
     ''' </summary>
     Private Sub ExchangeNumber(ByVal isInit As Boolean, ByRef val As Double, ByVal box As NumericUpDown)
         If isInit Then
-            Dim d As Decimal = CDec(Math.Max(-7.9E+27, Math.Min(7.9E+27, val)))
+            Dim d As Decimal = CDec(val)
             box.Minimum = Math.Min(box.Minimum, d)
             box.Maximum = Math.Max(box.Maximum, d)
             box.Value = d
@@ -409,7 +409,6 @@ Partial Public Class CellTypeDlg
     ''' The list shows the names of the property's enumeration; nothing chosen keeps the value.
     ''' </summary>
     Private Sub ExchangeEnum(ByVal isInit As Boolean, ByRef val As Object, ByVal box As ComboBox)
-        If val Is Nothing Then Return
         If isInit Then
             If box.Items.Count = 0 Then box.Items.AddRange([Enum].GetNames(val.GetType()))
             box.SelectedItem = val.ToString()
@@ -423,7 +422,6 @@ Partial Public Class CellTypeDlg
     ''' (ct_mul_OrientationVertical for Vertical).
     ''' </summary>
     Private Sub ExchangeRadio(ByVal isInit As Boolean, ByRef val As Object, ByVal ParamArray buttons() As RadioButton)
-        If val Is Nothing Then Return
         For Each button As RadioButton In buttons
             Dim member As String = ""
             For Each name As String In [Enum].GetNames(val.GetType())
@@ -476,7 +474,7 @@ Partial Public Class CellTypeDlg
     Private Sub ExchangePattern(ByVal isInit As Boolean, ByRef val As Integer, ByVal box As ComboBox, ByVal samples As String())
         If isInit Then
             If box.Items.Count = 0 Then box.Items.AddRange(samples)
-            box.SelectedIndex = Math.Max(0, Math.Min(val, box.Items.Count - 1))
+            box.SelectedIndex = val
         ElseIf box.SelectedIndex >= 0 Then
             val = box.SelectedIndex
         End If
