@@ -4,14 +4,96 @@
 Imports FarPoint.Win.Spread.Model
 
 Namespace FarPoint.Win.Spread
-    ''' <summary>A cell or a block of cells of a sheet's data area or of a header.</summary>
-    Partial Public Class Cell
+    ''' <summary>What cells, rows and columns share: the sheet and area they view, and the style settings each reads
+    ''' from its first item and writes to all of them.</summary>
+    Public MustInherit Class StyledView
         Friend ReadOnly Sheet As SheetView
         Friend ReadOnly Area As CellArea
+
+        Friend Sub New(ByVal sheet As SheetView, ByVal area As CellArea)
+            Me.Sheet = sheet : Me.Area = area
+        End Sub
+        Friend MustOverride Function OwnStyle() As StyleInfo
+        Friend MustOverride Sub SetStyle(ByVal key As String, ByVal value As Object)
+
+        ''' <summary>Repaints the control that shows the view.</summary>
+        Public Sub Invalidate()
+            If Sheet.Owner IsNot Nothing Then Sheet.Owner.Invalidate()
+        End Sub
+
+        Public Property CellType() As CellType.ICellType
+            Get
+                Return OwnStyle().CellType
+            End Get
+            Set(ByVal v As CellType.ICellType)
+                SetStyle("CellType", v)
+            End Set
+        End Property
+        Public Property Locked() As Boolean
+            Get
+                Return OwnStyle().Locked
+            End Get
+            Set(ByVal v As Boolean)
+                SetStyle("Locked", v)
+            End Set
+        End Property
+        Public Property BackColor() As Color
+            Get
+                Return OwnStyle().BackColor
+            End Get
+            Set(ByVal v As Color)
+                SetStyle("BackColor", v)
+            End Set
+        End Property
+        Public Property ForeColor() As Color
+            Get
+                Return OwnStyle().ForeColor
+            End Get
+            Set(ByVal v As Color)
+                SetStyle("ForeColor", v)
+            End Set
+        End Property
+        Public Property Font() As Font
+            Get
+                Return OwnStyle().Font
+            End Get
+            Set(ByVal v As Font)
+                SetStyle("Font", v)
+            End Set
+        End Property
+        Public Property HorizontalAlignment() As CellHorizontalAlignment
+            Get
+                Return OwnStyle().HorizontalAlignment
+            End Get
+            Set(ByVal v As CellHorizontalAlignment)
+                SetStyle("HorizontalAlignment", v)
+            End Set
+        End Property
+        Public Property VerticalAlignment() As CellVerticalAlignment
+            Get
+                Return OwnStyle().VerticalAlignment
+            End Get
+            Set(ByVal v As CellVerticalAlignment)
+                SetStyle("VerticalAlignment", v)
+            End Set
+        End Property
+        Public Property Border() As FarPoint.Win.IBorder
+            Get
+                Return OwnStyle().Border
+            End Get
+            Set(ByVal v As FarPoint.Win.IBorder)
+                SetStyle("Border", v)
+            End Set
+        End Property
+    End Class
+
+    ''' <summary>A cell or a block of cells of a sheet's data area or of a header.</summary>
+    Partial Public Class Cell
+        Inherits StyledView
         Friend ReadOnly Row1, Column1, Row2, Column2 As Integer
 
         Friend Sub New(ByVal sheet As SheetView, ByVal area As CellArea, ByVal row1 As Integer, ByVal column1 As Integer, ByVal row2 As Integer, ByVal column2 As Integer)
-            Me.Sheet = sheet : Me.Area = area
+            MyBase.New(sheet, area)
             Me.Row1 = row1 : Me.Column1 = column1 : Me.Row2 = row2 : Me.Column2 = column2
         End Sub
 
@@ -27,13 +109,11 @@ Namespace FarPoint.Win.Spread
             If isStyle Then Area.Style.Raise(SheetStyleModelEventType.CellsChanged) Else Area.Data.Raise()
             If Area Is Sheet.DataArea Then Sheet.OnCellChanged()
         End Sub
-        Private Sub SetStyle(ByVal key As String, ByVal value As Object)
+        Friend Overrides Function OwnStyle() As StyleInfo
+            Return Own().Style
+        End Function
+        Friend Overrides Sub SetStyle(ByVal key As String, ByVal value As Object)
             Write(Sub(d) d.Style.Bag(key) = value, True)
-        End Sub
-
-        ''' <summary>Repaints the control that shows the cell.</summary>
-        Public Sub Invalidate()
-            If Sheet.Owner IsNot Nothing Then Sheet.Owner.Invalidate()
         End Sub
         Public ReadOnly Property Row() As Row
             Get
@@ -100,70 +180,6 @@ Namespace FarPoint.Win.Spread
             End Get
             Set(ByVal v As String)
                 SetStyle("Parent", v)
-            End Set
-        End Property
-        Public Property CellType() As CellType.ICellType
-            Get
-                Return Own().Style.CellType
-            End Get
-            Set(ByVal v As CellType.ICellType)
-                SetStyle("CellType", v)
-            End Set
-        End Property
-        Public Property Locked() As Boolean
-            Get
-                Return Own().Style.Locked
-            End Get
-            Set(ByVal v As Boolean)
-                SetStyle("Locked", v)
-            End Set
-        End Property
-        Public Property BackColor() As Color
-            Get
-                Return Own().Style.BackColor
-            End Get
-            Set(ByVal v As Color)
-                SetStyle("BackColor", v)
-            End Set
-        End Property
-        Public Property ForeColor() As Color
-            Get
-                Return Own().Style.ForeColor
-            End Get
-            Set(ByVal v As Color)
-                SetStyle("ForeColor", v)
-            End Set
-        End Property
-        Public Property Font() As Font
-            Get
-                Return Own().Style.Font
-            End Get
-            Set(ByVal v As Font)
-                SetStyle("Font", v)
-            End Set
-        End Property
-        Public Property HorizontalAlignment() As CellHorizontalAlignment
-            Get
-                Return Own().Style.HorizontalAlignment
-            End Get
-            Set(ByVal v As CellHorizontalAlignment)
-                SetStyle("HorizontalAlignment", v)
-            End Set
-        End Property
-        Public Property VerticalAlignment() As CellVerticalAlignment
-            Get
-                Return Own().Style.VerticalAlignment
-            End Get
-            Set(ByVal v As CellVerticalAlignment)
-                SetStyle("VerticalAlignment", v)
-            End Set
-        End Property
-        Public Property Border() As FarPoint.Win.IBorder
-            Get
-                Return Own().Style.Border
-            End Get
-            Set(ByVal v As FarPoint.Win.IBorder)
-                SetStyle("Border", v)
             End Set
         End Property
         Public Property Editor() As Object
@@ -237,13 +253,13 @@ Namespace FarPoint.Win.Spread
 
     ''' <summary>What rows and columns share: a view on items index1..index2 of one axis (-1: every item).</summary>
     Public MustInherit Class RowColumnBase
-        Friend ReadOnly Sheet As SheetView
-        Friend ReadOnly Area As CellArea
+        Inherits StyledView
         Friend ReadOnly Index1, Index2 As Integer
         Friend MustOverride ReadOnly Property Axis() As Axis
 
         Friend Sub New(ByVal sheet As SheetView, ByVal area As CellArea, ByVal index1 As Integer, ByVal index2 As Integer)
-            Me.Sheet = sheet : Me.Area = area : Me.Index1 = index1 : Me.Index2 = index2
+            MyBase.New(sheet, area)
+            Me.Index1 = index1 : Me.Index2 = index2
         End Sub
         Friend Function Own() As AxisData
             Return If(Axis.Item(Index1, False), New AxisData())
@@ -256,13 +272,11 @@ Namespace FarPoint.Win.Spread
             OnChanged()
         End Sub
         Friend MustOverride Sub OnChanged()
-        Private Sub SetStyle(ByVal key As String, ByVal value As Object)
+        Friend Overrides Function OwnStyle() As StyleInfo
+            Return Own().Style
+        End Function
+        Friend Overrides Sub SetStyle(ByVal key As String, ByVal value As Object)
             Write(Sub(d) d.Style.Bag(key) = value, True)
-        End Sub
-
-        ''' <summary>Repaints the control that shows the row or column.</summary>
-        Public Sub Invalidate()
-            If Sheet.Owner IsNot Nothing Then Sheet.Owner.Invalidate()
         End Sub
         Public ReadOnly Property Index() As Integer
             Get
@@ -307,70 +321,6 @@ Namespace FarPoint.Win.Spread
             End Get
             Set(ByVal v As String)
                 Write(Sub(d) d.Formula = v, False)
-            End Set
-        End Property
-        Public Property CellType() As CellType.ICellType
-            Get
-                Return Own().Style.CellType
-            End Get
-            Set(ByVal v As CellType.ICellType)
-                SetStyle("CellType", v)
-            End Set
-        End Property
-        Public Property Locked() As Boolean
-            Get
-                Return Own().Style.Locked
-            End Get
-            Set(ByVal v As Boolean)
-                SetStyle("Locked", v)
-            End Set
-        End Property
-        Public Property BackColor() As Color
-            Get
-                Return Own().Style.BackColor
-            End Get
-            Set(ByVal v As Color)
-                SetStyle("BackColor", v)
-            End Set
-        End Property
-        Public Property ForeColor() As Color
-            Get
-                Return Own().Style.ForeColor
-            End Get
-            Set(ByVal v As Color)
-                SetStyle("ForeColor", v)
-            End Set
-        End Property
-        Public Property Font() As Font
-            Get
-                Return Own().Style.Font
-            End Get
-            Set(ByVal v As Font)
-                SetStyle("Font", v)
-            End Set
-        End Property
-        Public Property HorizontalAlignment() As CellHorizontalAlignment
-            Get
-                Return Own().Style.HorizontalAlignment
-            End Get
-            Set(ByVal v As CellHorizontalAlignment)
-                SetStyle("HorizontalAlignment", v)
-            End Set
-        End Property
-        Public Property VerticalAlignment() As CellVerticalAlignment
-            Get
-                Return Own().Style.VerticalAlignment
-            End Get
-            Set(ByVal v As CellVerticalAlignment)
-                SetStyle("VerticalAlignment", v)
-            End Set
-        End Property
-        Public Property Border() As FarPoint.Win.IBorder
-            Get
-                Return Own().Style.Border
-            End Get
-            Set(ByVal v As FarPoint.Win.IBorder)
-                SetStyle("Border", v)
             End Set
         End Property
     End Class
