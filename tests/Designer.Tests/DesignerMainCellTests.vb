@@ -7,29 +7,6 @@ Imports Xunit
 Public Class DesignerMainCellTests
     Private Const Inst As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance
 
-    ''' <summary>Clicks a toolbar button as the ToolBar does: a toggle button flips first.</summary>
-    Private Shared Sub Press(ByVal b As ToolBarButton)
-        Assert.True(b.Enabled AndAlso b.Parent.Enabled, b.Tag & " offered")
-        If b.Style = ToolBarButtonStyle.ToggleButton Then b.Pushed = Not b.Pushed
-        GetType(ToolBar).GetMethod("OnButtonClick", Inst).Invoke(b.Parent, {New ToolBarButtonClickEventArgs(b)})
-    End Sub
-
-    ''' <summary>Opens the item's menus (their Popup handlers run), then clicks it, which must be offered.</summary>
-    Private Shared Sub Choose(ByVal item As MenuItem)
-        Dim chain As New List(Of Menu)
-        Dim m As Menu = item.Parent
-        While m IsNot Nothing
-            chain.Insert(0, m)
-            m = If(TypeOf m Is MenuItem, CType(m, MenuItem).Parent, Nothing)
-        End While
-        chain.Add(item)
-        For Each p As Menu In chain
-            If TypeOf p Is MenuItem Then Assert.True(CType(p, MenuItem).Enabled AndAlso CType(p, MenuItem).Visible, CType(p, MenuItem).Text & " offered")
-            If TypeOf p Is MenuItem OrElse TypeOf p Is ContextMenu Then p.GetType().GetMethod("OnPopup", Inst).Invoke(p, {EventArgs.Empty})
-        Next
-        item.PerformClick()
-    End Sub
-
     ''' <summary>
     ''' Presses a mouse button on the spread over a cell (row and column), a row header (column -1),
     ''' a column header (row -1) or the corner (both -1), and lets it go over the cell toRow, toColumn.
@@ -50,14 +27,6 @@ Public Class DesignerMainCellTests
         Application.DoEvents()
     End Sub
 
-    ''' <summary>Answers a dialog: sets it up, then clicks the named button.</summary>
-    Private Shared Function Answer(ByVal formType As String, ByVal setup As Action(Of Form), ByVal ok As String) As IDisposable
-        Return WhenOpen(formType, Sub(f)
-                                      setup(f)
-                                      Find(Of Button)(f, ok).PerformClick()
-                                  End Sub)
-    End Function
-
     ''' <summary>Answers the next font or colour dialog: its component gets the value, then OK.</summary>
     Private Shared Function AnswerCommon(ByVal setup As Action(Of Object)) As IDisposable
         Return WhenOpen("DialogForm", Sub(f)
@@ -66,32 +35,9 @@ Public Class DesignerMainCellTests
                                       End Sub)
     End Function
 
-    ''' <summary>Answers every message box with the result while in use, keeping their texts.</summary>
-    Private Shared Function Boxes(ByVal seen As List(Of String), ByVal result As DialogResult) As IDisposable
-        Dim t As New System.Windows.Forms.Timer() With {.Interval = 20}
-        AddHandler t.Tick, Sub()
-                               For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
-                                   If f.GetType().Name = "MessageBoxForm" AndAlso f.Visible AndAlso f.DialogResult = DialogResult.None Then
-                                       seen.Add(CStr(f.GetType().GetField("msgbox_text", Inst).GetValue(f)))
-                                       f.DialogResult = result
-                                   End If
-                               Next
-                           End Sub
-        t.Start()
-        Return t
-    End Function
-
     ''' <summary>Sets a property of the header editor's chosen header through its property grid, as typed there.</summary>
     Private Shared Sub SetInGrid(ByVal h As HeaderEditForm, ByVal label As String, ByVal value As Object)
-        Dim g As GridItem = h.PropertyGrid1.SelectedGridItem
-        While g.Parent IsNot Nothing : g = g.Parent : End While
-        Dim all As New List(Of GridItem) From {g}
-        Dim i As Integer = 0
-        Do While i < all.Count
-            all.AddRange(all(i).GridItems.Cast(Of GridItem)())
-            i += 1
-        Loop
-        Dim item As GridItem = all.First(Function(x) x.Label = label)
+        Dim item As GridItem = GridRow(h.PropertyGrid1, label)
         item.GetType().GetMethod("SetValue", Inst).Invoke(item, {value, Nothing})
     End Sub
 
@@ -111,12 +57,12 @@ Public Class DesignerMainCellTests
             Dim s As SheetView = w.SpreadWrapper1.ActiveSheet
             s.Cells(0, 0).Value = "a" : s.Cells(1, 0).Value = "b"
             Mouse(w, 0, 0, 1, 0)
-            Choose(w.menuEdit_Copy)
+            Pick(w.menuEdit_Copy)
             Mouse(w, 0, 2)
-            Choose(w.menuEdit_PasteData)
+            Pick(w.menuEdit_PasteData)
             Assert.Equal({"a", "b"}, {s.Cells(0, 2).Value, s.Cells(1, 2).Value})
             Mouse(w, 0, 3)
-            Choose(w.menuContext_PasteAsLink)
+            Pick(w.menuContext_PasteAsLink)
             Assert.Equal("$A$2", s.Cells(1, 3).Formula)
             Mouse(w, 0, 2, 1, 2)
             Press(w.tbnCut)
@@ -125,7 +71,7 @@ Public Class DesignerMainCellTests
             Press(w.tbnPaste)
             Assert.Equal("b", s.Cells(4, 1).Value)
             Mouse(w, 4, -1, button:=MouseButtons.Right)
-            Choose(w.menuContext_Clear)
+            Pick(w.menuContext_Clear)
             Assert.Null(s.Cells(4, 1).Value)
             Assert.Equal("a", s.Cells(0, 0).Value)
         End Using
@@ -138,17 +84,17 @@ Public Class DesignerMainCellTests
             Mouse(w, 5, 5)
             Dim seen As New List(Of String)
             Using Boxes(seen, DialogResult.No)
-                Choose(w.menuEdit_SelectAllCells)
+                Pick(w.menuEdit_SelectAllCells)
             End Using
             Assert.Equal({5, 5, 1, 1}, Range(s, 0))
             Using Boxes(seen, DialogResult.Yes)
-                Choose(w.menuEdit_SelectAllCells)
+                Pick(w.menuEdit_SelectAllCells)
             End Using
             Assert.Equal(2, seen.Count)
             Assert.Equal({0, 0, s.RowCount, s.ColumnCount}, Range(s, 0))
-            Choose(w.menuEdit_SelectAllData)
+            Pick(w.menuEdit_SelectAllData)
             Assert.Equal({0, 0, 1, 1, 3, 2, 1, 1}, Range(s, 0).Concat(Range(s, 1)).ToArray())
-            Choose(w.menuEdit_SelectAllSheet)
+            Pick(w.menuEdit_SelectAllSheet)
             Assert.Equal({-1, -1, -1, -1}, Range(s, 0))
             Assert.Equal(2, seen.Count)
         End Using
@@ -162,8 +108,8 @@ Public Class DesignerMainCellTests
             s.AddSelection(3, 2, 1, 1)
             Dim seen As New List(Of String)
             Using Boxes(seen, DialogResult.OK)
-                Choose(w.menuEdit_Copy)
-                Choose(w.menuEdit_Cut)
+                Pick(w.menuEdit_Copy)
+                Pick(w.menuEdit_Cut)
             End Using
             Assert.Equal({common.rm.GetString("CopySelectionWarning"), common.rm.GetString("CutSelectionWarning")}, seen.ToArray())
             Assert.Equal({"a", Nothing}, {s.Cells(0, 0).Value, s.Cells(3, 2).Value})
@@ -175,11 +121,11 @@ Public Class DesignerMainCellTests
             Dim s As SheetView = w.SpreadWrapper1.ActiveSheet
             Mouse(w, -1, 1, button:=MouseButtons.Right)
             Using Answer("CellTypeDlg", Sub(f) CType(f, CellTypeDlg).ct_cny_DecimalPlaces.Value = 3, "ct_OKButton")
-                Choose(w.menuContext_Currency)
+                Pick(w.menuContext_Currency)
             End Using
             Assert.Equal(3, CType(s.Columns(1).CellType, CellType.CurrencyCellType).DecimalPlaces)
             Mouse(w, -1, 1, button:=MouseButtons.Right)
-            Choose(w.menuContext_ClearCellType)
+            Pick(w.menuContext_ClearCellType)
             Assert.True(w.menuContext_Currency.Checked)
             Assert.Null(s.Columns(1).CellType)
         End Using
@@ -195,7 +141,7 @@ Public Class DesignerMainCellTests
             Assert.IsType(Of CellType.NumberCellType)(s.Rows(2).CellType)
             Mouse(w, 0, 0, 0, 1)
             Using Answer("CellTypeDlg", Sub(f) CType(f, CellTypeDlg).ct_lbl_Caption.Text = "cap", "ct_OKButton")
-                Choose(w.menu_Celltypes_Label)
+                Pick(w.menu_Celltypes_Label)
             End Using
             Assert.Equal({"cap", "cap"}, {s.Cells(0, 0).Value, s.Cells(0, 1).Value})
             Assert.NotNull(s.Cells(0, 1).CellType)
@@ -213,7 +159,7 @@ Public Class DesignerMainCellTests
                                                                              Find(Of Button)(f, name).PerformClick()
                                                                          End Sub, "BorderOkBtn")
             Using preset("Preset_Outline")
-                Choose(w.menu_CellsBorders)
+                Pick(w.menu_CellsBorders)
             End Using
             Assert.Equal({"HairLine HairLine None None", "None HairLine HairLine None", "None None HairLine HairLine"}, {Sides(s.Cells(1, 1)), Sides(s.Cells(1, 2)), Sides(s.Cells(2, 2))})
             Using preset("Preset_Inside")
@@ -236,9 +182,9 @@ Public Class DesignerMainCellTests
             Mouse(w, 1, 1, 2, 2)
             Press(w.tbnSpan)
             Assert.Equal({2, 2}, {s.Cells(1, 1).RowSpan, s.Cells(1, 1).ColumnSpan})
-            Choose(w.menu_CellsSpan)
+            Pick(w.menu_CellsSpan)
             Assert.Equal({1, 1}, {s.Cells(1, 1).RowSpan, s.Cells(1, 1).ColumnSpan})
-            Choose(w.menu_CellsLock)
+            Pick(w.menu_CellsLock)
             Assert.True(s.Cells(2, 2).Locked)
             Mouse(w, -1, 3)
             Press(w.tbnLock)
@@ -254,7 +200,7 @@ Public Class DesignerMainCellTests
             Dim seen As New List(Of String)
             Using Boxes(seen, DialogResult.OK)
                 Press(w.tbnSpan)
-                Choose(w.menu_CellsLock)
+                Pick(w.menu_CellsLock)
             End Using
             Assert.Equal(2, seen.Count)
             Assert.Equal({1, 0, 0}, {s.Cells(0, 0).RowSpan, CInt(s.Cells(0, 0).Locked), CInt(w.tbnSpan.Pushed Or w.tbnLock.Pushed)})
@@ -296,18 +242,18 @@ Public Class DesignerMainCellTests
             s.Cells(2, 0).Value = "x"
             Mouse(w, 1, -1, button:=MouseButtons.Right)
             Using Answer("TextInput", Sub(f) CType(f, TextInput).TextInputInputBox.Text = "2", "TextInputOkBtn")
-                Choose(w.menuContext_Insert)
+                Pick(w.menuContext_Insert)
             End Using
             Assert.Equal("x", s.Cells(4, 0).Value)
             Using Answer("TextInput", Sub(f) CType(f, TextInput).TextInputInputBox.Text = "1", "TextInputOkBtn")
-                Choose(w.menuContext_Delete)
+                Pick(w.menuContext_Delete)
             End Using
             Assert.Equal("x", s.Cells(3, 0).Value)
             Using Answer("RowHeightDlg", Sub(f) CType(f, RowHeightDlg).InputRowHeight.Text = "40", "RowHeightOK")
-                Choose(w.menuContext_RowHeight)
+                Pick(w.menuContext_RowHeight)
             End Using
             Assert.Equal(40.0F, s.Rows(1).Height)
-            Choose(w.menuContext_Hide)
+            Pick(w.menuContext_Hide)
             Assert.False(s.Rows(1).Visible)
         End Using
     End Sub
@@ -319,20 +265,20 @@ Public Class DesignerMainCellTests
             s.Cells(0, 1).Value = "a text much wider than its column"
             Mouse(w, -1, 2)
             Using Answer("TextInput", Sub(f) CType(f, TextInput).TextInputInputBox.Text = "2", "TextInputOkBtn")
-                Choose(w.menuFormat_ColumnsInsert)
+                Pick(w.menuFormat_ColumnsInsert)
             End Using
             Assert.Equal("x", s.Cells(0, 5).Value)
             Using Answer("TextInput", Sub(f) CType(f, TextInput).TextInputInputBox.Text = "3", "TextInputOkBtn")
-                Choose(w.menuFormat_ColumnsDelete)
+                Pick(w.menuFormat_ColumnsDelete)
             End Using
             Assert.Equal("x", s.Cells(0, 2).Value)
             Using Answer("RowHeightDlg", Sub(f) CType(f, RowHeightDlg).InputRowHeight.Text = "90", "RowHeightOK")
-                Choose(w.menuFormat_ColumnsWidth)
+                Pick(w.menuFormat_ColumnsWidth)
             End Using
             Assert.Equal(90.0F, s.Columns(2).Width)
             Mouse(w, -1, 1)
             Dim before As Single = s.Columns(1).Width
-            Choose(w.menuFormat_ColumnsAutoFit)
+            Pick(w.menuFormat_ColumnsAutoFit)
             Assert.True(s.Columns(1).Width > before)
         End Using
     End Sub
@@ -343,30 +289,30 @@ Public Class DesignerMainCellTests
             Dim changes As Integer = 0
             AddHandler w.SpreadWrapper1.SheetChanged, Sub() changes += 1
             Mouse(w, 0, 0)
-            Choose(w.menuFormat_Cells) ' the Format menu seen with a cell selected and no row hidden
+            Pick(w.menuFormat_Cells) ' the Format menu seen with a cell selected and no row hidden
             For Each r As Integer In {1, 5}
                 Mouse(w, r, -1)
-                Choose(w.menuFormat_RowsHide)
+                Pick(w.menuFormat_RowsHide)
             Next
             changes = 0
             s.Cells(0, 0).Value = "typed" ' sheet changes are reported again after the hiding
             Assert.True(changes > 0)
             Mouse(w, 0, -1, 2, -1)
-            Choose(w.menuFormat_RowsUnHideSelection)
+            Pick(w.menuFormat_RowsUnHideSelection)
             Assert.Equal({True, False}, {s.Rows(1).Visible, s.Rows(5).Visible})
             Using Answer("TextInput", Sub(f) CType(f, TextInput).TextInputInputBox.Text = "6", "TextInputOkBtn")
-                Choose(w.menuFormat_RowsUnHideSpecific)
+                Pick(w.menuFormat_RowsUnHideSpecific)
             End Using
             Assert.True(s.Rows(5).Visible)
             Mouse(w, -1, 1, -1, 3)
-            Choose(w.menuFormat_ColumnsHide)
+            Pick(w.menuFormat_ColumnsHide)
             Mouse(w, -1, 0)
             Using Answer("TextInput", Sub(f) CType(f, TextInput).TextInputInputBox.Text = "C", "TextInputOkBtn")
-                Choose(w.menuFormat_ColumnsUnHideSpecific)
+                Pick(w.menuFormat_ColumnsUnHideSpecific)
             End Using
             Assert.Equal({False, True, False}, {s.Columns(1).Visible, s.Columns(2).Visible, s.Columns(3).Visible})
             Mouse(w, -1, 0, button:=MouseButtons.Right)
-            Choose(w.menuContext_UnHideAllHidden)
+            Pick(w.menuContext_UnHideAllHidden)
             Assert.Equal({True, True, True}, {s.Columns(1).Visible, s.Columns(2).Visible, s.Columns(3).Visible})
         End Using
     End Sub
@@ -379,13 +325,13 @@ Public Class DesignerMainCellTests
                                                CType(f, HeaderEditForm).FpSpread1.ActiveSheet.Cells(0, 0).Text = "Price"
                                                CType(f, HeaderEditForm).SizeTextBox.Text = "30"
                                            End Sub, "HeaderOKBtn"), b = AnswerMessageBox(DialogResult.Yes)
-                Choose(w.menuFormat_ColumnsHeaders)
+                Pick(w.menuFormat_ColumnsHeaders)
             End Using
             Assert.Equal("Price", s.ColumnHeader.Cells(0, 2).Text)
             Assert.Equal(30.0F, s.ColumnHeader.Rows(0).Height)
             Mouse(w, 3, -1, 4, -1)
             Using Answer("HeaderEditForm", Sub(f) CType(f, HeaderEditForm).FpSpread1.ActiveSheet.Cells(0, 0).Text = "Total", "HeaderOKBtn")
-                Choose(w.menuContext_Headers)
+                Pick(w.menuContext_Headers)
             End Using
             Assert.Equal("Total", s.RowHeader.Cells(3, 0).Text)
         End Using
@@ -402,7 +348,7 @@ Public Class DesignerMainCellTests
                                                    CType(f, HeaderEditForm).HeaderNumberSpinScroll.Value = 2
                                                    SetInGrid(CType(f, HeaderEditForm), "Text", "Two")
                                                End Sub, "HeaderOKBtn"), b = Boxes(seen, DialogResult.Yes)
-                Choose(w.menuFormat_ColumnsHeaders)
+                Pick(w.menuFormat_ColumnsHeaders)
             End Using
             Assert.Equal({"One", "Two"}, {s.ColumnHeader.Cells(0, 1).Text, s.ColumnHeader.Cells(0, 2).Text})
             Assert.Equal({common.rm.GetString("ApplyHeadersPrompt")}, seen.ToArray())

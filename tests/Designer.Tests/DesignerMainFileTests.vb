@@ -8,40 +8,10 @@ Imports Xunit
 Public Class DesignerMainFileTests
     Private ReadOnly folder As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())).FullName
 
-    ''' <summary>Answers the next open/save file dialog with a file name typed into it and its Open/Save button.</summary>
-    Private Shared Function ChooseFile(ByVal fileName As String) As IDisposable
-        Return WhenOpen("DialogForm", Sub(f)
-                                          Dim dlg As Object = f.GetType().GetField("owner", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)
-                                          Dim field As Func(Of String, Object) = Function(n) GetType(FileDialog).GetField(n, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(dlg)
-                                          CType(field("fileNameComboBox"), ComboBox).Text = fileName
-                                          CType(field("openSaveButton"), Button).PerformClick()
-                                      End Sub)
-    End Function
-
-    ''' <summary>Clicks a toolbar button as the toolbar does.</summary>
-    Private Shared Sub Press(ByVal button As ToolBarButton)
-        GetType(ToolBar).GetMethod("OnButtonClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(button.Parent, {New ToolBarButtonClickEventArgs(button)})
-    End Sub
-
-    ''' <summary>Answers every message box shown while it lasts, noting each one's text.</summary>
-    Private Shared Function Messages(ByVal seen As List(Of String), Optional ByVal answer As DialogResult = DialogResult.Yes) As IDisposable
-        Dim t As New Timer() With {.Interval = 20}
-        AddHandler t.Tick, Sub()
-                               For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
-                                   If f.GetType().Name = "MessageBoxForm" AndAlso f.Visible AndAlso f.DialogResult = DialogResult.None Then
-                                       seen.Add(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f).ToString())
-                                       f.DialogResult = answer
-                                   End If
-                               Next
-                           End Sub
-        t.Start()
-        Return t
-    End Function
-
     ''' <summary>Runs a menu item with a file chosen in its file dialog, answering Yes to its prompts; the prompts' texts.</summary>
     Private Shared Function WithFile(ByVal item As MenuItem, ByVal fileName As String, Optional ByVal answer As DialogResult = DialogResult.Yes) As List(Of String)
         Dim seen As New List(Of String)
-        Using c As IDisposable = ChooseFile(fileName), m As IDisposable = Messages(seen, answer)
+        Using c As IDisposable = AnswerFile(fileName), m As IDisposable = Boxes(seen, answer)
             item.PerformClick()
         End Using
         Return seen
@@ -191,7 +161,7 @@ Public Class DesignerMainFileTests
             w.SpreadWrapper1.GetPrintPreview().Close()
             ' No printer here: Print tells so in a message box and the designer goes on.
             Dim seen As New List(Of String)
-            Using Messages(seen, DialogResult.OK)
+            Using Boxes(seen, DialogResult.OK)
                 Press(w.tbnPrint)
             End Using
             Assert.Single(seen)
@@ -217,7 +187,7 @@ Public Class DesignerMainFileTests
             Assert.False(w.menuFile_ApplyExit.Enabled OrElse w.tbnApply.Enabled OrElse w.menuFile_PrefApplySplits.Enabled)
             TypeIn(w.SpreadWrapper1, "unsaved")
             Dim seen As New List(Of String)
-            Using Messages(seen, DialogResult.Cancel)
+            Using Boxes(seen, DialogResult.Cancel)
                 w.menuFile_Exit.PerformClick()
             End Using
             Assert.Equal({common.rm.GetString("SaveChangesPrompt")}, seen.ToArray())
@@ -229,7 +199,7 @@ Public Class DesignerMainFileTests
         Using host As HostExample.HostForm = Open(New HostExample.HostForm()), w As DesignerMain = Open(New DesignerMain(host.Spread))
             TypeIn(w.SpreadWrapper1, "applied")
             Dim seen As New List(Of String)
-            Using Messages(seen)
+            Using Boxes(seen)
                 w.menuFile_Exit.PerformClick()
             End Using
             Assert.Equal({common.rm.GetString("ApplyChangesPrompt")}, seen.ToArray())

@@ -5,17 +5,6 @@ Imports Xunit
 
 ''' <summary>D14-D21: sheets, spread settings, freeze, sort, formula bar, property grid, help, status bar.</summary>
 Public Class DesignerMainSheetTests
-    Private Shared Sub Raise(ByVal target As Object, ByVal method As String, ByVal e As EventArgs)
-        Dim m As MethodInfo = Nothing, t As Type = target.GetType()
-        Do While m Is Nothing
-            m = t.GetMethod(method, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.DeclaredOnly)
-            t = t.BaseType
-        Loop
-        m.Invoke(target, {e})
-    End Sub
-    Private Shared Sub Press(ByVal bar As ToolBar, ByVal button As ToolBarButton)
-        Raise(bar, "OnButtonClick", New ToolBarButtonClickEventArgs(button))
-    End Sub
     Private Shared Sub MouseAt(ByVal spread As FpSpread, ByVal p As Point, Optional ByVal clicks As Integer = 1)
         Dim e As New MouseEventArgs(MouseButtons.Left, clicks, p.X, p.Y, 0)
         Raise(spread, "OnMouseDown", e)
@@ -33,17 +22,6 @@ Public Class DesignerMainSheetTests
         Return Enumerable.Range(0, 3).Select(Function(r) s.GetValue(r, 0)).ToArray()
     End Function
 
-    ''' <summary>The property grid's row of a property, found from the grid's root.</summary>
-    Private Shared Function GridRow(ByVal grid As PropertyGrid, ByVal label As String) As GridItem
-        Dim root As GridItem = grid.SelectedGridItem
-        Do While root.Parent IsNot Nothing : root = root.Parent : Loop
-        Dim all As New List(Of GridItem) From {root}, i As Integer = 0
-        Do Until all(i).Label = label AndAlso all(i).GridItemType = GridItemType.Property
-            all.AddRange(all(i).GridItems.Cast(Of GridItem)())
-            i += 1
-        Loop
-        Return all(i)
-    End Function
     ''' <summary>Types a value into a property's row as the grid's editor does when the edit ends.</summary>
     Private Shared Sub Edit(ByVal grid As PropertyGrid, ByVal label As String, ByVal value As Object)
         Dim row As GridItem = GridRow(grid, label)
@@ -197,9 +175,9 @@ Public Class DesignerMainSheetTests
             Dim s As SheetView = w.SpreadWrapper1.ActiveSheet
             s.SetValue(0, 0, 3) : s.SetValue(1, 0, 1) : s.SetValue(2, 0, 2)
             s.ClearSelection() : s.AddSelection(0, 0, 3, 1)
-            Press(w.tbGeneral, w.tbnSortAsc)
+            Press(w.tbnSortAsc)
             Assert.Equal(New Object() {1, 2, 3}, Column0(s))
-            Press(w.tbGeneral, w.tbnSortDec)
+            Press(w.tbnSortDec)
             Assert.Equal(New Object() {3, 2, 1}, Column0(s))
             Using WhenOpen("SortDlg", Sub(f)
                                           Dim d As SortDlg = CType(f, SortDlg)
@@ -211,11 +189,11 @@ Public Class DesignerMainSheetTests
             Assert.Equal(New Object() {1, 2, 3}, Column0(s))
             s.AddSelection(0, 1, 1, 1)
             Using AnswerMessageBox(DialogResult.OK)
-                Press(w.tbGeneral, w.tbnSortDec)
+                Press(w.tbnSortDec)
             End Using
             Assert.Equal(New Object() {1, 2, 3}, Column0(s))
             ClickCell(w.SpreadWrapper1, -1, 0)
-            Press(w.tbGeneral, w.tbnSortDec)
+            Press(w.tbnSortDec)
             Assert.Equal(New Object() {3, 2, 1}, Column0(s))
         End Using
     End Sub
@@ -247,14 +225,14 @@ Public Class DesignerMainSheetTests
                                                   f.Controls.OfType(Of TextBox)().First().Text = "A1*2"
                                                   CType(f.AcceptButton, Button).PerformClick()
                                               End Sub)
-                Press(w.tbFormula, w.tbnEdit)
+                Press(w.tbnEdit)
             End Using
             Assert.Equal("=A1*2", w.txtEdit.Text)
-            Press(w.tbFormula, w.tbnSet)
+            Press(w.tbnSet)
             Assert.Equal("A1*2", s.Cells(1, 1).Formula)
             ClickCell(w.SpreadWrapper1, 1, 1)
             Assert.Equal("=A1*2", w.txtEdit.Text)
-            Press(w.tbFormula, w.tbnCancel)
+            Press(w.tbnCancel)
             Assert.Equal({"", ""}, {w.txtEdit.Text, s.Cells(1, 1).Formula})
         End Using
     End Sub
@@ -264,11 +242,11 @@ Public Class DesignerMainSheetTests
             Dim s As SheetView = w.SpreadWrapper1.ActiveSheet
             ClickCell(w.SpreadWrapper1, -1, 2)
             w.txtEdit.Text = "=1+1"
-            Press(w.tbFormula, w.tbnSet)
+            Press(w.tbnSet)
             Assert.Equal("1+1", s.Columns(2).Formula)
             ClickCell(w.SpreadWrapper1, -1, -1)
             w.txtEdit.Text = "=2"
-            Press(w.tbFormula, w.tbnSet)
+            Press(w.tbnSet)
             Assert.Equal({"1+1", Nothing, ""}, {s.Columns(2).Formula, s.Columns(3).Formula, s.Cells(0, 0).Formula})
         End Using
     End Sub

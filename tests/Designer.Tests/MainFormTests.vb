@@ -7,22 +7,6 @@ Imports Xunit
 Public Class MainFormTests
     Private ReadOnly dir As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "mf" & Guid.NewGuid().ToString("N"))).FullName
 
-    ''' <summary>Clicks a toolbar button as the ToolBar reports it.</summary>
-    Private Shared Sub Press(ByVal w As MainForm, ByVal b As ToolBarButton)
-        Assert.True(b.Enabled AndAlso b.Visible, b.Tag & " can't be pressed")
-        If b.Style = ToolBarButtonStyle.ToggleButton Then b.Pushed = Not b.Pushed
-        GetType(ToolBar).GetMethod("OnButtonClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(w.toolBar, {New ToolBarButtonClickEventArgs(b)})
-    End Sub
-
-    ''' <summary>Answers the next open or save file dialog with a file name.</summary>
-    Friend Shared Function AnswerFile(ByVal file As String) As IDisposable
-        Return WhenOpen("DialogForm", Sub(f)
-                                          Dim all = f.Controls.Cast(Of Control)()
-                                          all.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = file
-                                          all.OfType(Of Button)().First(Function(b) b.Text = "Open" OrElse b.Text = "Save").PerformClick()
-                                      End Sub)
-    End Function
-
     ''' <summary>Answers the next font or colour dialog: sets one of its controls (a field of the dialog), then clicks its OK.</summary>
     Private Shared Function AnswerCommon(ByVal field As String, ByVal setup As Action(Of Control)) As IDisposable
         Return WhenOpen("DialogForm", Sub(f)
@@ -31,29 +15,6 @@ Public Class MainFormTests
                                           setup(CType(owner.GetType().GetField(field, all).GetValue(owner), Control))
                                           CType(owner.GetType().GetField("okButton", all).GetValue(owner), Button).PerformClick()
                                       End Sub)
-    End Function
-
-    ''' <summary>Answers a dialog: sets it up, then clicks the named button.</summary>
-    Private Shared Function Answer(ByVal formType As String, ByVal setup As Action(Of Form), ByVal ok As String) As IDisposable
-        Return WhenOpen(formType, Sub(f)
-                                      If setup IsNot Nothing Then setup(f)
-                                      Find(Of Button)(f, ok).PerformClick()
-                                  End Sub)
-    End Function
-
-    ''' <summary>Answers every message box with Yes while in use, keeping their texts in seen.</summary>
-    Private Shared Function AnswerBoxes(ByVal seen As List(Of String)) As IDisposable
-        Dim t As New System.Windows.Forms.Timer() With {.Interval = 20}
-        AddHandler t.Tick, Sub()
-                               For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
-                                   If f.GetType().Name = "MessageBoxForm" AndAlso f.Visible AndAlso f.DialogResult = DialogResult.None Then
-                                       seen.Add(CStr(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)))
-                                       f.DialogResult = DialogResult.Yes
-                                   End If
-                               Next
-                           End Sub
-        t.Start()
-        Return t
     End Function
 
     ''' <summary>The mouse over a cell of the active sheet (a header for -1), pressed with the given button.</summary>
@@ -74,26 +35,6 @@ Public Class MainFormTests
         Raise(w.SpreadWrapper1, "OnMouseUp", last)
     End Sub
 
-    ''' <summary>Chooses a menu item as a user does: each menu above it opens (its Popup runs) and must be enabled, then the item.</summary>
-    Friend Shared Sub Pick(ByVal item As MenuItem)
-        Dim chain As New List(Of MenuItem)
-        Dim m As Menu = item
-        Do While TypeOf m Is MenuItem
-            chain.Insert(0, CType(m, MenuItem))
-            m = CType(m, MenuItem).Parent
-        Loop
-        For Each i In chain
-            Assert.True(i.Enabled, i.Text & " is disabled")
-            If i IsNot item Then Raise(i, "OnPopup", EventArgs.Empty)
-        Next
-        item.PerformClick()
-    End Sub
-
-    ''' <summary>Calls a control's or menu item's protected On... method, as its event would.</summary>
-    Private Shared Sub Raise(ByVal target As Object, ByVal method As String, ByVal e As EventArgs)
-        target.GetType().GetMethod(method, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance, Nothing, {e.GetType()}, Nothing).Invoke(target, {e})
-    End Sub
-
     <Fact> Public Sub M1_SaveResetOpenRoundTripsTheLayout()
         Dim file = Path.Combine(dir, "a.xml")
         Using w As MainForm = Open(New MainForm())
@@ -102,7 +43,7 @@ Public Class MainFormTests
                 Pick(w.MenuFileSave)
             End Using
             Using AnswerMessageBox(DialogResult.Yes)
-                Press(w, w.tbReset)
+                Press(w.tbReset)
             End Using
             Assert.Null(w.SpreadWrapper1.ActiveSheet.Cells(2, 1).Value)
             Using a = AnswerMessageBox(DialogResult.Yes), b = AnswerFile(file)
@@ -111,11 +52,11 @@ Public Class MainFormTests
             Assert.Equal("kept", w.SpreadWrapper1.ActiveSheet.Cells(2, 1).Value)
             Dim xls = Path.Combine(dir, "a.xls")
             Using AnswerFile(xls)
-                Press(w, w.tbSave)
+                Press(w.tbSave)
             End Using
-            Using a = AnswerBoxes(New List(Of String)), b = AnswerFile(xls)
+            Using a = Boxes(New List(Of String)), b = AnswerFile(xls)
                 Pick(w.MenuFileReset)
-                Press(w, w.tbOpen)
+                Press(w.tbOpen)
             End Using
             Assert.Equal("kept", w.SpreadWrapper1.ActiveSheet.Cells(2, 1).Text)
         End Using
@@ -131,7 +72,7 @@ Public Class MainFormTests
             End Using
             Assert.Equal("y", w.SpreadWrapper1.ActiveSheet.Cells(1, 1).Text)
             Dim seen As New List(Of String)
-            Using a = AnswerBoxes(seen), b = AnswerFile(bad)
+            Using a = Boxes(seen), b = AnswerFile(bad)
                 Pick(w.MenuFileOpen)
             End Using
             Assert.Equal("Unable to load external file.", seen.Last())
@@ -188,7 +129,7 @@ Public Class MainFormTests
                 Pick(w.MenuFileApplyAll)
                 Assert.Equal(1, host.Spread.GetRowViewportCount())
                 Pick(w.MenuPrefsApplySplits)
-                Press(w, w.tbApply)
+                Press(w.tbApply)
                 Assert.Equal(2, host.Spread.GetRowViewportCount())
                 Pick(w.MenuFileExit)
             End Using
@@ -206,13 +147,13 @@ Public Class MainFormTests
                 Pick(w.MenuFileExit)
             End Using
             Assert.True(w.Visible)
-            Using a = AnswerBoxes(seen), b = AnswerFile(saved)
+            Using a = Boxes(seen), b = AnswerFile(saved)
                 Pick(w.MenuFileExit)
             End Using
             Assert.True(File.Exists(saved))
         End Using
         Using host As HostExample.HostForm = Open(New HostExample.HostForm())
-            Using a = AnswerBoxes(seen), b = WhenOpen("MainForm", Sub(f)
+            Using a = Boxes(seen), b = WhenOpen("MainForm", Sub(f)
                                                                       CType(f, MainForm).SpreadWrapper1.ActiveSheet.Cells(0, 0).Value = "applied"
                                                                       Pick(CType(f, MainForm).MenuFileExit)
                                                                   End Sub)
@@ -295,7 +236,7 @@ Public Class MainFormTests
                                                  f.Controls.OfType(Of ListBox)().First().SelectedItem = "Ocean"
                                                  f.Controls.OfType(Of Button)().First(Function(b) b.Text = "OK").PerformClick()
                                              End Sub)
-                Press(w, w.tbSkins)
+                Press(w.tbSkins)
             End Using
             Assert.Equal(Color.AliceBlue, w.SpreadWrapper1.ActiveSheet.DefaultStyle.BackColor)
             Using AnswerMessageBox(DialogResult.Yes)
@@ -380,7 +321,7 @@ Public Class MainFormTests
             sheet.Cells(0, 0).Value = 3 : sheet.Cells(1, 0).Value = 1 : sheet.Cells(2, 0).Value = 2
             Sel(w, 0, 0, 3, 2)
             Assert.True(w.tbSortAscending.Enabled)
-            Press(w, w.tbSortDescending)
+            Press(w.tbSortDescending)
             Assert.Equal({3, 2, 1}, col())
             Using Answer("SortDlg", Nothing, "SortOK")
                 Pick(w.MenuFormatSortDlg)
@@ -388,38 +329,28 @@ Public Class MainFormTests
             Assert.Equal({1, 2, 3}, col())
             Sel(w, 1, 1, 1, 1)
             Using AnswerCommon("fontsizeListBox", Sub(c) CType(c, ListBox).SelectedItem = CType(c, ListBox).Items.Cast(Of Object)().First(Function(i) i.ToString() = "20"))
-                Press(w, w.tbFont)
+                Press(w.tbFont)
             End Using
             Assert.Equal(20.0F, sheet.Cells(1, 1).Font.Size)
             Using AnswerCommon("selectedColorPanel", Sub(c) c.BackColor = Color.Green)
-                Press(w, w.tbBackColor)
+                Press(w.tbBackColor)
             End Using
             Using AnswerCommon("selectedColorPanel", Sub(c) c.BackColor = Color.Blue)
-                Press(w, w.tbForeColor)
+                Press(w.tbForeColor)
             End Using
             Assert.Equal({Color.Green, Color.Blue}, {sheet.Cells(1, 1).BackColor, sheet.Cells(1, 1).ForeColor})
-            Press(w, w.tbRight)
+            Press(w.tbRight)
             Assert.Equal(CellHorizontalAlignment.Right, sheet.Cells(1, 1).HorizontalAlignment)
-            Press(w, w.tbCenter)
+            Press(w.tbCenter)
             Assert.Equal(CellHorizontalAlignment.Center, sheet.Cells(1, 1).HorizontalAlignment)
             Assert.False(w.tbRight.Pushed)
             Sel(w, 0, 0, 2, 2)
-            Press(w, w.tbSpan)
+            Press(w.tbSpan)
             Assert.Equal({2, 2}, {sheet.Cells(0, 0).RowSpan, sheet.Cells(0, 0).ColumnSpan})
-            Press(w, w.tbSpan)
+            Press(w.tbSpan)
             Assert.Equal(1, sheet.Cells(0, 0).RowSpan)
         End Using
     End Sub
-
-    ''' <summary>The property grid's row of the given label, at any depth.</summary>
-    Private Shared Function Item(ByVal grid As PropertyGrid, ByVal label As String) As GridItem
-        Dim root = grid.SelectedGridItem
-        Do While root.Parent IsNot Nothing
-            root = root.Parent
-        Loop
-        Dim find As Func(Of GridItem, GridItem) = Function(g) If(g.Label = label, g, g.GridItems.Cast(Of GridItem)().Select(find).FirstOrDefault(Function(x) x IsNot Nothing))
-        Return find(root)
-    End Function
 
     <Fact> Public Sub M8_AboutPropertyGridSelectorEditResetAndHelpTopics()
         Using w As MainForm = Open(New MainForm())
@@ -434,7 +365,7 @@ Public Class MainFormTests
             w.SelectedObject.SelectedIndex = 1
             Raise(w.SelectedObject, "OnSelectionChangeCommitted", EventArgs.Empty)
             Assert.Same(w.SpreadWrapper1.ActiveSheet, w.propGrid.SelectedObject)
-            Dim rows = Item(w.propGrid, "RowCount")
+            Dim rows = GridRow(w.propGrid, "RowCount")
             rows.GetType().GetMethod("SetValue").Invoke(rows, {7, Nothing})
             Assert.Equal(7, w.SpreadWrapper1.ActiveSheet.RowCount)
             w.propGrid.SelectedGridItem = rows
@@ -442,7 +373,7 @@ Public Class MainFormTests
             Assert.Equal(200, w.SpreadWrapper1.ActiveSheet.RowCount)
             Pick(w.MenuHelpFile)
             Dim seen As New List(Of String)
-            Using AnswerBoxes(seen)
+            Using Boxes(seen)
                 Raise(w.propGrid, "OnHelpRequested", New HelpEventArgs(Point.Empty))
                 Raise(w.SpreadWrapper1, "OnHelpRequested", New HelpEventArgs(Point.Empty))
             End Using

@@ -1,3 +1,5 @@
+Imports Xunit
+
 ''' <summary>
 ''' Drives the designer's windows as a user does: opens a window, and answers a modal dialog or
 ''' message box from a timer that ticks inside its modal loop.
@@ -37,5 +39,76 @@ Public Module Ui
     ''' <summary>A control of a form found by name at any depth.</summary>
     Public Function Find(Of T As Control)(ByVal parent As Control, ByVal name As String) As T
         Return CType(parent.Controls.Find(name, True)(0), T)
+    End Function
+
+    ''' <summary>Answers a dialog: sets it up (if setup is given), then clicks the named button.</summary>
+    Public Function Answer(ByVal formType As String, ByVal setup As Action(Of Form), ByVal ok As String) As IDisposable
+        Return WhenOpen(formType, Sub(f)
+                                      If setup IsNot Nothing Then setup(f)
+                                      Find(Of Button)(f, ok).PerformClick()
+                                  End Sub)
+    End Function
+
+    ''' <summary>Answers every message box with the result while in use, keeping their texts in seen.</summary>
+    Public Function Boxes(ByVal seen As List(Of String), Optional ByVal result As DialogResult = DialogResult.Yes) As IDisposable
+        Dim t As New System.Windows.Forms.Timer() With {.Interval = 20}
+        AddHandler t.Tick, Sub()
+                               For Each f As Form In Application.OpenForms.Cast(Of Form)().ToArray()
+                                   If f.GetType().Name = "MessageBoxForm" AndAlso f.Visible AndAlso f.DialogResult = DialogResult.None Then
+                                       seen.Add(CStr(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)))
+                                       f.DialogResult = result
+                                   End If
+                               Next
+                           End Sub
+        t.Start()
+        Return t
+    End Function
+
+    ''' <summary>Answers the next open or save file dialog with a file name.</summary>
+    Public Function AnswerFile(ByVal file As String) As IDisposable
+        Return WhenOpen("DialogForm", Sub(f)
+                                          Dim all = f.Controls.Cast(Of Control)()
+                                          all.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = file
+                                          all.OfType(Of Button)().First(Function(b) b.Text = "Open" OrElse b.Text = "Save").PerformClick()
+                                      End Sub)
+    End Function
+
+    ''' <summary>Calls a control's or menu item's protected On... method, as its event would.</summary>
+    Public Sub Raise(ByVal target As Object, ByVal method As String, ByVal e As EventArgs)
+        target.GetType().GetMethod(method, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance, Nothing, {e.GetType()}, Nothing).Invoke(target, {e})
+    End Sub
+
+    ''' <summary>Clicks a toolbar button, which must be offered, as the ToolBar does: a toggle button flips first.</summary>
+    Public Sub Press(ByVal b As ToolBarButton)
+        Assert.True(b.Enabled AndAlso b.Visible AndAlso b.Parent.Enabled, b.Tag & " offered")
+        If b.Style = ToolBarButtonStyle.ToggleButton Then b.Pushed = Not b.Pushed
+        Raise(b.Parent, "OnButtonClick", New ToolBarButtonClickEventArgs(b))
+    End Sub
+
+    ''' <summary>Chooses a menu item as a user does: each menu above it opens (its Popup runs) and must be offered, then the item.</summary>
+    Public Sub Pick(ByVal item As MenuItem)
+        Dim chain As New List(Of Menu)
+        Dim m As Menu = item
+        While m IsNot Nothing
+            chain.Insert(0, m)
+            m = If(TypeOf m Is MenuItem, CType(m, MenuItem).Parent, Nothing)
+        End While
+        For Each p As Menu In chain
+            If TypeOf p Is MenuItem Then Assert.True(CType(p, MenuItem).Enabled AndAlso CType(p, MenuItem).Visible, CType(p, MenuItem).Text & " offered")
+            If p IsNot item AndAlso (TypeOf p Is MenuItem OrElse TypeOf p Is ContextMenu) Then Raise(p, "OnPopup", EventArgs.Empty)
+        Next
+        item.PerformClick()
+    End Sub
+
+    ''' <summary>The property grid's row of a property, found from the grid's root.</summary>
+    Public Function GridRow(ByVal grid As PropertyGrid, ByVal label As String) As GridItem
+        Dim root As GridItem = grid.SelectedGridItem
+        Do While root.Parent IsNot Nothing : root = root.Parent : Loop
+        Dim all As New List(Of GridItem) From {root}, i As Integer = 0
+        Do Until all(i).Label = label AndAlso all(i).GridItemType = GridItemType.Property
+            all.AddRange(all(i).GridItems.Cast(Of GridItem)())
+            i += 1
+        Loop
+        Return all(i)
     End Function
 End Module

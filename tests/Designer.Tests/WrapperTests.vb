@@ -16,7 +16,7 @@ Public Class WrapperTests
                 Assert.Equal({TabStripPolicy.Never, TabStripPolicy.Always}, {sw.TabStripPolicy, base.TabStripPolicy})
                 sw.AllowDragDrop = False
                 sw.TabStripPolicy = TabStripPolicy.AsNeeded
-                MainFormTests.Pick(w.MenuFileApplyAll)
+                Pick(w.MenuFileApplyAll)
                 Assert.False(host.Spread.AllowDragDrop)
                 Assert.Equal({TabStripPolicy.AsNeeded, TabStripPolicy.Always}, {host.Spread.TabStripPolicy, base.TabStripPolicy})
             End Using
@@ -46,7 +46,7 @@ Public Class WrapperTests
                 Assert.Equal({"copied", 99.0F}, {sheet.Cells(1, 1).Value, sheet.Columns(1).Width})
                 Assert.Equal({False, True}, {sheet.ColumnHeaderVisible, CType(sheet, SheetView).ColumnHeaderVisible})
                 Assert.Equal({OperationMode.RowMode, OperationMode.Normal}, {sheet.OperationMode, CType(sheet, SheetView).OperationMode})
-                MainFormTests.Pick(w.MenuFileApplyAll)
+                Pick(w.MenuFileApplyAll)
             End Using
             Assert.False(host.Spread.ActiveSheet.ColumnHeaderVisible)
             Assert.Equal(OperationMode.RowMode, host.Spread.ActiveSheet.OperationMode)
@@ -67,8 +67,8 @@ Public Class WrapperTests
         Dim file = Path.Combine(Path.GetTempPath(), "w3" & Guid.NewGuid().ToString("N") & ".xml")
         Using w As MainForm = Open(New MainForm())
             w.SpreadWrapper1.ActiveSheet.Cells(0, 0).Value = "plain"
-            Using MainFormTests.AnswerFile(file)
-                MainFormTests.Pick(w.MenuFileSave)
+            Using AnswerFile(file)
+                Pick(w.MenuFileSave)
             End Using
         End Using
         Dim text = IO.File.ReadAllText(file)
@@ -81,7 +81,7 @@ Public Class WrapperTests
         Using host As HostExample.HostForm = Open(New HostExample.HostForm())
             Using w As MainForm = Open(New MainForm(host.Spread))
                 w.SpreadWrapper1.ActiveSheet.Cells(0, 0).Value = "streamed"
-                MainFormTests.Pick(w.MenuFileApplyAll)
+                Pick(w.MenuFileApplyAll)
             End Using
             Assert.Equal(GetType(SheetView), host.Spread.ActiveSheet.GetType())
             Assert.Equal("streamed", host.Spread.ActiveSheet.Cells(0, 0).Value)
