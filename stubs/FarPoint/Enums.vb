@@ -121,8 +121,6 @@ Namespace FarPoint.Win.Spread.Model
     End Enum
     Public Enum SheetStyleModelEventType
         CellsChanged
-        RowsChanged
-        ColumnsChanged
         ChangeAll
     End Enum
 End Namespace

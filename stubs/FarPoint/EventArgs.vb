@@ -21,10 +21,6 @@ Namespace FarPoint.Win.Spread
 
     Public Class ActiveSheetChangingEventArgs
         Inherits CancelEventArgs
-        Public Sub New(ByVal activatedSheetIndex As Integer)
-            Me.ActivatedSheetIndex = activatedSheetIndex
-        End Sub
-        Public ReadOnly Property ActivatedSheetIndex() As Integer
     End Class
 
     Public Class SelectionChangingEventArgs
@@ -74,12 +70,11 @@ Namespace FarPoint.Win.Spread
 
     Public Class EditorNotifyEventArgs
         Inherits EventArgs
-        Public Sub New(ByVal row As Integer, ByVal column As Integer, ByVal editingControl As Control)
-            Me.Row = row : Me.Column = column : Me.EditingControl = editingControl
+        Public Sub New(ByVal row As Integer, ByVal column As Integer)
+            Me.Row = row : Me.Column = column
         End Sub
         Public ReadOnly Property Row() As Integer
         Public ReadOnly Property Column() As Integer
-        Public ReadOnly Property EditingControl() As Control
     End Class
 
     Public Class ColumnWidthChangedEventArgs

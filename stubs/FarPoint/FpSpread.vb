@@ -62,7 +62,7 @@ Namespace FarPoint.Win.Spread
         ''' <summary>Makes a sheet the active one, raising ActiveSheetChanging (which may cancel) and ActiveSheetChanged (not between BeginInit and EndInit).</summary>
         Private Sub Activate(ByVal sheet As SheetView)
             If sheet Is _active Then Return
-            Dim e As New ActiveSheetChangingEventArgs(_sheets.IndexOf(sheet))
+            Dim e As New ActiveSheetChangingEventArgs()
             If _active IsNot Nothing Then
                 RaiseEvent ActiveSheetChanging(Me, e)
                 If e.Cancel AndAlso _sheets.Contains(_active) Then Return

@@ -313,7 +313,7 @@ Namespace FarPoint.Win.Spread
             If editor Is Nothing Then
                 editor = New CellEditor() With {.BorderStyle = BorderStyle.None, .Visible = False}
                 Controls.Add(editor)
-                AddHandler editor.TextChanged, Sub(o, e) If EditMode Then OnEditChange(New EditorNotifyEventArgs(editRow, editColumn, editor))
+                AddHandler editor.TextChanged, Sub(o, e) If EditMode Then OnEditChange(New EditorNotifyEventArgs(editRow, editColumn))
                 AddHandler editor.KeyDown, AddressOf EditorKeyDown
                 AddHandler editor.Leave, Sub(o, e) EndEdit(True)
             End If
