@@ -7,26 +7,6 @@ Imports Xunit
 Public Class DesignerMainCellTests
     Private Const Inst As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance
 
-    ''' <summary>
-    ''' Presses a mouse button on the spread over a cell (row and column), a row header (column -1),
-    ''' a column header (row -1) or the corner (both -1), and lets it go over the cell toRow, toColumn.
-    ''' </summary>
-    Private Shared Sub Mouse(ByVal w As DesignerMain, ByVal row As Integer, ByVal column As Integer, Optional ByVal toRow As Integer = -2, Optional ByVal toColumn As Integer = -2, Optional ByVal button As MouseButtons = MouseButtons.Left)
-        Dim sw As FpSpread = w.SpreadWrapper1
-        Dim at = Function(r As Integer, c As Integer)
-                     sw.GetSheetTabRectangle(0)
-                     Dim rc As Rectangle = CType(GetType(FpSpread).GetMethod("CellRect", Inst).Invoke(sw, {Math.Max(r, 0), Math.Max(c, 0)}), Rectangle)
-                     Assert.True(rc.Width > 0 AndAlso rc.Height > 0, "cell shown")
-                     Return New Point(If(c < 0, 3, rc.X + rc.Width \ 2), If(r < 0, 3, rc.Y + rc.Height \ 2))
-                 End Function
-        Dim p As Point = at(row, column)
-        Dim q As Point = If(toRow = -2, p, at(toRow, toColumn))
-        GetType(Control).GetMethod("OnMouseDown", Inst).Invoke(sw, {New MouseEventArgs(button, 1, p.X, p.Y, 0)})
-        If q <> p Then GetType(Control).GetMethod("OnMouseMove", Inst).Invoke(sw, {New MouseEventArgs(button, 0, q.X, q.Y, 0)})
-        GetType(Control).GetMethod("OnMouseUp", Inst).Invoke(sw, {New MouseEventArgs(button, 1, q.X, q.Y, 0)})
-        Application.DoEvents()
-    End Sub
-
     ''' <summary>Answers the next font or colour dialog: its component gets the value, then OK.</summary>
     Private Shared Function AnswerCommon(ByVal setup As Action(Of Object)) As IDisposable
         Return WhenOpen("DialogForm", Sub(f)
@@ -56,21 +36,21 @@ Public Class DesignerMainCellTests
         Using w As DesignerMain = Open(New DesignerMain())
             Dim s As SheetView = w.SpreadWrapper1.ActiveSheet
             s.Cells(0, 0).Value = "a" : s.Cells(1, 0).Value = "b"
-            Mouse(w, 0, 0, 1, 0)
+            Mouse(w.SpreadWrapper1, 0, 0, 1, 0)
             Pick(w.menuEdit_Copy)
-            Mouse(w, 0, 2)
+            Mouse(w.SpreadWrapper1, 0, 2)
             Pick(w.menuEdit_PasteData)
             Assert.Equal({"a", "b"}, {s.Cells(0, 2).Value, s.Cells(1, 2).Value})
-            Mouse(w, 0, 3)
+            Mouse(w.SpreadWrapper1, 0, 3)
             Pick(w.menuContext_PasteAsLink)
             Assert.Equal("$A$2", s.Cells(1, 3).Formula)
-            Mouse(w, 0, 2, 1, 2)
+            Mouse(w.SpreadWrapper1, 0, 2, 1, 2)
             Press(w.tbnCut)
             Assert.Null(s.Cells(0, 2).Value)
-            Mouse(w, 3, 1)
+            Mouse(w.SpreadWrapper1, 3, 1)
             Press(w.tbnPaste)
             Assert.Equal("b", s.Cells(4, 1).Value)
-            Mouse(w, 4, -1, button:=MouseButtons.Right)
+            Mouse(w.SpreadWrapper1, 4, -1, button:=MouseButtons.Right)
             Pick(w.menuContext_Clear)
             Assert.Null(s.Cells(4, 1).Value)
             Assert.Equal("a", s.Cells(0, 0).Value)
@@ -81,7 +61,7 @@ Public Class DesignerMainCellTests
         Using w As DesignerMain = Open(New DesignerMain())
             Dim s As SheetView = w.SpreadWrapper1.ActiveSheet
             s.Cells(0, 0).Value = "a" : s.Cells(3, 2).Value = 0
-            Mouse(w, 5, 5)
+            Mouse(w.SpreadWrapper1, 5, 5)
             Dim seen As New List(Of String)
             Using Boxes(seen, DialogResult.No)
                 Pick(w.menuEdit_SelectAllCells)
@@ -104,7 +84,7 @@ Public Class DesignerMainCellTests
         Using w As DesignerMain = Open(New DesignerMain())
             Dim s As SheetView = w.SpreadWrapper1.ActiveSheet
             s.Cells(0, 0).Value = "a" : s.Cells(3, 2).Value = "b"
-            Mouse(w, 0, 0)
+            Mouse(w.SpreadWrapper1, 0, 0)
             s.AddSelection(3, 2, 1, 1)
             Dim seen As New List(Of String)
             Using Boxes(seen, DialogResult.OK)
@@ -119,12 +99,12 @@ Public Class DesignerMainCellTests
     <Fact> Public Sub D9_CurrencyOnAColumnThroughTheDialogThenClear()
         Using w As DesignerMain = Open(New DesignerMain())
             Dim s As SheetView = w.SpreadWrapper1.ActiveSheet
-            Mouse(w, -1, 1, button:=MouseButtons.Right)
+            Mouse(w.SpreadWrapper1, -1, 1, button:=MouseButtons.Right)
             Using Answer("CellTypeDlg", Sub(f) CType(f, CellTypeDlg).ct_cny_DecimalPlaces.Value = 3, "ct_OKButton")
                 Pick(w.menuContext_Currency)
             End Using
             Assert.Equal(3, CType(s.Columns(1).CellType, CellType.CurrencyCellType).DecimalPlaces)
-            Mouse(w, -1, 1, button:=MouseButtons.Right)
+            Mouse(w.SpreadWrapper1, -1, 1, button:=MouseButtons.Right)
             Pick(w.menuContext_ClearCellType)
             Assert.True(w.menuContext_Currency.Checked)
             Assert.Null(s.Columns(1).CellType)
@@ -134,12 +114,12 @@ Public Class DesignerMainCellTests
     <Fact> Public Sub D9_TheDialogWritesRowsAndCellsWithTheirData()
         Using w As DesignerMain = Open(New DesignerMain())
             Dim s As SheetView = w.SpreadWrapper1.ActiveSheet
-            Mouse(w, 2, -1)
+            Mouse(w.SpreadWrapper1, 2, -1)
             Using Answer("CellTypeDlg", Sub(f) Exit Sub, "ct_OKButton")
                 Press(w.tbnCellNumber)
             End Using
             Assert.IsType(Of CellType.NumberCellType)(s.Rows(2).CellType)
-            Mouse(w, 0, 0, 0, 1)
+            Mouse(w.SpreadWrapper1, 0, 0, 0, 1)
             Using Answer("CellTypeDlg", Sub(f) CType(f, CellTypeDlg).ct_lbl_Caption.Text = "cap", "ct_OKButton")
                 Pick(w.menu_Celltypes_Label)
             End Using
@@ -153,7 +133,7 @@ Public Class DesignerMainCellTests
     <Fact> Public Sub D10_BordersOutlineInsideAndNone()
         Using w As DesignerMain = Open(New DesignerMain())
             Dim s As SheetView = w.SpreadWrapper1.ActiveSheet
-            Mouse(w, 1, 1, 2, 2)
+            Mouse(w.SpreadWrapper1, 1, 1, 2, 2)
             Dim preset = Function(name As String) Answer("BorderEditor", Sub(f)
                                                                              Find(Of ListView)(f, "ListView_Style").Items(1).Selected = True
                                                                              Find(Of Button)(f, name).PerformClick()
@@ -176,17 +156,17 @@ Public Class DesignerMainCellTests
     <Fact> Public Sub D10_SpanAndLockTheSelection()
         Using w As DesignerMain = Open(New DesignerMain())
             Dim s As SheetView = w.SpreadWrapper1.ActiveSheet
-            Mouse(w, 1, 1)
+            Mouse(w.SpreadWrapper1, 1, 1)
             Press(w.tbnSpan)
             Assert.False(w.tbnSpan.Pushed)
-            Mouse(w, 1, 1, 2, 2)
+            Mouse(w.SpreadWrapper1, 1, 1, 2, 2)
             Press(w.tbnSpan)
             Assert.Equal({2, 2}, {s.Cells(1, 1).RowSpan, s.Cells(1, 1).ColumnSpan})
             Pick(w.menu_CellsSpan)
             Assert.Equal({1, 1}, {s.Cells(1, 1).RowSpan, s.Cells(1, 1).ColumnSpan})
             Pick(w.menu_CellsLock)
             Assert.True(s.Cells(2, 2).Locked)
-            Mouse(w, -1, 3)
+            Mouse(w.SpreadWrapper1, -1, 3)
             Press(w.tbnLock)
             Assert.True(s.Columns(3).Locked)
         End Using
@@ -195,7 +175,7 @@ Public Class DesignerMainCellTests
     <Fact> Public Sub D10_SpanAndLockRefuseSeveralRangesAndLeaveTheirButtonsUp()
         Using w As DesignerMain = Open(New DesignerMain())
             Dim s As SheetView = w.SpreadWrapper1.ActiveSheet
-            Mouse(w, 0, 0, 1, 1)
+            Mouse(w.SpreadWrapper1, 0, 0, 1, 1)
             s.AddSelection(3, 3, 1, 1)
             Dim seen As New List(Of String)
             Using Boxes(seen, DialogResult.OK)
@@ -210,7 +190,7 @@ Public Class DesignerMainCellTests
     <Fact> Public Sub D11_FontColoursStyleAndAlignment()
         Using w As DesignerMain = Open(New DesignerMain())
             Dim s As SheetView = w.SpreadWrapper1.ActiveSheet
-            Mouse(w, 0, 0, 1, 1)
+            Mouse(w.SpreadWrapper1, 0, 0, 1, 1)
             Using AnswerCommon(Sub(d) d.Font = New Font(FontFamily.GenericSerif, 14))
                 Press(w.tbnFont)
             End Using
@@ -230,7 +210,7 @@ Public Class DesignerMainCellTests
             Assert.False(w.tbnLeft.Pushed)
             Press(w.tbnRight)
             Assert.Equal(CellHorizontalAlignment.General, s.Cells(0, 0).HorizontalAlignment)
-            Mouse(w, -1, 2)
+            Mouse(w.SpreadWrapper1, -1, 2)
             Press(w.tbnCenter)
             Assert.Equal(CellHorizontalAlignment.Center, s.Columns(2).HorizontalAlignment)
         End Using
@@ -240,7 +220,7 @@ Public Class DesignerMainCellTests
         Using w As DesignerMain = Open(New DesignerMain())
             Dim s As SheetView = w.SpreadWrapper1.ActiveSheet
             s.Cells(2, 0).Value = "x"
-            Mouse(w, 1, -1, button:=MouseButtons.Right)
+            Mouse(w.SpreadWrapper1, 1, -1, button:=MouseButtons.Right)
             Using Answer("TextInput", Sub(f) CType(f, TextInput).TextInputInputBox.Text = "2", "TextInputOkBtn")
                 Pick(w.menuContext_Insert)
             End Using
@@ -263,7 +243,7 @@ Public Class DesignerMainCellTests
             Dim s As SheetView = w.SpreadWrapper1.ActiveSheet
             s.Cells(0, 3).Value = "x"
             s.Cells(0, 1).Value = "a text much wider than its column"
-            Mouse(w, -1, 2)
+            Mouse(w.SpreadWrapper1, -1, 2)
             Using Answer("TextInput", Sub(f) CType(f, TextInput).TextInputInputBox.Text = "2", "TextInputOkBtn")
                 Pick(w.menuFormat_ColumnsInsert)
             End Using
@@ -276,7 +256,7 @@ Public Class DesignerMainCellTests
                 Pick(w.menuFormat_ColumnsWidth)
             End Using
             Assert.Equal(90.0F, s.Columns(2).Width)
-            Mouse(w, -1, 1)
+            Mouse(w.SpreadWrapper1, -1, 1)
             Dim before As Single = s.Columns(1).Width
             Pick(w.menuFormat_ColumnsAutoFit)
             Assert.True(s.Columns(1).Width > before)
@@ -288,30 +268,30 @@ Public Class DesignerMainCellTests
             Dim s As SheetView = w.SpreadWrapper1.ActiveSheet
             Dim changes As Integer = 0
             AddHandler w.SpreadWrapper1.SheetChanged, Sub() changes += 1
-            Mouse(w, 0, 0)
+            Mouse(w.SpreadWrapper1, 0, 0)
             Pick(w.menuFormat_Cells) ' the Format menu seen with a cell selected and no row hidden
             For Each r As Integer In {1, 5}
-                Mouse(w, r, -1)
+                Mouse(w.SpreadWrapper1, r, -1)
                 Pick(w.menuFormat_RowsHide)
             Next
             changes = 0
             s.Cells(0, 0).Value = "typed" ' sheet changes are reported again after the hiding
             Assert.True(changes > 0)
-            Mouse(w, 0, -1, 2, -1)
+            Mouse(w.SpreadWrapper1, 0, -1, 2, -1)
             Pick(w.menuFormat_RowsUnHideSelection)
             Assert.Equal({True, False}, {s.Rows(1).Visible, s.Rows(5).Visible})
             Using Answer("TextInput", Sub(f) CType(f, TextInput).TextInputInputBox.Text = "6", "TextInputOkBtn")
                 Pick(w.menuFormat_RowsUnHideSpecific)
             End Using
             Assert.True(s.Rows(5).Visible)
-            Mouse(w, -1, 1, -1, 3)
+            Mouse(w.SpreadWrapper1, -1, 1, -1, 3)
             Pick(w.menuFormat_ColumnsHide)
-            Mouse(w, -1, 0)
+            Mouse(w.SpreadWrapper1, -1, 0)
             Using Answer("TextInput", Sub(f) CType(f, TextInput).TextInputInputBox.Text = "C", "TextInputOkBtn")
                 Pick(w.menuFormat_ColumnsUnHideSpecific)
             End Using
             Assert.Equal({False, True, False}, {s.Columns(1).Visible, s.Columns(2).Visible, s.Columns(3).Visible})
-            Mouse(w, -1, 0, button:=MouseButtons.Right)
+            Mouse(w.SpreadWrapper1, -1, 0, button:=MouseButtons.Right)
             Pick(w.menuContext_UnHideAllHidden)
             Assert.Equal({True, True, True}, {s.Columns(1).Visible, s.Columns(2).Visible, s.Columns(3).Visible})
         End Using
@@ -320,7 +300,7 @@ Public Class DesignerMainCellTests
     <Fact> Public Sub D13_HeadersThroughTheHeaderEditor()
         Using w As DesignerMain = Open(New DesignerMain())
             Dim s As SheetView = w.SpreadWrapper1.ActiveSheet
-            Mouse(w, -1, 2)
+            Mouse(w.SpreadWrapper1, -1, 2)
             Using a = Answer("HeaderEditForm", Sub(f)
                                                CType(f, HeaderEditForm).FpSpread1.ActiveSheet.Cells(0, 0).Text = "Price"
                                                CType(f, HeaderEditForm).SizeTextBox.Text = "30"
@@ -329,7 +309,7 @@ Public Class DesignerMainCellTests
             End Using
             Assert.Equal("Price", s.ColumnHeader.Cells(0, 2).Text)
             Assert.Equal(30.0F, s.ColumnHeader.Rows(0).Height)
-            Mouse(w, 3, -1, 4, -1)
+            Mouse(w.SpreadWrapper1, 3, -1, 4, -1)
             Using Answer("HeaderEditForm", Sub(f) CType(f, HeaderEditForm).FpSpread1.ActiveSheet.Cells(0, 0).Text = "Total", "HeaderOKBtn")
                 Pick(w.menuContext_Headers)
             End Using
@@ -341,7 +321,7 @@ Public Class DesignerMainCellTests
     <Fact> Public Sub D13_AHeaderEditIsKeptWhenTheSpinnerMovesToTheNextHeader()
         Using w As DesignerMain = Open(New DesignerMain())
             Dim s As SheetView = w.SpreadWrapper1.ActiveSheet
-            Mouse(w, -1, 1, -1, 2)
+            Mouse(w.SpreadWrapper1, -1, 1, -1, 2)
             Dim seen As New List(Of String)
             Using a = Answer("HeaderEditForm", Sub(f)
                                                    SetInGrid(CType(f, HeaderEditForm), "Text", "One")

@@ -11,13 +11,6 @@ Public Class DesignerMainSheetTests
         Raise(spread, "OnMouseUp", e)
         Application.DoEvents()
     End Sub
-    ''' <summary>Clicks the middle of a data cell of the active sheet (no scrolling, zoom 1); -1 for a header.</summary>
-    Private Shared Sub ClickCell(ByVal spread As FpSpread, ByVal row As Integer, ByVal column As Integer)
-        Dim s As SheetView = spread.ActiveSheet, x As Single = s.RowHeader.Columns(0).Width, y As Single = s.ColumnHeader.Rows(0).Height
-        x = If(column < 0, x / 2, x + Enumerable.Range(0, column).Sum(Function(c) s.Columns(c).Width) + s.Columns(column).Width / 2)
-        y = If(row < 0, y / 2, y + Enumerable.Range(0, row).Sum(Function(r) s.Rows(r).Height) + s.Rows(row).Height / 2)
-        MouseAt(spread, New Point(CInt(x), CInt(y)))
-    End Sub
     Private Shared Function Column0(ByVal s As SheetView) As Object()
         Return Enumerable.Range(0, 3).Select(Function(r) s.GetValue(r, 0)).ToArray()
     End Function
@@ -33,7 +26,7 @@ Public Class DesignerMainSheetTests
     <Fact> Public Sub PropertyGridShowsTheChosenItemEditsItRefusesABlankSheetNameAndResets()
         Using w As DesignerMain = Open(New DesignerMain())
             Dim sw As FpSpread = w.SpreadWrapper1, g As PropertyGrid = w.propGrid
-            ClickCell(sw, 1, 1)
+            Mouse(sw, 1, 1)
             w.cboSelect.SelectedIndex = 0
             Assert.Same(sw, g.SelectedObject)
             Edit(g, "BackColor", Color.Red)
@@ -146,7 +139,7 @@ Public Class DesignerMainSheetTests
     <Fact> Public Sub FreezeFramesThroughTheClickedCellAndUnfreezes()
         Using w As DesignerMain = Open(New DesignerMain())
             Dim s As SheetView = w.SpreadWrapper1.ActiveSheet
-            ClickCell(w.SpreadWrapper1, 2, 1)
+            Mouse(w.SpreadWrapper1, 2, 1)
             w.menuFormat_FrozenFrame.PerformClick()
             Assert.Equal({3, 2}, {s.FrozenRowCount, s.FrozenColumnCount})
             w.menuFormat_UnfrozenFrame.PerformClick()
@@ -157,9 +150,9 @@ Public Class DesignerMainSheetTests
     <Fact> Public Sub FreezeOnAHeaderFreezesItsAxisOnlyAndOnTheSheetNothing()
         Using w As DesignerMain = Open(New DesignerMain())
             Dim s As SheetView = w.SpreadWrapper1.ActiveSheet
-            ClickCell(w.SpreadWrapper1, -1, 2)
+            Mouse(w.SpreadWrapper1, -1, 2)
             w.menuFormat_FrozenFrame.PerformClick()
-            ClickCell(w.SpreadWrapper1, 1, -1)
+            Mouse(w.SpreadWrapper1, 1, -1)
             w.menuFormat_FrozenFrame.PerformClick()
             Assert.Equal({2, 3}, {s.FrozenRowCount, s.FrozenColumnCount})
             w.menuFormat_UnfrozenFrame.PerformClick()
@@ -192,7 +185,7 @@ Public Class DesignerMainSheetTests
                 Press(w.tbnSortDec)
             End Using
             Assert.Equal(New Object() {1, 2, 3}, Column0(s))
-            ClickCell(w.SpreadWrapper1, -1, 0)
+            Mouse(w.SpreadWrapper1, -1, 0)
             Press(w.tbnSortDec)
             Assert.Equal(New Object() {3, 2, 1}, Column0(s))
         End Using
@@ -217,7 +210,7 @@ Public Class DesignerMainSheetTests
     <Fact> Public Sub FormulaBarSetsCancelsAndTakesTheFormulaEditorsText()
         Using w As DesignerMain = Open(New DesignerMain())
             Dim s As SheetView = w.SpreadWrapper1.ActiveSheet
-            ClickCell(w.SpreadWrapper1, 1, 1)
+            Mouse(w.SpreadWrapper1, 1, 1)
             w.txtEdit.Text = "=SUM(A1:A2)"
             Raise(w.txtEdit, "OnKeyDown", New KeyEventArgs(Keys.Enter))
             Assert.Equal("SUM(A1:A2)", s.Cells(1, 1).Formula)
@@ -230,7 +223,7 @@ Public Class DesignerMainSheetTests
             Assert.Equal("=A1*2", w.txtEdit.Text)
             Press(w.tbnSet)
             Assert.Equal("A1*2", s.Cells(1, 1).Formula)
-            ClickCell(w.SpreadWrapper1, 1, 1)
+            Mouse(w.SpreadWrapper1, 1, 1)
             Assert.Equal("=A1*2", w.txtEdit.Text)
             Press(w.tbnCancel)
             Assert.Equal({"", ""}, {w.txtEdit.Text, s.Cells(1, 1).Formula})
@@ -240,11 +233,11 @@ Public Class DesignerMainSheetTests
     <Fact> Public Sub FormulaBarSetsAWholeColumnAndLeavesAWholeSheetSelectionAlone()
         Using w As DesignerMain = Open(New DesignerMain())
             Dim s As SheetView = w.SpreadWrapper1.ActiveSheet
-            ClickCell(w.SpreadWrapper1, -1, 2)
+            Mouse(w.SpreadWrapper1, -1, 2)
             w.txtEdit.Text = "=1+1"
             Press(w.tbnSet)
             Assert.Equal("1+1", s.Columns(2).Formula)
-            ClickCell(w.SpreadWrapper1, -1, -1)
+            Mouse(w.SpreadWrapper1, -1, -1)
             w.txtEdit.Text = "=2"
             Press(w.tbnSet)
             Assert.Equal({"1+1", Nothing, ""}, {s.Columns(2).Formula, s.Columns(3).Formula, s.Cells(0, 0).Formula})
@@ -280,17 +273,17 @@ Public Class DesignerMainSheetTests
             Dim s As SheetView = w.SpreadWrapper1.ActiveSheet
             s.Cells(1, 2).Font = New Font(w.SpreadWrapper1.Font, FontStyle.Bold)
             s.Cells(1, 2).HorizontalAlignment = CellHorizontalAlignment.Center
-            ClickCell(w.SpreadWrapper1, 1, 2)
+            Mouse(w.SpreadWrapper1, 1, 2)
             Assert.Equal({"Cells", "Selection (1,2)(1,2)", "C2"}, {w.sbpSelect.Text, w.sbpRange.Text, w.lblCellPos.Text})
             Assert.Equal({True, False, True, False}, {w.tbnBold.Pushed, w.tbnItalic.Pushed, w.tbnCenter.Pushed, w.tbnLeft.Pushed})
-            ClickCell(w.SpreadWrapper1, 0, 0)
+            Mouse(w.SpreadWrapper1, 0, 0)
             Assert.Equal({False, False}, {w.tbnBold.Pushed, w.tbnCenter.Pushed})
             s.ReferenceStyle = Model.ReferenceStyle.R1C1
-            ClickCell(w.SpreadWrapper1, -1, 2)
+            Mouse(w.SpreadWrapper1, -1, 2)
             Assert.Equal({"Column", "Selection (-1,2)(-1,2)"}, {w.sbpSelect.Text, w.sbpRange.Text})
-            ClickCell(w.SpreadWrapper1, 3, -1)
+            Mouse(w.SpreadWrapper1, 3, -1)
             Assert.Equal({"Row", "Selection (3,-1)(3,-1)", "R4C1"}, {w.sbpSelect.Text, w.sbpRange.Text, w.lblCellPos.Text})
-            ClickCell(w.SpreadWrapper1, -1, -1)
+            Mouse(w.SpreadWrapper1, -1, -1)
             Assert.Equal({"Sheet(" & s.SheetName & ")", "R1C1"}, {w.sbpSelect.Text, w.lblCellPos.Text})
         End Using
     End Sub

@@ -17,24 +17,6 @@ Public Class MainFormTests
                                       End Sub)
     End Function
 
-    ''' <summary>The mouse over a cell of the active sheet (a header for -1), pressed with the given button.</summary>
-    Private Shared Function At(ByVal w As MainForm, ByVal r As Integer, ByVal c As Integer, Optional ByVal button As MouseButtons = MouseButtons.Left) As MouseEventArgs
-        Dim sheet = w.SpreadWrapper1.ActiveSheet
-        Dim x = Enumerable.Range(0, sheet.RowHeader.ColumnCount).Sum(Function(i) sheet.RowHeader.Columns(i).Width)
-        Dim y = Enumerable.Range(0, sheet.ColumnHeader.RowCount).Sum(Function(i) sheet.ColumnHeader.Rows(i).Height)
-        x = If(c = -1, x / 2, x + Enumerable.Range(0, c).Where(Function(i) sheet.Columns(i).Visible).Sum(Function(i) sheet.Columns(i).Width) + 3)
-        y = If(r = -1, y / 2, y + Enumerable.Range(0, r).Where(Function(i) sheet.Rows(i).Visible).Sum(Function(i) sheet.Rows(i).Height) + 3)
-        Return New MouseEventArgs(button, 1, CInt(x), CInt(y), 0)
-    End Function
-
-    ''' <summary>Selects one block of the active sheet with the mouse, as a user does: press on its first cell (a header for -1), drag to its last.</summary>
-    Private Shared Sub Sel(ByVal w As MainForm, ByVal row As Integer, ByVal col As Integer, ByVal rows As Integer, ByVal cols As Integer)
-        Raise(w.SpreadWrapper1, "OnMouseDown", At(w, row, col))
-        Dim last = At(w, If(row = -1, -1, row + rows - 1), If(col = -1, -1, col + cols - 1))
-        Raise(w.SpreadWrapper1, "OnMouseMove", last)
-        Raise(w.SpreadWrapper1, "OnMouseUp", last)
-    End Sub
-
     <Fact> Public Sub M1_SaveResetOpenRoundTripsTheLayout()
         Dim file = Path.Combine(dir, "a.xml")
         Using w As MainForm = Open(New MainForm())
@@ -170,10 +152,10 @@ Public Class MainFormTests
             sheet.Cells(0, 0).Value = 5
             sheet.Cells(0, 0).BackColor = Color.Red
             sheet.Cells(0, 1).Formula = "A1*2"
-            Sel(w, 0, 0, 1, 2)
+            Mouse(w.SpreadWrapper1, 0, 0, 0, 1)
             Pick(w.MenuEditCopy)
             Dim paste = Sub(row As Integer, item As MenuItem)
-                            Sel(w, row, 0, 1, 1)
+                            Mouse(w.SpreadWrapper1, row, 0, row, 0)
                             Pick(item)
                         End Sub
             paste(2, w.MenuEditPasteAll)
@@ -184,12 +166,12 @@ Public Class MainFormTests
             Assert.Equal({"5", "5", "", "5", "5"}, Enumerable.Range(2, 5).Select(Function(r) sheet.Cells(r, 0).Text).ToArray())
             Assert.Equal({Color.Red, Color.Empty, Color.Red, Color.Empty, Color.Empty}, Enumerable.Range(2, 5).Select(Function(r) sheet.Cells(r, 0).BackColor).ToArray())
             Assert.Equal({"A1*2", "", "", "A1*2", "$B$1"}, Enumerable.Range(2, 5).Select(Function(r) If(sheet.Cells(r, 1).Formula, "")).ToArray())
-            Sel(w, 0, 0, 1, 1)
+            Mouse(w.SpreadWrapper1, 0, 0, 0, 0)
             Pick(w.MenuEditCut)
             paste(8, w.MenuEditPasteAll)
             Assert.Null(sheet.Cells(0, 0).Value)
             Assert.Equal(5, sheet.Cells(8, 0).Value)
-            Sel(w, 2, 0, 2, 2)
+            Mouse(w.SpreadWrapper1, 2, 0, 3, 1)
             Pick(w.MenuEditClear)
             Assert.Null(sheet.Cells(3, 0).Value)
             Assert.Equal("5", sheet.Cells(5, 0).Text)
@@ -251,7 +233,7 @@ Public Class MainFormTests
         Using w As MainForm = Open(New MainForm())
             Dim sheet = w.SpreadWrapper1.ActiveSheet
             sheet.Cells(1, 0).Value = "r1"
-            Sel(w, 1, -1, 2, -1)
+            Mouse(w.SpreadWrapper1, 1, -1, 2, -1)
             Pick(w.MenuFormatRowsInsert)
             Assert.Equal("r1", sheet.Cells(3, 0).Value)
             Pick(w.MenuFormatRowsDelete)
@@ -264,7 +246,7 @@ Public Class MainFormTests
             Pick(w.MenuFormatRowsAutoFit)
             Assert.Equal(sheet.GetPreferredRowHeight(1), sheet.Rows(1).Height)
             Assert.True(sheet.Rows(1).Height > 33)
-            Sel(w, -1, 2, -1, 1)
+            Mouse(w.SpreadWrapper1, -1, 2, -1, 2)
             Pick(w.MenuFormatColumnsInsert)
             Pick(w.MenuFormatColumnsDelete)
             Using Answer("RowHeightDlg", Sub(f) Find(Of TextBox)(f, "InputRowHeight").Text = "120", "RowHeightOK")
@@ -290,20 +272,20 @@ Public Class MainFormTests
         Using w As MainForm = Open(New MainForm())
             Dim sheet = w.SpreadWrapper1.ActiveSheet
             Dim shown = Function() Enumerable.Range(0, 6).Select(Function(i) sheet.Rows(i).Visible).ToArray()
-            Sel(w, 1, -1, 2, -1)
+            Mouse(w.SpreadWrapper1, 1, -1, 2, -1)
             Pick(w.MenuFormatRowsHide)
-            Sel(w, 4, -1, 1, -1)
+            Mouse(w.SpreadWrapper1, 4, -1, 4, -1)
             Pick(w.MenuFormatRowsHide)
             Using Answer("TextInput", Sub(f) Find(Of TextBox)(f, "TextInputInputBox").Text = "2", "TextInputOkBtn")
                 Pick(w.MenuRowsUnhideSpecific)
             End Using
             Assert.Equal({True, False, True, True, False, True}, shown())
-            Sel(w, 0, -1, 4, -1)
+            Mouse(w.SpreadWrapper1, 0, -1, 3, -1)
             Pick(w.MenuRowsUnhideLast)
             Assert.Equal({True, True, True, True, False, True}, shown())
             Pick(w.MenuRowsUnhideAll)
             Assert.All(shown(), Sub(v) Assert.True(v))
-            Sel(w, -1, 3, -1, 2)
+            Mouse(w.SpreadWrapper1, -1, 3, -1, 4)
             Pick(w.MenuFormatColumnsHide)
             Using Answer("TextInput", Sub(f) Find(Of TextBox)(f, "TextInputInputBox").Text = "E", "TextInputOkBtn")
                 Pick(w.MenuColumnsUnhideSpecific)
@@ -319,7 +301,7 @@ Public Class MainFormTests
             Dim sheet = w.SpreadWrapper1.ActiveSheet
             Dim col = Function() Enumerable.Range(0, 3).Select(Function(r) CInt(sheet.Cells(r, 0).Value)).ToArray()
             sheet.Cells(0, 0).Value = 3 : sheet.Cells(1, 0).Value = 1 : sheet.Cells(2, 0).Value = 2
-            Sel(w, 0, 0, 3, 2)
+            Mouse(w.SpreadWrapper1, 0, 0, 2, 1)
             Assert.True(w.tbSortAscending.Enabled)
             Press(w.tbSortDescending)
             Assert.Equal({3, 2, 1}, col())
@@ -327,7 +309,7 @@ Public Class MainFormTests
                 Pick(w.MenuFormatSortDlg)
             End Using
             Assert.Equal({1, 2, 3}, col())
-            Sel(w, 1, 1, 1, 1)
+            Mouse(w.SpreadWrapper1, 1, 1, 1, 1)
             Using AnswerCommon("fontsizeListBox", Sub(c) CType(c, ListBox).SelectedItem = CType(c, ListBox).Items.Cast(Of Object)().First(Function(i) i.ToString() = "20"))
                 Press(w.tbFont)
             End Using
@@ -344,7 +326,7 @@ Public Class MainFormTests
             Press(w.tbCenter)
             Assert.Equal(CellHorizontalAlignment.Center, sheet.Cells(1, 1).HorizontalAlignment)
             Assert.False(w.tbRight.Pushed)
-            Sel(w, 0, 0, 2, 2)
+            Mouse(w.SpreadWrapper1, 0, 0, 1, 1)
             Press(w.tbSpan)
             Assert.Equal({2, 2}, {sheet.Cells(0, 0).RowSpan, sheet.Cells(0, 0).ColumnSpan})
             Press(w.tbSpan)
@@ -388,7 +370,7 @@ Public Class MainFormTests
             Dim sheet = w.SpreadWrapper1.ActiveSheet
             sheet.Cells(1, 1).Value = "b2"
             Dim context = Sub(r As Integer, c As Integer, item As MenuItem)
-                              Raise(w.SpreadWrapper1, "OnMouseDown", At(w, r, c, MouseButtons.Right))
+                              Mouse(w.SpreadWrapper1, r, c, button:=MouseButtons.Right)
                               Raise(w.SpreadContextMenu, "OnPopup", EventArgs.Empty)
                               Assert.True(item.Visible AndAlso item.Enabled, item.Text)
                               item.PerformClick()

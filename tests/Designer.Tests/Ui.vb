@@ -1,3 +1,4 @@
+Imports FarPoint.Win.Spread
 Imports Xunit
 
 ''' <summary>
@@ -111,4 +112,23 @@ Public Module Ui
         Loop
         Return all(i)
     End Function
+
+    ''' <summary>
+    ''' Presses a mouse button on the spread over a cell (row and column), a row header (column -1),
+    ''' a column header (row -1) or the corner (both -1), and lets it go over the cell toRow, toColumn.
+    ''' </summary>
+    Public Sub Mouse(ByVal spread As FpSpread, ByVal row As Integer, ByVal column As Integer, Optional ByVal toRow As Integer = -2, Optional ByVal toColumn As Integer = -2, Optional ByVal button As MouseButtons = MouseButtons.Left)
+        Dim at = Function(r As Integer, c As Integer)
+                     spread.GetSheetTabRectangle(0)
+                     Dim rc As Rectangle = CType(GetType(FpSpread).GetMethod("CellRect", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(spread, {Math.Max(r, 0), Math.Max(c, 0)}), Rectangle)
+                     Assert.True(rc.Width > 0 AndAlso rc.Height > 0, "cell shown")
+                     Return New Point(If(c < 0, 3, rc.X + rc.Width \ 2), If(r < 0, 3, rc.Y + rc.Height \ 2))
+                 End Function
+        Dim p As Point = at(row, column)
+        Dim q As Point = If(toRow = -2, p, at(toRow, toColumn))
+        Raise(spread, "OnMouseDown", New MouseEventArgs(button, 1, p.X, p.Y, 0))
+        If q <> p Then Raise(spread, "OnMouseMove", New MouseEventArgs(button, 0, q.X, q.Y, 0))
+        Raise(spread, "OnMouseUp", New MouseEventArgs(button, 1, q.X, q.Y, 0))
+        Application.DoEvents()
+    End Sub
 End Module
