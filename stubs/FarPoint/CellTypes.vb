@@ -40,6 +40,14 @@ Namespace FarPoint.Win.Spread.CellType
         End Sub
     End Class
 
+    ''' <summary>Base of the cell types below: each shows its class name.</summary>
+    Public MustInherit Class CellTypeBase
+        Implements ICellType
+        Public Overrides Function ToString() As String
+            Return [GetType]().Name
+        End Function
+    End Class
+
     ' The settings below are those the cell type dialog (CellTypeDlg) has a control for, one
     ' property per control, typed after the control: check box Boolean, text String, number
     ' box number, colour button Color, picture box Image, list an enumeration.
@@ -114,10 +122,7 @@ Namespace FarPoint.Win.Spread.CellType
     End Enum
 
     Public Class ButtonCellType
-        Implements ICellType
-        Public Overrides Function ToString() As String
-            Return [GetType]().Name
-        End Function
+        Inherits CellTypeBase
         Public Property Text() As String
         Public Property TextDown() As String
         Public Property TextAlign() As ButtonTextAlign
@@ -135,10 +140,7 @@ Namespace FarPoint.Win.Spread.CellType
 
     ''' <summary>A cell showing an image, placed as the settings say.</summary>
     Public Class ImageCellType
-        Implements ICellType
-        Public Overrides Function ToString() As String
-            Return [GetType]().Name
-        End Function
+        Inherits CellTypeBase
         Public Property Image() As Image
         Public Property Style() As RenderStyle
         Public Property AlignHorz() As FarPoint.Win.Spread.CellHorizontalAlignment
@@ -147,10 +149,7 @@ Namespace FarPoint.Win.Spread.CellType
     End Class
 
     Public Class CheckBoxCellType
-        Implements ICellType
-        Public Overrides Function ToString() As String
-            Return [GetType]().Name
-        End Function
+        Inherits CellTypeBase
         Public Property Caption() As String
         Public Property TextTrue() As String
         Public Property TextFalse() As String
@@ -162,10 +161,7 @@ Namespace FarPoint.Win.Spread.CellType
     End Class
 
     Public Class ComboBoxCellType
-        Implements ICellType
-        Public Overrides Function ToString() As String
-            Return [GetType]().Name
-        End Function
+        Inherits CellTypeBase
         Public Property Items() As String()
         Public Property Editable() As Boolean
         Public Property EditorValue() As EditorValue
@@ -181,10 +177,7 @@ Namespace FarPoint.Win.Spread.CellType
 
     ''' <summary>What the text-like cells share.</summary>
     Public MustInherit Class EditTextCellType
-        Implements ICellType
-        Public Overrides Function ToString() As String
-            Return [GetType]().Name
-        End Function
+        Inherits CellTypeBase
         Public Property AcceptsArrowKeys() As AcceptsArrowKeys
         Public Property StringTrim() As StringTrimming
         Public Property TextOrientation() As TextOrientation
@@ -271,10 +264,7 @@ Namespace FarPoint.Win.Spread.CellType
     End Class
 
     Public Class HyperLinkCellType
-        Implements ICellType
-        Public Overrides Function ToString() As String
-            Return [GetType]().Name
-        End Function
+        Inherits CellTypeBase
         Public Property Text() As String
         Public Property Link() As String
         Public Property LinkArea() As LinkArea
@@ -284,10 +274,7 @@ Namespace FarPoint.Win.Spread.CellType
     End Class
 
     Public Class MultiOptionCellType
-        Implements ICellType
-        Public Overrides Function ToString() As String
-            Return [GetType]().Name
-        End Function
+        Inherits CellTypeBase
         Public Property Items() As String()
         Public Property Orientation() As Orientation
         Public Property TextAlign() As ButtonTextAlign
@@ -297,10 +284,7 @@ Namespace FarPoint.Win.Spread.CellType
     End Class
 
     Public Class ProgressCellType
-        Implements ICellType
-        Public Overrides Function ToString() As String
-            Return [GetType]().Name
-        End Function
+        Inherits CellTypeBase
         Public Property MinimumValue() As Integer
         Public Property MaximumValue() As Integer = 100
         Public Property Value() As Integer
@@ -312,10 +296,7 @@ Namespace FarPoint.Win.Spread.CellType
     End Class
 
     Public Class SliderCellType
-        Implements ICellType
-        Public Overrides Function ToString() As String
-            Return [GetType]().Name
-        End Function
+        Inherits CellTypeBase
         Public Property MinimumValue() As Integer
         Public Property MaximumValue() As Integer = 100
         Public Property Value() As Integer
