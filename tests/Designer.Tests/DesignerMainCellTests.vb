@@ -7,14 +7,6 @@ Imports Xunit
 Public Class DesignerMainCellTests
     Private Const Inst As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance
 
-    ''' <summary>Answers the next font or colour dialog: its component gets the value, then OK.</summary>
-    Private Shared Function AnswerCommon(ByVal setup As Action(Of Object)) As IDisposable
-        Return WhenOpen("DialogForm", Sub(f)
-                                          setup(f.GetType().GetField("owner", Inst).GetValue(f))
-                                          f.Controls.OfType(Of Button)().First(Function(b) b.Text = "OK").PerformClick()
-                                      End Sub)
-    End Function
-
     ''' <summary>Sets a property of the header editor's chosen header through its property grid, as typed there.</summary>
     Private Shared Sub SetInGrid(ByVal h As HeaderEditForm, ByVal label As String, ByVal value As Object)
         Dim item As GridItem = GridRow(h.PropertyGrid1, label)

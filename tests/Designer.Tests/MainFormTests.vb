@@ -7,16 +7,6 @@ Imports Xunit
 Public Class MainFormTests
     Private ReadOnly dir As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "mf" & Guid.NewGuid().ToString("N"))).FullName
 
-    ''' <summary>Answers the next font or colour dialog: sets one of its controls (a field of the dialog), then clicks its OK.</summary>
-    Private Shared Function AnswerCommon(ByVal field As String, ByVal setup As Action(Of Control)) As IDisposable
-        Return WhenOpen("DialogForm", Sub(f)
-                                          Const all = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
-                                          Dim owner As Object = f.GetType().GetField("owner", all).GetValue(f)
-                                          setup(CType(owner.GetType().GetField(field, all).GetValue(owner), Control))
-                                          CType(owner.GetType().GetField("okButton", all).GetValue(owner), Button).PerformClick()
-                                      End Sub)
-    End Function
-
     <Fact> Public Sub M1_SaveResetOpenRoundTripsTheLayout()
         Dim file = Path.Combine(dir, "a.xml")
         Using w As MainForm = Open(New MainForm())
@@ -310,14 +300,14 @@ Public Class MainFormTests
             End Using
             Assert.Equal({1, 2, 3}, col())
             Mouse(w.SpreadWrapper1, 1, 1, 1, 1)
-            Using AnswerCommon("fontsizeListBox", Sub(c) CType(c, ListBox).SelectedItem = CType(c, ListBox).Items.Cast(Of Object)().First(Function(i) i.ToString() = "20"))
+            Using AnswerCommon(Sub(d) d.Font = New Font(FontFamily.GenericSerif, 20))
                 Press(w.tbFont)
             End Using
             Assert.Equal(20.0F, sheet.Cells(1, 1).Font.Size)
-            Using AnswerCommon("selectedColorPanel", Sub(c) c.BackColor = Color.Green)
+            Using AnswerCommon(Sub(d) d.Color = Color.Green)
                 Press(w.tbBackColor)
             End Using
-            Using AnswerCommon("selectedColorPanel", Sub(c) c.BackColor = Color.Blue)
+            Using AnswerCommon(Sub(d) d.Color = Color.Blue)
                 Press(w.tbForeColor)
             End Using
             Assert.Equal({Color.Green, Color.Blue}, {sheet.Cells(1, 1).BackColor, sheet.Cells(1, 1).ForeColor})

@@ -50,6 +50,14 @@ Public Module Ui
                                   End Sub)
     End Function
 
+    ''' <summary>Answers the next font or colour dialog: its component gets the value, then OK.</summary>
+    Public Function AnswerCommon(ByVal setup As Action(Of Object)) As IDisposable
+        Return WhenOpen("DialogForm", Sub(f)
+                                          setup(f.GetType().GetField("owner", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f))
+                                          f.Controls.OfType(Of Button)().First(Function(b) b.Text = "OK").PerformClick()
+                                      End Sub)
+    End Function
+
     ''' <summary>Answers every message box with the result while in use, keeping their texts in seen.</summary>
     Public Function Boxes(ByVal seen As List(Of String), Optional ByVal result As DialogResult = DialogResult.Yes) As IDisposable
         Dim t As New System.Windows.Forms.Timer() With {.Interval = 20}
