@@ -1,7 +1,7 @@
 ' Stand-in for the spreadsheet control library (written from this repository's callers): the screen.
 ' The control paints its active sheet plainly (headers, grid lines, each cell's text in its font,
 ' colours and alignment, borders, spans, frozen rows and columns, the selection and the active cell,
-' at the sheet's zoom) and a tab strip of sheet names.
+' at the sheet's zoom; a cell type of the callers' own draws its cell itself) and a tab strip of sheet names.
 Imports System.Collections.Generic
 Imports System.Drawing.Drawing2D
 Imports FarPoint.Win.Spread.Model
@@ -191,6 +191,8 @@ Namespace FarPoint.Win.Spread
             DrawGridLine(g, If(kind = 0, s.HorizontalGridLine, If(kind = 1, s.ColumnHeaderHorizontalGridLine, s.RowHeaderHorizontalGridLine)), rect.Left, rect.Bottom - 1, rect.Right - 1, rect.Bottom - 1)
             DrawGridLine(g, If(kind = 0, s.VerticalGridLine, If(kind = 1, s.ColumnHeaderVerticalGridLine, s.RowHeaderVerticalGridLine)), rect.Right - 1, rect.Top, rect.Right - 1, rect.Bottom - 1)
             DrawCellBorder(g, st.Border, rect)
+            Dim custom As EditBaseCellType = TryCast(st.CellType, EditBaseCellType)
+            If custom IsNot Nothing Then custom.PaintCell(g, rect, New Appearance(), If(d Is Nothing, Nothing, d.Value), kind = 0 AndAlso s.SelectionModel.IsSelected(row, column), st.Locked, Zoom) : Return
             Dim box As CheckBoxCellType = TryCast(st.CellType, CheckBoxCellType)
             If box IsNot Nothing Then
                 Dim size As Integer = CInt(13 * Zoom), v As String = Convert.ToString(If(d Is Nothing, Nothing, d.Value))
