@@ -12,7 +12,7 @@ Public Class DesignerMainFileTests
     Private Shared Function WithFile(ByVal item As MenuItem, ByVal fileName As String, Optional ByVal answer As DialogResult = DialogResult.Yes) As List(Of String)
         Dim seen As New List(Of String)
         Using c As IDisposable = AnswerFile(fileName), m As IDisposable = Boxes(seen, answer)
-            item.PerformClick()
+            Pick(item)
         End Using
         Return seen
     End Function
@@ -29,7 +29,7 @@ Public Class DesignerMainFileTests
             w.SpreadWrapper1.ActiveSheet.Cells(0, 0).Value = "kept"
             w.SpreadWrapper1.ActiveSheet.SheetName = "Mine"
             Using AnswerMessageBox(DialogResult.No)
-                w.menuFile_Reset.PerformClick()
+                Pick(w.menuFile_Reset)
             End Using
             Assert.Equal("kept", w.SpreadWrapper1.ActiveSheet.Cells(0, 0).Value)
             Using AnswerMessageBox(DialogResult.Yes)
@@ -57,7 +57,7 @@ Public Class DesignerMainFileTests
             Assert.Equal({common.rm.GetString("SaveXMLNoExtension")}, WithFile(w.menuFile_SaveAs, txt, DialogResult.No).ToArray())
             Assert.False(IO.File.Exists(txt))
             Using AnswerMessageBox(DialogResult.Yes)
-                w.menuFile_Reset.PerformClick()
+                Pick(w.menuFile_Reset)
             End Using
             WithFile(w.menuFile_Open, file)
             Assert.Equal("quick", w.SpreadWrapper1.ActiveSheet.Cells(1, 2).Value)
@@ -71,7 +71,7 @@ Public Class DesignerMainFileTests
             WithFile(w.menuFile_SaveAs, file)
             Assert.True(w.SpreadWrapper1.IsExcelFile(file))
             Using AnswerMessageBox(DialogResult.Yes)
-                w.menuFile_Reset.PerformClick()
+                Pick(w.menuFile_Reset)
             End Using
             WithFile(w.menuFile_Open, file)
             Assert.Equal("excel", w.SpreadWrapper1.ActiveSheet.Cells(0, 1).Value)
@@ -82,7 +82,7 @@ Public Class DesignerMainFileTests
         Dim file As String = Path.Combine(folder, "data.csv")
         IO.File.WriteAllText(file, "a,""b,c""" & vbCr & "1,2")
         Using w As DesignerMain = Open(New DesignerMain())
-            w.menuFormat_SheetAdd.PerformClick()
+            Pick(w.menuFormat_SheetAdd)
             Dim active As Integer = w.SpreadWrapper1.ActiveSheetIndex
             Using WhenOpen("TextOptionsDlg", Sub(f) CType(f, TextOptionsDlg).AcceptButton.PerformClick())
                 WithFile(w.menuFile_Open, file)
@@ -118,16 +118,16 @@ Public Class DesignerMainFileTests
             Assert.Equal(99, host.Spread.ActiveSheet.Columns(0).Width)
             TypeIn(w.SpreadWrapper1, "data")
             w.SpreadWrapper1.ActiveSheet.Columns(0).Width = 40
-            w.menuFile_ApplyData.PerformClick()
+            Pick(w.menuFile_ApplyData)
             Assert.Equal("data", host.Spread.ActiveSheet.Cells(0, 0).Text)
             Assert.Equal(99, host.Spread.ActiveSheet.Columns(0).Width)
             TypeIn(w.SpreadWrapper1, "dropped")
             Using AnswerMessageBox(DialogResult.Yes)
-                w.menuFile_Revert.PerformClick()
+                Pick(w.menuFile_Revert)
             End Using
             Assert.Equal("data", w.SpreadWrapper1.ActiveSheet.Cells(0, 0).Text)
             TypeIn(w.SpreadWrapper1, "exit")
-            w.menuFile_ApplyExit.PerformClick()
+            Pick(w.menuFile_ApplyExit)
             Assert.Equal("exit", host.Spread.ActiveSheet.Cells(0, 0).Text)
             Assert.Equal(DialogResult.OK, w.DialogResult)
             Assert.False(w.Visible)
@@ -171,12 +171,12 @@ Public Class DesignerMainFileTests
 
     <Fact> Public Sub SaveSplitBarsDecidesWhetherApplyKeepsTheSplits()
         Using host As HostExample.HostForm = Open(New HostExample.HostForm()), w As DesignerMain = Open(New DesignerMain(host.Spread))
-            If w.menuFile_PrefApplySplits.Checked Then w.menuFile_PrefApplySplits.PerformClick()
+            If w.menuFile_PrefApplySplits.Checked Then Pick(w.menuFile_PrefApplySplits)
             w.SpreadWrapper1.AddViewport(0, -1)
-            w.menuFile_ApplyAll.PerformClick()
+            Pick(w.menuFile_ApplyAll)
             Assert.Equal(1, host.Spread.GetRowViewportCount())
-            w.menuFile_PrefApplySplits.PerformClick()
-            w.menuFile_ApplyAll.PerformClick()
+            Pick(w.menuFile_PrefApplySplits)
+            Pick(w.menuFile_ApplyAll)
             Assert.Equal(2, host.Spread.GetRowViewportCount())
         End Using
     End Sub
@@ -188,7 +188,7 @@ Public Class DesignerMainFileTests
             TypeIn(w.SpreadWrapper1, "unsaved")
             Dim seen As New List(Of String)
             Using Boxes(seen, DialogResult.Cancel)
-                w.menuFile_Exit.PerformClick()
+                Pick(w.menuFile_Exit)
             End Using
             Assert.Equal({common.rm.GetString("SaveChangesPrompt")}, seen.ToArray())
             Assert.True(w.Visible)
@@ -200,7 +200,7 @@ Public Class DesignerMainFileTests
             TypeIn(w.SpreadWrapper1, "applied")
             Dim seen As New List(Of String)
             Using Boxes(seen)
-                w.menuFile_Exit.PerformClick()
+                Pick(w.menuFile_Exit)
             End Using
             Assert.Equal({common.rm.GetString("ApplyChangesPrompt")}, seen.ToArray())
             Assert.Equal("applied", host.Spread.ActiveSheet.Cells(0, 0).Text)
@@ -214,7 +214,7 @@ Public Class DesignerMainFileTests
             Dim bars As Control() = {w.tbGeneral, w.tbFormat, w.tbCellType, w.pnlFormulaBar, w.statusBar1}
             For i As Integer = 0 To items.Length - 1
                 Dim was As Boolean = bars(i).Visible
-                items(i).PerformClick()
+                Pick(items(i))
                 Assert.NotEqual(was, bars(i).Visible)
                 Assert.Equal(bars(i).Visible, items(i).Checked)
             Next
@@ -224,7 +224,7 @@ Public Class DesignerMainFileTests
         Using w As DesignerMain = Open(New DesignerMain())
             Assert.Equal(states, {w.tbGeneral.Visible, w.tbFormat.Visible, w.tbCellType.Visible, w.pnlFormulaBar.Visible, w.statusBar1.Visible})
             For Each item As MenuItem In {w.menuView_ToolbarsGeneral, w.menuView_ToolbarsFormatting, w.menuView_ToolbarsCelltypes, w.menuView_FormulaBar, w.menuView_StatusBar}
-                If Not item.Checked Then item.PerformClick()
+                If Not item.Checked Then Pick(item)
             Next
             w.Close()
         End Using
@@ -238,7 +238,7 @@ Public Class DesignerMainFileTests
                                           z.numZoom.Value = 150
                                           z.btnOK.PerformClick()
                                       End Sub)
-                w.menuView_Zoom.PerformClick()
+                Pick(w.menuView_Zoom)
             End Using
             Assert.Equal(1.5F, w.SpreadWrapper1.ActiveSheet.ZoomFactor)
         End Using

@@ -50,13 +50,13 @@ Public Class DesignerMainSheetTests
     <Fact> Public Sub SheetsAreAddedActivatedRenamedAndDeletedFromTheSheetMenuAndTabs()
         Using w As DesignerMain = Open(New DesignerMain())
             Dim sw As FpSpread = w.SpreadWrapper1
-            w.menuFormat_SheetAdd.PerformClick()
+            Pick(w.menuFormat_SheetAdd)
             Assert.Equal(2, sw.Sheets.Count)
             Assert.Equal(1, sw.ActiveSheetIndex)
             Raise(w.menuFormat_Sheet, "OnPopup", EventArgs.Empty)
             w.menuFormat_SheetActivate.MenuItems(0).PerformClick()
             Assert.Equal(0, sw.ActiveSheetIndex)
-            w.menuFormat_SheetRename.PerformClick()
+            Pick(w.menuFormat_SheetRename)
             w.RenameTextBox.Text = "Prices"
             Raise(w.RenameTextBox, "OnKeyDown", New KeyEventArgs(Keys.Enter))
             Assert.Equal("Prices", sw.Sheets(0).SheetName)
@@ -64,12 +64,12 @@ Public Class DesignerMainSheetTests
             MouseAt(sw, tab) : MouseAt(sw, tab, 2)
             w.RenameTextBox.Text = "Costs"
             Raise(w.RenameTextBox, "OnKeyDown", New KeyEventArgs(Keys.Enter))
-            w.menuFormat_SheetRename.PerformClick()
+            Pick(w.menuFormat_SheetRename)
             w.RenameTextBox.Text = ""
             Raise(w.RenameTextBox, "OnKeyDown", New KeyEventArgs(Keys.Enter))
             Assert.Equal({"Prices", "Costs"}, {sw.Sheets(0).SheetName, sw.Sheets(1).SheetName})
             Using AnswerMessageBox(DialogResult.Yes)
-                w.menuFormat_SheetDelete.PerformClick()
+                Pick(w.menuFormat_SheetDelete)
             End Using
             Assert.Equal(1, sw.Sheets.Count)
         End Using
@@ -79,15 +79,15 @@ Public Class DesignerMainSheetTests
         Using w As DesignerMain = Open(New DesignerMain())
             Dim sw As FpSpread = w.SpreadWrapper1
             Using AnswerMessageBox(DialogResult.No)
-                w.menuFormat_SheetDelete.PerformClick()
+                Pick(w.menuFormat_SheetDelete)
             End Using
             Assert.Equal(1, sw.Sheets.Count)
             Using AnswerMessageBox(DialogResult.Yes)
-                w.menuFormat_SheetDelete.PerformClick()
+                Pick(w.menuFormat_SheetDelete)
             End Using
             Assert.Equal({0, 0}, {sw.Sheets.Count, w.cboSelect.SelectedIndex})
             Assert.False(w.menuFormat_SheetDelete.Enabled)
-            w.menuFormat_SheetAdd.PerformClick()
+            Pick(w.menuFormat_SheetAdd)
             Assert.Equal({1, 0}, {sw.Sheets.Count, sw.ActiveSheetIndex})
             Assert.IsType(Of FarPoint.SpreadWrapper.SheetViewWrapper)(sw.ActiveSheet)
         End Using
@@ -100,7 +100,7 @@ Public Class DesignerMainSheetTests
                                                    CType(f, SheetSettingsDlg).sht_gen_RowCount.Value = 7
                                                    CType(f, SheetSettingsDlg).sht_btn_OK.PerformClick()
                                                End Sub)
-                w.menuFormat_SheetSettings.PerformClick()
+                Pick(w.menuFormat_SheetSettings)
             End Using
             Assert.Equal(7, s.RowCount)
             Using WhenOpen("PrintOptionsDlg", Sub(f)
@@ -108,14 +108,14 @@ Public Class DesignerMainSheetTests
                                                   Find(Of Button)(f, "prt_OKButton").PerformClick()
                                               End Sub)
                 Dim grid As Boolean = s.PrintInfo.ShowGrid
-                w.menuFormat_SheetPrintOptions.PerformClick()
+                Pick(w.menuFormat_SheetPrintOptions)
                 Assert.NotEqual(grid, s.PrintInfo.ShowGrid)
             End Using
             Using WhenOpen("SheetSkinsForm", Sub(f)
                                                  f.Controls.OfType(Of ListBox)().First().SelectedItem = "Ocean"
                                                  CType(f.AcceptButton, Button).PerformClick()
                                              End Sub)
-                w.menuFormat_SheetSkinDesigner.PerformClick()
+                Pick(w.menuFormat_SheetSkinDesigner)
             End Using
             Assert.Equal(Color.AliceBlue, s.DefaultStyle.BackColor)
         End Using
@@ -129,37 +129,32 @@ Public Class DesignerMainSheetTests
                                                    Find(Of RadioButton)(f, "spOpt_Gen_TabStrip_Never").Checked = True
                                                    Find(Of Button)(f, "spOpt_OK").PerformClick()
                                                End Sub)
-                w.menuFormat_SpreadOptions.PerformClick()
+                Pick(w.menuFormat_SpreadOptions)
             End Using
             Assert.Equal(Not fill, w.SpreadWrapper1.AllowDragFill)
             Assert.Equal(TabStripPolicy.Never, w.SpreadWrapper1.TabStripPolicy)
         End Using
     End Sub
 
-    <Fact> Public Sub FreezeFramesThroughTheClickedCellAndUnfreezes()
+    <Fact> Public Sub FreezeFramesThroughTheClickedCellOrHeaderAndUnfreezes()
         Using w As DesignerMain = Open(New DesignerMain())
             Dim s As SheetView = w.SpreadWrapper1.ActiveSheet
             Mouse(w.SpreadWrapper1, 2, 1)
-            w.menuFormat_FrozenFrame.PerformClick()
+            Pick(w.menuFormat_FrozenFrame)
             Assert.Equal({3, 2}, {s.FrozenRowCount, s.FrozenColumnCount})
-            w.menuFormat_UnfrozenFrame.PerformClick()
+            Pick(w.menuFormat_UnfrozenFrame)
             Assert.Equal({0, 0}, {s.FrozenRowCount, s.FrozenColumnCount})
-        End Using
-    End Sub
-
-    <Fact> Public Sub FreezeOnAHeaderFreezesItsAxisOnlyAndOnTheSheetNothing()
-        Using w As DesignerMain = Open(New DesignerMain())
-            Dim s As SheetView = w.SpreadWrapper1.ActiveSheet
+            ' A header freezes or unfreezes its own axis only; the sheet offers neither.
             Mouse(w.SpreadWrapper1, -1, 2)
-            w.menuFormat_FrozenFrame.PerformClick()
+            Pick(w.menuFormat_FrozenFrame)
             Mouse(w.SpreadWrapper1, 1, -1)
-            w.menuFormat_FrozenFrame.PerformClick()
+            Pick(w.menuFormat_FrozenFrame)
             Assert.Equal({2, 3}, {s.FrozenRowCount, s.FrozenColumnCount})
-            w.menuFormat_UnfrozenFrame.PerformClick()
+            Pick(w.menuFormat_UnfrozenFrame)
             Assert.Equal({0, 3}, {s.FrozenRowCount, s.FrozenColumnCount})
             w.cboSelect.SelectedIndex = 1
-            w.menuFormat_UnfrozenFrame.PerformClick()
-            Assert.Equal(3, s.FrozenColumnCount)
+            Raise(w.menuFormat, "OnPopup", EventArgs.Empty)
+            Assert.False(w.menuFormat_FrozenFrame.Enabled OrElse w.menuFormat_UnfrozenFrame.Enabled)
         End Using
     End Sub
 
@@ -177,7 +172,7 @@ Public Class DesignerMainSheetTests
                                           d.Key1.SelectedIndex = 1 : d.Key1Asc.Checked = True
                                           d.SortOK.PerformClick()
                                       End Sub)
-                w.menuFormat_Sort.PerformClick()
+                Pick(w.menuFormat_Sort)
             End Using
             Assert.Equal(New Object() {1, 2, 3}, Column0(s))
             s.AddSelection(0, 1, 1, 1)
@@ -201,7 +196,7 @@ Public Class DesignerMainSheetTests
                                           d.Key1.SelectedIndex = 1 : d.MoveEntire.Checked = True
                                           d.SortOK.PerformClick()
                                       End Sub)
-                w.menuFormat_Sort.PerformClick()
+                Pick(w.menuFormat_Sort)
             End Using
             Assert.Equal(New Object() {1, "a", 2, "b"}, {s.GetValue(0, 0), s.GetValue(0, 1), s.GetValue(1, 0), s.GetValue(1, 1)})
         End Using
@@ -251,12 +246,12 @@ Public Class DesignerMainSheetTests
                                           shown = f.Text = common.rm.GetString("AboutJp")
                                           CType(f, AboutJp).button1.PerformClick()
                                       End Sub)
-                w.menuHelp_About.PerformClick()
+                Pick(w.menuHelp_About)
             End Using
             Assert.True(shown)
             ' No help viewer here: Mono's Help.ShowHelp says so in a message box, once per request.
             Dim told As Integer
-            For Each ask As Action In {Sub() w.menuHelp_GetHelp.PerformClick(), Sub() Raise(w, "OnKeyDown", New KeyEventArgs(Keys.F1))}
+            For Each ask As Action In {Sub() Pick(w.menuHelp_GetHelp), Sub() Raise(w, "OnKeyDown", New KeyEventArgs(Keys.F1))}
                 Using WhenOpen("MessageBoxForm", Sub(f)
                                                      told += 1
                                                      f.DialogResult = DialogResult.OK
