@@ -457,114 +457,84 @@ Namespace FarPoint.Win.Spread
         End Property
     End Class
 
-    ''' <summary>The column header of a sheet: its own rows over the sheet's columns.</summary>
-    Public Class ColumnHeader
-        Private ReadOnly sheet As SheetView
-        Friend Sub New(ByVal sheet As SheetView)
-            Me.sheet = sheet
+    ''' <summary>What the two headers share: a sheet's header area and the settings named after the header.</summary>
+    Public MustInherit Class HeaderBase
+        Friend ReadOnly Sheet As SheetView
+        Friend ReadOnly Area As CellArea
+        Private ReadOnly name As String
+        Friend Sub New(ByVal sheet As SheetView, ByVal area As CellArea, ByVal name As String)
+            Me.Sheet = sheet : Me.Area = area : Me.name = name
         End Sub
         Public Property Visible() As Boolean
             Get
-                Return sheet.GetSetting("ColumnHeaderVisible", True)
+                Return Sheet.GetSetting(name & "Visible", True)
             End Get
             Set(ByVal v As Boolean)
-                sheet.SetSetting("ColumnHeaderVisible", v)
-            End Set
-        End Property
-        Public Property RowCount() As Integer
-            Get
-                Return sheet.ColumnHeaderArea.Rows.Count
-            End Get
-            Set(ByVal v As Integer)
-                sheet.ColumnHeaderArea.Rows.Count = v : sheet.ColumnHeaderArea.Rows.Model.Raise()
+                Sheet.SetSetting(name & "Visible", v)
             End Set
         End Property
         Public ReadOnly Property Cells() As Cells
             Get
-                Return New Cells(sheet, sheet.ColumnHeaderArea)
+                Return New Cells(Sheet, Area)
             End Get
         End Property
         Public ReadOnly Property Rows() As Rows
             Get
-                Return New Rows(sheet, sheet.ColumnHeaderArea)
+                Return New Rows(Sheet, Area)
             End Get
         End Property
         Public ReadOnly Property Columns() As Columns
             Get
-                Return New Columns(sheet, sheet.ColumnHeaderArea)
+                Return New Columns(Sheet, Area)
             End Get
         End Property
         Public Property DefaultStyle() As StyleInfo
             Get
-                Return sheet.ColumnHeaderArea.DefaultStyle
+                Return Area.DefaultStyle
             End Get
             Set(ByVal v As StyleInfo)
-                sheet.ColumnHeaderArea.DefaultStyle.Bag.Clear()
-                sheet.ColumnHeaderArea.DefaultStyle.CopyFrom(v)
+                Area.DefaultStyle.Bag.Clear()
+                Area.DefaultStyle.CopyFrom(v)
             End Set
         End Property
         Public Property DefaultStyleName() As String
             Get
-                Return sheet.GetSetting("ColumnHeaderDefaultStyleName", "")
+                Return Sheet.GetSetting(name & "DefaultStyleName", "")
             End Get
             Set(ByVal v As String)
-                sheet.SetSetting("ColumnHeaderDefaultStyleName", v)
+                Sheet.SetSetting(name & "DefaultStyleName", v)
+            End Set
+        End Property
+    End Class
+
+    ''' <summary>The column header of a sheet: its own rows over the sheet's columns.</summary>
+    Public Class ColumnHeader
+        Inherits HeaderBase
+        Friend Sub New(ByVal sheet As SheetView)
+            MyBase.New(sheet, sheet.ColumnHeaderArea, "ColumnHeader")
+        End Sub
+        Public Property RowCount() As Integer
+            Get
+                Return Area.Rows.Count
+            End Get
+            Set(ByVal v As Integer)
+                Area.Rows.Count = v : Area.Rows.Model.Raise()
             End Set
         End Property
     End Class
 
     ''' <summary>The row header of a sheet: its own columns over the sheet's rows.</summary>
     Public Class RowHeader
-        Private ReadOnly sheet As SheetView
+        Inherits HeaderBase
         Friend Sub New(ByVal sheet As SheetView)
-            Me.sheet = sheet
+            MyBase.New(sheet, sheet.RowHeaderArea, "RowHeader")
         End Sub
-        Public Property Visible() As Boolean
-            Get
-                Return sheet.GetSetting("RowHeaderVisible", True)
-            End Get
-            Set(ByVal v As Boolean)
-                sheet.SetSetting("RowHeaderVisible", v)
-            End Set
-        End Property
         Public Property ColumnCount() As Integer
             Get
-                Return sheet.RowHeaderArea.Columns.Count
+                Return Area.Columns.Count
             End Get
             Set(ByVal v As Integer)
-                sheet.RowHeaderArea.Columns.Count = v : sheet.RowHeaderArea.Columns.Model.Raise()
-            End Set
-        End Property
-        Public ReadOnly Property Cells() As Cells
-            Get
-                Return New Cells(sheet, sheet.RowHeaderArea)
-            End Get
-        End Property
-        Public ReadOnly Property Rows() As Rows
-            Get
-                Return New Rows(sheet, sheet.RowHeaderArea)
-            End Get
-        End Property
-        Public ReadOnly Property Columns() As Columns
-            Get
-                Return New Columns(sheet, sheet.RowHeaderArea)
-            End Get
-        End Property
-        Public Property DefaultStyle() As StyleInfo
-            Get
-                Return sheet.RowHeaderArea.DefaultStyle
-            End Get
-            Set(ByVal v As StyleInfo)
-                sheet.RowHeaderArea.DefaultStyle.Bag.Clear()
-                sheet.RowHeaderArea.DefaultStyle.CopyFrom(v)
-            End Set
-        End Property
-        Public Property DefaultStyleName() As String
-            Get
-                Return sheet.GetSetting("RowHeaderDefaultStyleName", "")
-            End Get
-            Set(ByVal v As String)
-                sheet.SetSetting("RowHeaderDefaultStyleName", v)
+                Area.Columns.Count = v : Area.Columns.Model.Raise()
             End Set
         End Property
     End Class
