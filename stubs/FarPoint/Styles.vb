@@ -163,12 +163,11 @@ Namespace FarPoint.Win.Spread
         End Sub
         Public ReadOnly Property Style() As NamedStyle
     End Class
-    Public Delegate Sub NamedStyleCollectionEventHandler(ByVal sender As Object, ByVal e As NamedStyleCollectionEventArgs)
 
     ''' <summary>The named styles of a control; raises Changed on every change to the list or to a style in it.</summary>
     Public Class NamedStyleCollection
         Inherits System.Collections.ObjectModel.Collection(Of NamedStyle)
-        Public Event Changed As NamedStyleCollectionEventHandler
+        Public Event Changed(ByVal sender As Object, ByVal e As NamedStyleCollectionEventArgs)
 
         Default Public Overloads ReadOnly Property Item(ByVal name As String) As NamedStyle
             Get
