@@ -7,12 +7,6 @@ Imports Xunit
 Public Class DesignerMainCellTests
     Private Const Inst As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance
 
-    ''' <summary>Sets a property of the header editor's chosen header through its property grid, as typed there.</summary>
-    Private Shared Sub SetInGrid(ByVal h As HeaderEditForm, ByVal label As String, ByVal value As Object)
-        Dim item As GridItem = GridRow(h.PropertyGrid1, label)
-        item.GetType().GetMethod("SetValue", Inst).Invoke(item, {value, Nothing})
-    End Sub
-
     Private Shared Function Sides(ByVal c As Cell) As String
         Dim b = TryCast(c.Border, FarPoint.Win.ComplexBorder)
         If b Is Nothing Then Return "none"
@@ -316,9 +310,9 @@ Public Class DesignerMainCellTests
             Mouse(w.SpreadWrapper1, -1, 1, -1, 2)
             Dim seen As New List(Of String)
             Using a = Answer("HeaderEditForm", Sub(f)
-                                                   SetInGrid(CType(f, HeaderEditForm), "Text", "One")
+                                                   Edit(CType(f, HeaderEditForm).PropertyGrid1, "Text", "One")
                                                    CType(f, HeaderEditForm).HeaderNumberSpinScroll.Value = 2
-                                                   SetInGrid(CType(f, HeaderEditForm), "Text", "Two")
+                                                   Edit(CType(f, HeaderEditForm).PropertyGrid1, "Text", "Two")
                                                End Sub, "HeaderOKBtn"), b = Boxes(seen, DialogResult.Yes)
                 Pick(w.menuFormat_ColumnsHeaders)
             End Using

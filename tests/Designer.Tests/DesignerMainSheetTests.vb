@@ -15,14 +15,6 @@ Public Class DesignerMainSheetTests
         Return Enumerable.Range(0, 3).Select(Function(r) s.GetValue(r, 0)).ToArray()
     End Function
 
-    ''' <summary>Types a value into a property's row as the grid's editor does when the edit ends.</summary>
-    Private Shared Sub Edit(ByVal grid As PropertyGrid, ByVal label As String, ByVal value As Object)
-        Dim row As GridItem = GridRow(grid, label)
-        row.Select()
-        row.GetType().GetMethod("SetValue").Invoke(row, {value, Nothing})
-        Application.DoEvents()
-    End Sub
-
     <Fact> Public Sub PropertyGridShowsTheChosenItemEditsItRefusesABlankSheetNameAndResets()
         Using w As DesignerMain = Open(New DesignerMain())
             Dim sw As FpSpread = w.SpreadWrapper1, g As PropertyGrid = w.propGrid

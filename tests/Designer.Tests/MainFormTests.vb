@@ -337,10 +337,8 @@ Public Class MainFormTests
             w.SelectedObject.SelectedIndex = 1
             Raise(w.SelectedObject, "OnSelectionChangeCommitted", EventArgs.Empty)
             Assert.Same(w.SpreadWrapper1.ActiveSheet, w.propGrid.SelectedObject)
-            Dim rows = GridRow(w.propGrid, "RowCount")
-            rows.GetType().GetMethod("SetValue").Invoke(rows, {7, Nothing})
+            Edit(w.propGrid, "RowCount", 7)
             Assert.Equal(7, w.SpreadWrapper1.ActiveSheet.RowCount)
-            w.propGrid.SelectedGridItem = rows
             w.PGContextReset.PerformClick()
             Assert.Equal(200, w.SpreadWrapper1.ActiveSheet.RowCount)
             Pick(w.MenuHelpFile)
@@ -361,9 +359,7 @@ Public Class MainFormTests
             sheet.Cells(1, 1).Value = "b2"
             Dim context = Sub(r As Integer, c As Integer, item As MenuItem)
                               Mouse(w.SpreadWrapper1, r, c, button:=MouseButtons.Right)
-                              Raise(w.SpreadContextMenu, "OnPopup", EventArgs.Empty)
-                              Assert.True(item.Visible AndAlso item.Enabled, item.Text)
-                              item.PerformClick()
+                              Pick(item)
                           End Sub
             context(1, -1, w.ContextInsert)
             Assert.Equal("b2", sheet.Cells(2, 1).Value)
@@ -374,7 +370,7 @@ Public Class MainFormTests
             context(-1, 0, w.ContextHide)
             Assert.Equal({False, True}, {sheet.Columns(0).Visible, sheet.Rows(0).Visible})
             context(-1, 1, w.ContextUnHide)
-            w.ContextUnhideAll.PerformClick()
+            Pick(w.ContextUnhideAll)
             Assert.True(sheet.Columns(0).Visible)
         End Using
     End Sub

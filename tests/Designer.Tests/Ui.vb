@@ -109,17 +109,19 @@ Public Module Ui
         item.PerformClick()
     End Sub
 
-    ''' <summary>The property grid's row of a property, found from the grid's root.</summary>
-    Public Function GridRow(ByVal grid As PropertyGrid, ByVal label As String) As GridItem
-        Dim root As GridItem = grid.SelectedGridItem
-        Do While root.Parent IsNot Nothing : root = root.Parent : Loop
-        Dim all As New List(Of GridItem) From {root}, i As Integer = 0
+    ''' <summary>Types a value into a property's row (found from the grid's root) as the grid's editor does when the edit ends.</summary>
+    Public Sub Edit(ByVal grid As PropertyGrid, ByVal label As String, ByVal value As Object)
+        Dim all As New List(Of GridItem) From {grid.SelectedGridItem}, i As Integer = 0
+        Do While all(0).Parent IsNot Nothing : all(0) = all(0).Parent : Loop
         Do Until all(i).Label = label AndAlso all(i).GridItemType = GridItemType.Property
             all.AddRange(all(i).GridItems.Cast(Of GridItem)())
             i += 1
         Loop
-        Return all(i)
-    End Function
+        Dim row As GridItem = all(i)
+        row.Select()
+        row.GetType().GetMethod("SetValue").Invoke(row, {value, Nothing})
+        Application.DoEvents()
+    End Sub
 
     ''' <summary>
     ''' Presses a mouse button on the spread over a cell (row and column), a row header (column -1),
