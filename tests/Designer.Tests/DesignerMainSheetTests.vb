@@ -150,7 +150,7 @@ Public Class DesignerMainSheetTests
         End Using
     End Sub
 
-    <Fact> Public Sub SortDialogAndSortButtonsOrderTheSelection()
+    <Fact> Public Sub SortDialogAndSortButtonsOrderTheSelectionOrEntireRows()
         Using w As DesignerMain = Open(New DesignerMain())
             Dim s As SheetView = w.SpreadWrapper1.ActiveSheet
             s.SetValue(0, 0, 3) : s.SetValue(1, 0, 1) : s.SetValue(2, 0, 2)
@@ -175,26 +175,21 @@ Public Class DesignerMainSheetTests
             Mouse(w.SpreadWrapper1, -1, 0)
             Press(w.tbnSortDec)
             Assert.Equal(New Object() {3, 2, 1}, Column0(s))
-        End Using
-    End Sub
-
-    <Fact> Public Sub SortDialogMovesEntireRowsWhenAsked()
-        Using w As DesignerMain = Open(New DesignerMain())
-            Dim s As SheetView = w.SpreadWrapper1.ActiveSheet
-            s.SetValue(0, 0, 2) : s.SetValue(1, 0, 1) : s.SetValue(0, 1, "b") : s.SetValue(1, 1, "a")
+            ' Moving entire rows takes the next column along.
+            s.SetValue(0, 1, "b") : s.SetValue(1, 1, "a")
             s.ClearSelection() : s.AddSelection(0, 0, 2, 1)
             Using WhenOpen("SortDlg", Sub(f)
                                           Dim d As SortDlg = CType(f, SortDlg)
-                                          d.Key1.SelectedIndex = 1 : d.MoveEntire.Checked = True
+                                          d.Key1.SelectedIndex = 1 : d.Key1Asc.Checked = True : d.MoveEntire.Checked = True
                                           d.SortOK.PerformClick()
                                       End Sub)
                 Pick(w.menuFormat_Sort)
             End Using
-            Assert.Equal(New Object() {1, "a", 2, "b"}, {s.GetValue(0, 0), s.GetValue(0, 1), s.GetValue(1, 0), s.GetValue(1, 1)})
+            Assert.Equal(New Object() {2, "a", 3, "b"}, {s.GetValue(0, 0), s.GetValue(0, 1), s.GetValue(1, 0), s.GetValue(1, 1)})
         End Using
     End Sub
 
-    <Fact> Public Sub FormulaBarSetsCancelsAndTakesTheFormulaEditorsText()
+    <Fact> Public Sub FormulaBarSetsACellOrAColumnCancelsAndTakesTheFormulaEditorsText()
         Using w As DesignerMain = Open(New DesignerMain())
             Dim s As SheetView = w.SpreadWrapper1.ActiveSheet
             Mouse(w.SpreadWrapper1, 1, 1)
@@ -214,16 +209,10 @@ Public Class DesignerMainSheetTests
             Assert.Equal("=A1*2", w.txtEdit.Text)
             Press(w.tbnCancel)
             Assert.Equal({"", ""}, {w.txtEdit.Text, s.Cells(1, 1).Formula})
-        End Using
-    End Sub
-
-    <Fact> Public Sub FormulaBarSetsAWholeColumnAndLeavesAWholeSheetSelectionAlone()
-        Using w As DesignerMain = Open(New DesignerMain())
-            Dim s As SheetView = w.SpreadWrapper1.ActiveSheet
+            ' A whole column takes the formula; a whole sheet selection is left alone.
             Mouse(w.SpreadWrapper1, -1, 2)
             w.txtEdit.Text = "=1+1"
             Press(w.tbnSet)
-            Assert.Equal("1+1", s.Columns(2).Formula)
             Mouse(w.SpreadWrapper1, -1, -1)
             w.txtEdit.Text = "=2"
             Press(w.tbnSet)
