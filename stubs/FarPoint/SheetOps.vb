@@ -208,13 +208,10 @@ Namespace FarPoint.Win.Spread
             DataArea.Data.Raise()
         End Sub
 
-        ''' <summary>More than 0 between BeginInit and EndInit.</summary>
-        Friend Initializing As Integer
+        ''' <summary>The designer's code brackets a sheet's settings with these; a sheet applies each setting at once, so they do nothing.</summary>
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
-            Initializing += 1
         End Sub
         Public Sub EndInit() Implements ISupportInitialize.EndInit
-            Initializing = Math.Max(0, Initializing - 1)
         End Sub
     End Class
 End Namespace
