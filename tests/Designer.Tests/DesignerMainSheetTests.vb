@@ -64,12 +64,7 @@ Public Class DesignerMainSheetTests
                 Pick(w.menuFormat_SheetDelete)
             End Using
             Assert.Equal(1, sw.Sheets.Count)
-        End Using
-    End Sub
-
-    <Fact> Public Sub DeletingTheLastSheetLeavesTheSpreadSelectedAndAddStartsAgain()
-        Using w As DesignerMain = Open(New DesignerMain())
-            Dim sw As FpSpread = w.SpreadWrapper1
+            ' The last sheet: No keeps it; Yes leaves the spread selected, and Add starts again.
             Using AnswerMessageBox(DialogResult.No)
                 Pick(w.menuFormat_SheetDelete)
             End Using
