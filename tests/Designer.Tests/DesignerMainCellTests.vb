@@ -1,12 +1,9 @@
-Imports System.Reflection
 Imports FarPoint.Win.Spread
 Imports FarPoint.Win.Spread.Design
 Imports Xunit
 
 ''' <summary>D7, D9-D13: DesignerMain's edit, cell, format, row/column and header jobs.</summary>
 Public Class DesignerMainCellTests
-    Private Const Inst As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance
-
     Private Shared Function Sides(ByVal c As Cell) As String
         Dim b = TryCast(c.Border, FarPoint.Win.ComplexBorder)
         If b Is Nothing Then Return "none"

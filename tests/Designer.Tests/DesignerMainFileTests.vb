@@ -1,5 +1,4 @@
 Imports System.IO
-Imports System.Reflection
 Imports FarPoint.Win.Spread
 Imports FarPoint.Win.Spread.Design
 Imports Xunit
@@ -19,7 +18,7 @@ Public Class DesignerMainFileTests
 
     ''' <summary>Types text into the active cell as a user does: a key starts the edit, the edit is committed.</summary>
     Private Shared Sub TypeIn(ByVal spread As FpSpread, ByVal text As String)
-        GetType(Control).GetMethod("OnKeyPress", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(spread, {New KeyPressEventArgs(text(0))})
+        Raise(spread, "OnKeyPress", New KeyPressEventArgs(text(0)))
         spread.Controls.OfType(Of TextBox)().First().Text = text
         spread.StopCellEditing()
     End Sub
