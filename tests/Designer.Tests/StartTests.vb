@@ -4,22 +4,36 @@ Imports Xunit
 
 ''' <summary>S1-S3: the designer's start and the host example's path.</summary>
 Public Class StartTests
-    <Fact> Public Sub DesignerMainStartsStandAloneWithItsTextsAndApplyDisabled()
-        Using w As DesignerMain = Open(New DesignerMain())
-            Assert.Equal(common.rm.GetString("menuFile"), w.menuFile.Text)
-            Assert.Equal(common.rm.GetString("SpreadWrapper1_Sheet1"), w.SpreadWrapper1.ActiveSheet.SheetName)
-            Assert.Equal(14, w.tbGeneral.ImageList.Images.Count)
-            Assert.False(w.menuFile_Apply.Enabled)
-            Assert.False(w.menuFile_Revert.Enabled)
-        End Using
+    ''' <summary>Runs the designer's start (Sub Main) with the arguments; once its window has loaded and the loop is idle, read sees it and it is closed.</summary>
+    Private Shared Sub Start(ByVal args As String(), ByVal read As Action(Of Form))
+        Dim idle As EventHandler = Sub()
+                                       Dim f As Form = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(x) x.Visible)
+                                       If f Is Nothing Then Return
+                                       RemoveHandler Application.Idle, idle
+                                       read(f)
+                                       f.Close()
+                                   End Sub
+        AddHandler Application.Idle, idle
+        GetType(DesignerMain).Assembly.EntryPoint.Invoke(Nothing, {args})
+        RemoveHandler Application.Idle, idle
     End Sub
 
-    <Fact> Public Sub MainFormStartsStandAloneWithApplyDisabled()
-        Using w As MainForm = Open(New MainForm())
-            Assert.Equal(16, w.toolBar.ImageList.Images.Count)
-            Assert.Equal(1, w.SpreadWrapper1.Sheets.Count)
-            Assert.False(w.MenuFileApply.Enabled)
-        End Using
+    <Fact> Public Sub DesignerMainStartsStandAloneWithItsTextsAndApplyDisabled()
+        Dim seen As Object() = Nothing
+        Start({}, Sub(f)
+                      Dim w = TryCast(f, DesignerMain)
+                      seen = If(w Is Nothing, {f.GetType().Name}, {w.menuFile.Text, w.SpreadWrapper1.ActiveSheet.SheetName, w.tbGeneral.ImageList.Images.Count, w.menuFile_Apply.Enabled, w.menuFile_Revert.Enabled})
+                  End Sub)
+        Assert.Equal({common.rm.GetString("menuFile"), common.rm.GetString("SpreadWrapper1_Sheet1"), 14, False, False}, seen)
+    End Sub
+
+    <Fact> Public Sub MainFormStartsStandAloneWhenTheCommandLineNamesIt()
+        Dim seen As Object() = Nothing
+        Start({"MainForm"}, Sub(f)
+                                Dim w = TryCast(f, MainForm)
+                                seen = If(w Is Nothing, {f.GetType().Name}, {w.toolBar.ImageList.Images.Count, w.SpreadWrapper1.Sheets.Count, w.MenuFileApply.Enabled})
+                            End Sub)
+        Assert.Equal({16, 1, False}, seen)
     End Sub
 
     <Fact> Public Sub HostedWindowsStartAsACopyOfTheHostsControl()
