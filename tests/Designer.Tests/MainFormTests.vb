@@ -286,6 +286,28 @@ Public Class MainFormTests
         End Using
     End Sub
 
+    <Fact> Public Sub M6_ContextMenuActsOnTheRightClickedRowOrColumn()
+        Using w As MainForm = Open(New MainForm())
+            Dim sheet = w.SpreadWrapper1.ActiveSheet
+            sheet.Cells(1, 1).Value = "b2"
+            Dim context = Sub(r As Integer, c As Integer, item As MenuItem)
+                              Mouse(w.SpreadWrapper1, r, c, button:=MouseButtons.Right)
+                              Pick(item)
+                          End Sub
+            context(1, -1, w.ContextInsert)
+            Assert.Equal("b2", sheet.Cells(2, 1).Value)
+            context(0, -1, w.ContextDelete)
+            Assert.Equal("b2", sheet.Cells(1, 1).Value)
+            context(-1, 1, w.ContextInsert)
+            Assert.Equal("b2", sheet.Cells(1, 2).Value)
+            context(-1, 0, w.ContextHide)
+            Assert.Equal({False, True}, {sheet.Columns(0).Visible, sheet.Rows(0).Visible})
+            context(-1, 1, w.ContextUnHide)
+            Pick(w.ContextUnhideAll)
+            Assert.True(sheet.Columns(0).Visible)
+        End Using
+    End Sub
+
     <Fact> Public Sub M7_SortFontColoursAlignmentAndSpan()
         Using w As MainForm = Open(New MainForm())
             Dim sheet = w.SpreadWrapper1.ActiveSheet
@@ -350,28 +372,6 @@ Public Class MainFormTests
             Assert.Equal(2, seen.Count)
             Assert.Contains("SpWin.chm::/FarPoint.Win.Spread~FarPoint.Win.Spread.SheetView~RowCount.html", seen(0))
             Assert.Contains("SpWin.chm::/FarPoint.Win.Spread~FarPoint.Win.Spread.SheetView.html", seen(1))
-        End Using
-    End Sub
-
-    <Fact> Public Sub M6_ContextMenuActsOnTheRightClickedRowOrColumn()
-        Using w As MainForm = Open(New MainForm())
-            Dim sheet = w.SpreadWrapper1.ActiveSheet
-            sheet.Cells(1, 1).Value = "b2"
-            Dim context = Sub(r As Integer, c As Integer, item As MenuItem)
-                              Mouse(w.SpreadWrapper1, r, c, button:=MouseButtons.Right)
-                              Pick(item)
-                          End Sub
-            context(1, -1, w.ContextInsert)
-            Assert.Equal("b2", sheet.Cells(2, 1).Value)
-            context(0, -1, w.ContextDelete)
-            Assert.Equal("b2", sheet.Cells(1, 1).Value)
-            context(-1, 1, w.ContextInsert)
-            Assert.Equal("b2", sheet.Cells(1, 2).Value)
-            context(-1, 0, w.ContextHide)
-            Assert.Equal({False, True}, {sheet.Columns(0).Visible, sheet.Rows(0).Visible})
-            context(-1, 1, w.ContextUnHide)
-            Pick(w.ContextUnhideAll)
-            Assert.True(sheet.Columns(0).Visible)
         End Using
     End Sub
 End Class
