@@ -229,6 +229,10 @@ Namespace FarPoint.Win.Spread.CellType
         Public Property CharacterSet() As CharacterSet
         Public Property HotkeyPrefix() As System.Drawing.Text.HotkeyPrefix
         Public Property ScrollBars() As ScrollBars
+        ''' <summary>A static, read-only text cell is the designer's label kind (CellTypeDlg.InitValues).</summary>
+        Public Overrides Function ToString() As String
+            Return If([Static] AndAlso [ReadOnly], "LabelCellType", MyBase.ToString())
+        End Function
     End Class
     Public Class GeneralCellType
         Inherits EditTextCellType

@@ -107,7 +107,8 @@ Public Class DesignerMainCellTests
                 Pick(w.menu_Celltypes_Label)
             End Using
             Assert.Equal({"cap", "cap"}, {s.Cells(0, 0).Value, s.Cells(0, 1).Value})
-            Assert.NotNull(s.Cells(0, 1).CellType)
+            Raise(w.menu_Celltypes, "OnPopup", EventArgs.Empty)
+            Assert.True(w.menu_Celltypes_Label.Checked)
             Press(w.tbnCellClear)
             Assert.Null(s.Cells(0, 1).CellType)
         End Using
