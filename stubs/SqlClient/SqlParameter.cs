@@ -1,7 +1,9 @@
 // Stand-in for SQL Server's SqlParameter and SqlParameterCollection (namespace System.Data.SqlClient):
 // each parameter becomes an Npgsql parameter of the matching PostgreSQL type (TinyInt as smallint,
-// Money and Decimal as numeric); a VarChar value longer than its Size is cut to it, as SqlClient does.
+// Money and Decimal as numeric); a VarChar value longer than its Size is cut to it, as SqlClient does,
+// and a date before SQL Server's datetime range (1753-01-01) is refused before the command is sent.
 using System.Collections;
+using System.Data.SqlTypes;
 using System.Collections.Generic;
 using System.Linq;
 using Npgsql;
@@ -24,6 +26,8 @@ namespace System.Data.SqlClient
         internal NpgsqlParameter ToNpgsql()
         {
             object v = Value ?? DBNull.Value;
+            if (v is DateTime d && d < SqlDateTime.MinValue.Value && (SqlDbType == null || SqlDbType == Data.SqlDbType.DateTime))
+                throw new SqlTypeException("SqlDateTime overflow. Must be between 1/1/1753 12:00:00 AM and 12/31/9999 11:59:59 PM.");
             if (SqlDbType == null || v == DBNull.Value) return new NpgsqlParameter { Value = v };
             switch (SqlDbType.Value)
             {

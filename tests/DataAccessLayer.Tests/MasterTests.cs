@@ -1,4 +1,5 @@
 using System;
+using System.Data.SqlTypes;
 using Xunit;
 
 namespace DataAccessLayer.Tests
@@ -90,6 +91,10 @@ namespace DataAccessLayer.Tests
             Assert.True(m.読込());
             Assert.Equal(1, m.営業区分);
             Assert.False(new m_管理日付 { 管理日付 = new DateTime(2031, 1, 1) }.読込());
+            // An unset date lies before SQL Server's datetime range: the client refuses it, writing or reading.
+            Assert.Throws<SqlTypeException>(() => new m_管理日付().登録());
+            Assert.Throws<SqlTypeException>(() => new m_管理日付().読込());
+            Assert.Equal(0, Db.Int("SELECT COUNT(*) FROM m_管理日付 WHERE 管理日付 < '1753-01-01'"));
         }
 
         [Fact]
