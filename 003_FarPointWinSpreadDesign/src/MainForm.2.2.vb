@@ -246,9 +246,9 @@ Partial Public Class MainForm
     End Sub
 
     ''' <summary>
-    ''' A number is used as the zero-based index as typed. For columns, text that is not a number
-    ''' goes through ConvertLettersToIndex; for rows it gives -1. Any negative index leaves
-    ''' everything unchanged.
+    ''' A number names the row or column as its header shows it, from 1. For columns, text that is
+    ''' not a number goes through ConvertLettersToIndex; for rows it gives -1. Any negative index
+    ''' leaves everything unchanged.
     ''' </summary>
     Private Sub UnhideSpecific(ByVal isRow As Boolean)
         Dim isFirst As Boolean = True
@@ -271,7 +271,7 @@ Partial Public Class MainForm
             Try
                 ' CInt throws InvalidCastException for text that is not a number, which sends it
                 ' to the Catch below.
-                ind = CInt(dlg.TextInputInputBox.Text)
+                ind = CInt(dlg.TextInputInputBox.Text) - 1
             Catch e As InvalidCastException
                 If isRow = False Then
                     Dim letter As String = dlg.TextInputInputBox.Text
@@ -455,14 +455,16 @@ Partial Public Class MainForm
     End Sub
 
     ''' <summary>
-    ''' Losing focus commits the typed text as well, so clicking elsewhere renames the sheet.
+    ''' Losing focus commits a non-empty typed text as well, so clicking elsewhere renames the sheet.
     ''' </summary>
     Private Sub RenameTextBox_LostFocus(ByVal sender As Object, ByVal e As EventArgs) Handles RenameTextBox.LostFocus
-        SpreadWrapper1.ActiveSheet.SheetName = RenameTextBox.Text
+        If RenameTextBox.Text.Length > 0 Then
+            SpreadWrapper1.ActiveSheet.SheetName = RenameTextBox.Text
+            isDirty = True
+        End If
         RenameTextBox.Visible = False
         RenameTextBox.SendToBack()
         RenameTextBox.Text = Nothing
-        isDirty = True
     End Sub
 
     Private Sub PGContextReset_Click(ByVal sender As Object, ByVal e As EventArgs) Handles PGContextReset.Click

@@ -44,7 +44,6 @@ Partial Public Class RowHeightDlg
         '
         'RowHeightOK
         '
-        Me.RowHeightOK.DialogResult = System.Windows.Forms.DialogResult.OK
         Me.RowHeightOK.ImeMode = System.Windows.Forms.ImeMode.NoControl
         Me.RowHeightOK.Location = New System.Drawing.Point(16, 56)
         Me.RowHeightOK.Name = "RowHeightOK"

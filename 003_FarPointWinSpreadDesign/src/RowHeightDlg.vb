@@ -1,11 +1,5 @@
 Partial Public Class RowHeightDlg
 
-    ''' <summary>
-    ''' Set by OK on bad input, because the DialogResult of OK would otherwise close the form after
-    ''' the click.
-    ''' </summary>
-    Private cancelClosing As Boolean = False
-
     Public Sub New()
         MyBase.New()
         InitializeComponent()
@@ -35,17 +29,11 @@ Partial Public Class RowHeightDlg
             System.Windows.Forms.MessageBox.Show(common.rm.GetString("HeightWidthWarning"), common.rm.GetString("DesignerErrorTitle"))
             InputRowHeight.Focus()
             InputRowHeight.SelectAll()
-            Me.cancelClosing = True
             Exit Sub
         End If
-    End Sub
-
-    Private Sub RowHeightDlg_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
-        If Me.cancelClosing = True Then
-            ' Reset so a later Cancel or valid OK closes the form.
-            Me.cancelClosing = False
-            e.Cancel = True
-        End If
+        ' OK closes the form only here, once the value is accepted: a DialogResult on the button
+        ' would close it whatever this check finds (Mono raises Closing before this handler runs).
+        Me.DialogResult = DialogResult.OK
     End Sub
 
     Private Sub RowHeightDlg_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles Me.KeyDown

@@ -81,6 +81,9 @@ Public Class DesignerMainCellTests
 
     <Fact> Public Sub D9_CurrencyOnAColumnThroughTheDialogThenClear()
         Using w As DesignerMain = Open(New DesignerMain())
+            For Each b As ToolBarButton In w.tbCellType.Buttons
+                If b.Style <> ToolBarButtonStyle.Separator Then Assert.Equal(255, CType(w.tbCellType.ImageList.Images(b.ImageIndex), Bitmap).GetPixel(8, 8).A)
+            Next
             Dim s As SheetView = w.SpreadWrapper1.ActiveSheet
             Mouse(w.SpreadWrapper1, -1, 1, button:=MouseButtons.Right)
             Using Answer("CellTypeDlg", Sub(f) CType(f, CellTypeDlg).ct_cny_DecimalPlaces.Value = 3, "ct_OKButton")
@@ -119,17 +122,17 @@ Public Class DesignerMainCellTests
             Dim s As SheetView = w.SpreadWrapper1.ActiveSheet
             Mouse(w.SpreadWrapper1, 1, 1, 2, 2)
             Dim preset = Function(name As String) Answer("BorderEditor", Sub(f)
-                                                                             Find(Of ListView)(f, "ListView_Style").Items(1).Selected = True
+                                                                             Find(Of ListView)(f, "ListView_Style").FindItemWithText("Thin Line").Selected = True
                                                                              Find(Of Button)(f, name).PerformClick()
                                                                          End Sub, "BorderOkBtn")
             Using preset("Preset_Outline")
                 Pick(w.menu_CellsBorders)
             End Using
-            Assert.Equal({"HairLine HairLine None None", "None HairLine HairLine None", "None None HairLine HairLine"}, {Sides(s.Cells(1, 1)), Sides(s.Cells(1, 2)), Sides(s.Cells(2, 2))})
+            Assert.Equal({"ThinLine ThinLine None None", "None ThinLine ThinLine None", "None None ThinLine ThinLine"}, {Sides(s.Cells(1, 1)), Sides(s.Cells(1, 2)), Sides(s.Cells(2, 2))})
             Using preset("Preset_Inside")
                 Press(w.tbnBorder)
             End Using
-            Assert.Equal("HairLine HairLine HairLine HairLine", Sides(s.Cells(1, 1)))
+            Assert.Equal("ThinLine ThinLine ThinLine ThinLine", Sides(s.Cells(1, 1)))
             Using preset("Preset_None")
                 Press(w.tbnBorder)
             End Using

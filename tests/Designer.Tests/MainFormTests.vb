@@ -199,6 +199,7 @@ Public Class MainFormTests
             Pick(w.MenuSheetsRename)
             w.RenameTextBox.Text = "Costs"
             Raise(w.RenameTextBox, "OnKeyDown", New KeyEventArgs(Keys.Enter))
+            Mouse(w.SpreadWrapper1, 0, 0)
             Assert.Equal("Costs", w.SpreadWrapper1.ActiveSheet.SheetName)
             Using Answer("PrintOptionsDlg", Sub(f) Find(Of TextBox)(f, "prt_Gen_JobName").Text = "job7", "prt_OKButton")
                 Pick(w.MenuSheetsPrintOptions)
@@ -232,6 +233,20 @@ Public Class MainFormTests
                 Pick(w.MenuFormatRowsHeight)
             End Using
             Assert.Equal({33.0F, 33.0F}, {sheet.Rows(1).Height, sheet.Rows(2).Height})
+            Dim stayed As Boolean, later As IDisposable = Nothing
+            Using d = WhenOpen("RowHeightDlg", Sub(f)
+                                                   Find(Of TextBox)(f, "InputRowHeight").Text = "99999999"
+                                                   Find(Of Button)(f, "RowHeightOK").PerformClick()
+                                                   later = WhenOpen("RowHeightDlg", Sub(g)
+                                                                                        stayed = True
+                                                                                        Find(Of Button)(g, "RowHeightCancel").PerformClick()
+                                                                                    End Sub)
+                                               End Sub), b = AnswerMessageBox(DialogResult.OK)
+                Pick(w.MenuFormatRowsHeight)
+            End Using
+            later.Dispose()
+            Assert.True(stayed, "a refused height keeps the dialog open")
+            Assert.Equal(33.0F, sheet.Rows(1).Height)
             sheet.Cells(1, 0).Font = New Font(FontFamily.GenericSansSerif, 30)
             Pick(w.MenuFormatRowsAutoFit)
             Assert.Equal(sheet.GetPreferredRowHeight(1), sheet.Rows(1).Height)
@@ -269,20 +284,22 @@ Public Class MainFormTests
             Using Answer("TextInput", Sub(f) Find(Of TextBox)(f, "TextInputInputBox").Text = "2", "TextInputOkBtn")
                 Pick(w.MenuRowsUnhideSpecific)
             End Using
-            Assert.Equal({True, False, True, True, False, True}, shown())
+            Assert.Equal({True, True, False, True, False, True}, shown())
             Mouse(w.SpreadWrapper1, 0, -1, 3, -1)
             Pick(w.MenuRowsUnhideLast)
             Assert.Equal({True, True, True, True, False, True}, shown())
             Pick(w.MenuRowsUnhideAll)
             Assert.All(shown(), Sub(v) Assert.True(v))
-            Mouse(w.SpreadWrapper1, -1, 3, -1, 4)
+            Mouse(w.SpreadWrapper1, -1, 3, -1, 5)
             Pick(w.MenuFormatColumnsHide)
-            Using Answer("TextInput", Sub(f) Find(Of TextBox)(f, "TextInputInputBox").Text = "E", "TextInputOkBtn")
-                Pick(w.MenuColumnsUnhideSpecific)
-            End Using
-            Assert.Equal({False, True}, {sheet.Columns(3).Visible, sheet.Columns(4).Visible})
+            For Each typed As String In {"E", "4"}
+                Using Answer("TextInput", Sub(f) Find(Of TextBox)(f, "TextInputInputBox").Text = typed, "TextInputOkBtn")
+                    Pick(w.MenuColumnsUnhideSpecific)
+                End Using
+            Next
+            Assert.Equal({True, True, False}, {sheet.Columns(3).Visible, sheet.Columns(4).Visible, sheet.Columns(5).Visible})
             Pick(w.MenuColumnsUnhideAll)
-            Assert.True(sheet.Columns(3).Visible)
+            Assert.True(sheet.Columns(5).Visible)
         End Using
     End Sub
 
