@@ -34,21 +34,36 @@ Partial Public Class CellTypeDlg
 
     Private Function NewCellType(ByVal index As Integer) As ICellType
         Select Case index
-            Case 0 : Return New ButtonCellType
-            Case 1 : Return New CheckBoxCellType
-            Case 2 : Return New ComboBoxCellType
-            Case 3 : Return New CurrencyCellType
-            Case 4 : Return New DateTimeCellType
-            Case 5 : Return New GeneralCellType
-            Case 6 : Return New HyperLinkCellType
-            Case 7 : Return New ImageCellType
-            Case 9 : Return New MaskCellType
-            Case 10 : Return New MultiOptionCellType
-            Case 11 : Return New NumberCellType
-            Case 12 : Return New PercentCellType
-            Case 13 : Return New ProgressCellType
-            Case 14 : Return New SliderCellType
-            Case 8, 15 : Return New TextCellType
+            Case 0
+                Return New ButtonCellType
+            Case 1
+                Return New CheckBoxCellType
+            Case 2
+                Return New ComboBoxCellType
+            Case 3
+                Return New CurrencyCellType
+            Case 4
+                Return New DateTimeCellType
+            Case 5
+                Return New GeneralCellType
+            Case 6
+                Return New HyperLinkCellType
+            Case 7
+                Return New ImageCellType
+            Case 9
+                Return New MaskCellType
+            Case 10
+                Return New MultiOptionCellType
+            Case 11
+                Return New NumberCellType
+            Case 12
+                Return New PercentCellType
+            Case 13
+                Return New ProgressCellType
+            Case 14
+                Return New SliderCellType
+            Case 8, 15
+                Return New TextCellType
         End Select
         Return Nothing
     End Function
@@ -65,13 +80,16 @@ Partial Public Class CellTypeDlg
             ct = celltype
         End If
         Exchange(True, ct)
+        Dim value As Double = 0
         Select Case cboCellType.SelectedIndex
             Case 8
                 ct_lbl_Caption.Text = Convert.ToString(data)
             Case 13
-                ExchangeNumber(True, If(IsNumeric(data), CDbl(data), 0), ct_prg_Value)
+                If IsNumeric(data) Then value = CDbl(data)
+                ExchangeNumber(True, value, ct_prg_Value)
             Case 14
-                ExchangeNumber(True, If(IsNumeric(data), CDbl(data), 0), ct_sld_Value)
+                If IsNumeric(data) Then value = CDbl(data)
+                ExchangeNumber(True, value, ct_sld_Value)
         End Select
     End Sub
 
@@ -90,8 +108,9 @@ Partial Public Class CellTypeDlg
             Return False
         End Try
         ApplyCellType(ct, TypeOf ct Is TextCellType AndAlso CType(ct, TextCellType).ReadOnly)
-        Dim host As IApplyEvents = TryCast(CType(theControl, Control).TopLevelControl, IApplyEvents)
-        If Not host Is Nothing Then host.SetDirty(True)
+        If TypeOf CType(theControl, Control).TopLevelControl Is IApplyEvents Then
+            CType(CType(theControl, Control).TopLevelControl, IApplyEvents).SetDirty(True)
+        End If
         Select Case cboCellType.SelectedIndex
             Case 8
                 ApplyData(ct_lbl_Caption.Text)
@@ -132,7 +151,12 @@ Partial Public Class CellTypeDlg
                 ExchangeText(isInit, c.TextIndeterminate, ct_chk_TextIndeterminate)
                 ExchangeBool(isInit, c.ThreeState, ct_chk_ThreeState)
                 ExchangeEnum(isInit, c.TextAlign, ct_chk_TextAlign)
-                Dim p As FarPoint.Win.CheckBoxPicture = If(c.Picture, New FarPoint.Win.CheckBoxPicture)
+                Dim p As FarPoint.Win.CheckBoxPicture
+                If c.Picture Is Nothing Then
+                    p = New FarPoint.Win.CheckBoxPicture
+                Else
+                    p = c.Picture
+                End If
                 ExchangeImage(isInit, p.TrueNormal, ct_chk_PictureTrue)
                 ExchangeImage(isInit, p.TruePressed, ct_chk_PictureTruePressed)
                 ExchangeImage(isInit, p.TrueDisabled, ct_chk_PictureTrueDisabled)
@@ -162,8 +186,8 @@ Partial Public Class CellTypeDlg
                 ExchangeEditText(isInit, c, ct_cny_AcceptsArrowKeys, ct_cny_StringTrimming, ct_cny_TextOrientation, ct_cny_WordWrap)
                 ExchangeText(isInit, c.CurrencySymbol, ct_cny_CurrencySymbol)
                 ExchangeBool(isInit, c.ShowCurrencySymbol, ct_cny_ShowCurrencySymbol)
-                ExchangePattern(isInit, c.PositiveFormat, ct_cny_PositiveFormat, PatternSamples("C", 1234.5, 4, Sub(f, i) f.CurrencyPositivePattern = i))
-                ExchangePattern(isInit, c.NegativeFormat, ct_cny_NegativeFormat, PatternSamples("C", -1234.5, 16, Sub(f, i) f.CurrencyNegativePattern = i))
+                ExchangePattern(isInit, c.PositiveFormat, ct_cny_PositiveFormat, PatternSamples("C", 1234.5, 4, "CurrencyPositivePattern"))
+                ExchangePattern(isInit, c.NegativeFormat, ct_cny_NegativeFormat, PatternSamples("C", -1234.5, 16, "CurrencyNegativePattern"))
                 ExchangeNumber(isInit, c.DecimalPlaces, ct_cny_DecimalPlaces)
                 ExchangeText(isInit, c.DecimalSeparator, ct_cny_DecimalSymbol)
                 ExchangeText(isInit, c.Separator, ct_cny_SeparatorSymbol)
@@ -203,7 +227,11 @@ Partial Public Class CellTypeDlg
                             ct_dtm_Calendar.Items.Add(cal.GetType().Name)
                         Next
                     End If
-                    ct_dtm_Calendar.SelectedItem = If(c.Calendar Is Nothing, Nothing, c.Calendar.GetType().Name)
+                    If c.Calendar Is Nothing Then
+                        ct_dtm_Calendar.SelectedItem = Nothing
+                    Else
+                        ct_dtm_Calendar.SelectedItem = c.Calendar.GetType().Name
+                    End If
                 ElseIf ct_dtm_Calendar.SelectedIndex >= 0 Then
                     c.Calendar = calendars(ct_dtm_Calendar.SelectedIndex)
                 End If
@@ -216,10 +244,18 @@ Partial Public Class CellTypeDlg
                 If isInit Then
                     ' Choosing a list entry puts a copy of that culture's format in the grid; a
                     ' format of the cell type's own then replaces it.
-                    ct_gnl_NumberFormat.SelectedIndex = If(c.NumberFormat Is Nothing, 0, 2)
-                    If Not c.NumberFormat Is Nothing Then ct_gnl_NumberFormatGrid.SelectedObject = c.NumberFormat.Clone()
-                    ct_gnl_DateTimeFormat.SelectedIndex = If(c.DateTimeFormat Is Nothing, 0, 2)
-                    If Not c.DateTimeFormat Is Nothing Then ct_gnl_DateTimeFormatGrid.SelectedObject = c.DateTimeFormat.Clone()
+                    If c.NumberFormat Is Nothing Then
+                        ct_gnl_NumberFormat.SelectedIndex = 0
+                    Else
+                        ct_gnl_NumberFormat.SelectedIndex = 2
+                        ct_gnl_NumberFormatGrid.SelectedObject = c.NumberFormat.Clone()
+                    End If
+                    If c.DateTimeFormat Is Nothing Then
+                        ct_gnl_DateTimeFormat.SelectedIndex = 0
+                    Else
+                        ct_gnl_DateTimeFormat.SelectedIndex = 2
+                        ct_gnl_DateTimeFormatGrid.SelectedObject = c.DateTimeFormat.Clone()
+                    End If
                 Else
                     c.NumberFormat = CType(ct_gnl_NumberFormatGrid.SelectedObject, NumberFormatInfo)
                     c.DateTimeFormat = CType(ct_gnl_DateTimeFormatGrid.SelectedObject, DateTimeFormatInfo)
@@ -260,7 +296,12 @@ Partial Public Class CellTypeDlg
                 ExchangeRadio(isInit, c.Orientation, ct_mul_OrientationHorizontal, ct_mul_OrientationVertical)
                 ExchangeEnum(isInit, c.TextAlign, ct_mul_TextAlign)
                 ExchangeBool(isInit, c.UseMnemonic, ct_mul_UseMnemonic)
-                Dim p As FarPoint.Win.CheckBoxPicture = If(c.Picture, New FarPoint.Win.CheckBoxPicture)
+                Dim p As FarPoint.Win.CheckBoxPicture
+                If c.Picture Is Nothing Then
+                    p = New FarPoint.Win.CheckBoxPicture
+                Else
+                    p = c.Picture
+                End If
                 ExchangeImage(isInit, p.TrueNormal, ct_mul_PictureTrue)
                 ExchangeImage(isInit, p.TruePressed, ct_mul_PictureTruePressed)
                 ExchangeImage(isInit, p.FalseNormal, ct_mul_PictureFalse)
@@ -270,7 +311,7 @@ Partial Public Class CellTypeDlg
             Case 11
                 Dim c As NumberCellType = CType(ct, NumberCellType)
                 ExchangeEditText(isInit, c, ct_num_AcceptsArrowKeys, ct_num_StringTrimming, ct_num_TextOrientation, ct_num_WordWrap)
-                ExchangePattern(isInit, c.NegativeFormat, ct_num_NegativeFormat, PatternSamples("N", -1234.5, 5, Sub(f, i) f.NumberNegativePattern = i))
+                ExchangePattern(isInit, c.NegativeFormat, ct_num_NegativeFormat, PatternSamples("N", -1234.5, 5, "NumberNegativePattern"))
                 ExchangeNumber(isInit, c.DecimalPlaces, ct_num_DecimalPlaces)
                 ExchangeText(isInit, c.DecimalSeparator, ct_num_DecimalSymbol)
                 ExchangeText(isInit, c.Separator, ct_num_SeparatorSymbol)
@@ -288,8 +329,8 @@ Partial Public Class CellTypeDlg
                 Dim c As PercentCellType = CType(ct, PercentCellType)
                 ExchangeEditText(isInit, c, ct_pct_AcceptsArrowKeys, ct_pct_StringTrimming, ct_pct_TextOrientation, ct_pct_WordWrap)
                 ExchangeText(isInit, c.PercentSign, ct_pct_PercentSymbol)
-                ExchangePattern(isInit, c.PositiveFormat, ct_pct_PositiveFormat, PatternSamples("P", 0.5, 4, Sub(f, i) f.PercentPositivePattern = i))
-                ExchangePattern(isInit, c.NegativeFormat, ct_pct_NegativeFormat, PatternSamples("P", -0.5, 12, Sub(f, i) f.PercentNegativePattern = i))
+                ExchangePattern(isInit, c.PositiveFormat, ct_pct_PositiveFormat, PatternSamples("P", 0.5, 4, "PercentPositivePattern"))
+                ExchangePattern(isInit, c.NegativeFormat, ct_pct_NegativeFormat, PatternSamples("P", -0.5, 12, "PercentNegativePattern"))
                 ExchangeNumber(isInit, c.DecimalPlaces, ct_pct_DecimalPlaces)
                 ExchangeText(isInit, c.DecimalSeparator, ct_pct_DecimalSymbol)
                 ExchangeText(isInit, c.Separator, ct_pct_SeparatorSymbol)
@@ -377,17 +418,31 @@ Partial Public Class CellTypeDlg
     ''' </summary>
     Private Sub ExchangeLines(ByVal isInit As Boolean, ByRef val As String(), ByVal box As TextBox)
         If isInit Then
-            box.Lines = If(val Is Nothing, New String() {}, val)
+            If val Is Nothing Then
+                box.Lines = New String() {}
+            Else
+                box.Lines = val
+            End If
         Else
-            val = Array.FindAll(box.Lines, Function(s As String) s.Length > 0)
+            val = Array.FindAll(box.Lines, AddressOf IsNotBlank)
         End If
     End Sub
 
+    Private Function IsNotBlank(ByVal s As String) As Boolean
+        Return s.Length > 0
+    End Function
+
     Private Sub ExchangeChar(ByVal isInit As Boolean, ByRef val As Char, ByVal box As TextBox)
         If isInit Then
-            box.Text = If(val = Nothing, "", val.ToString())
+            If val = Nothing Then
+                box.Text = ""
+            Else
+                box.Text = val.ToString()
+            End If
+        ElseIf box.Text.Length > 0 Then
+            val = box.Text.Chars(0)
         Else
-            val = If(box.Text.Length > 0, box.Text.Chars(0), Nothing)
+            val = Nothing
         End If
     End Sub
 
@@ -442,10 +497,17 @@ Partial Public Class CellTypeDlg
     Private Sub ExchangeColor(ByVal isInit As Boolean, ByRef val As Color, ByVal swatch As Label)
         If isInit Then
             swatch.Tag = val
-            swatch.Text = If(val.IsEmpty, common.rm.GetString("Color_NotSet"), Nothing)
-            swatch.BackColor = If(val.IsEmpty, SystemColors.Control, val)
+            If val.IsEmpty Then
+                swatch.Text = common.rm.GetString("Color_NotSet")
+                swatch.BackColor = SystemColors.Control
+            Else
+                swatch.Text = Nothing
+                swatch.BackColor = val
+            End If
+        ElseIf String.IsNullOrEmpty(swatch.Text) Then
+            val = swatch.BackColor
         Else
-            val = If(String.IsNullOrEmpty(swatch.Text), swatch.BackColor, Color.Empty)
+            val = Color.Empty
         End If
     End Sub
 
@@ -480,11 +542,25 @@ Partial Public Class CellTypeDlg
         End If
     End Sub
 
-    Private Function PatternSamples(ByVal format As String, ByVal value As Double, ByVal count As Integer, ByVal setPattern As Action(Of NumberFormatInfo, Integer)) As String()
+    ''' <summary>
+    ''' pattern names the NumberFormatInfo property that numbers the format.
+    ''' </summary>
+    Private Function PatternSamples(ByVal format As String, ByVal value As Double, ByVal count As Integer, ByVal pattern As String) As String()
         Dim samples(count - 1) As String
         For i As Integer = 0 To count - 1
             Dim info As NumberFormatInfo = CType(NumberFormatInfo.CurrentInfo.Clone(), NumberFormatInfo)
-            setPattern(info, i)
+            Select Case pattern
+                Case "CurrencyPositivePattern"
+                    info.CurrencyPositivePattern = i
+                Case "CurrencyNegativePattern"
+                    info.CurrencyNegativePattern = i
+                Case "PercentPositivePattern"
+                    info.PercentPositivePattern = i
+                Case "PercentNegativePattern"
+                    info.PercentNegativePattern = i
+                Case "NumberNegativePattern"
+                    info.NumberNegativePattern = i
+            End Select
             samples(i) = value.ToString(format, info)
         Next
         Return samples
@@ -508,7 +584,12 @@ Partial Public Class CellTypeDlg
     ''' </summary>
     Private Sub ExchangePicture(ByVal isInit As Boolean, ByRef val As FarPoint.Win.Picture, ByVal image As PictureBox, ByVal style As ComboBox, _
             ByVal alignHorizontal As ComboBox, ByVal alignVertical As ComboBox, ByVal transparencyColor As Label)
-        Dim picture As FarPoint.Win.Picture = If(val, New FarPoint.Win.Picture)
+        Dim picture As FarPoint.Win.Picture
+        If val Is Nothing Then
+            picture = New FarPoint.Win.Picture
+        Else
+            picture = val
+        End If
         ExchangeImage(isInit, picture.Image, image)
         ExchangeEnum(isInit, picture.Style, style)
         ExchangeEnum(isInit, picture.AlignHorz, alignHorizontal)
