@@ -72,9 +72,9 @@ Namespace FarPoint.Win.Spread
         End Function
 
         ''' <summary>
-        ''' Selects as a user does: SelectionChanging (which may cancel), the active cell set (EnterCell when
-        ''' it is elsewhere than before the action), the range put after the first keep selections, and,
-        ''' when asked, SelectionChanged.
+        ''' Selects as a user does: SelectionChanging (which may cancel), the active cell set, the first keep
+        ''' selections taken, EnterCell when the active cell is elsewhere than before the action (its handler
+        ''' may clear the selections), the range put after the kept ones, and, when asked, SelectionChanged.
         ''' </summary>
         Private Sub SelectRange(ByVal range As CellRange, ByVal row As Integer, ByVal column As Integer, ByVal keep As Integer, ByVal oldRow As Integer, ByVal oldColumn As Integer, ByVal raiseChanged As Boolean)
             Dim s As SheetView = _active
@@ -82,9 +82,9 @@ Namespace FarPoint.Win.Spread
             OnSelectionChanging(e)
             If e.Cancel Then dragPart = Part.None
             If Not e.Cancel Then s.SetActiveCell(row, column)
+            Dim kept As List(Of CellRange) = s.Selections.GetRange(0, Math.Max(0, Math.Min(keep, s.SelectionCount)))
             Entered(oldRow, oldColumn)
             If e.Cancel Then Return
-            Dim kept As List(Of CellRange) = s.Selections.GetRange(0, Math.Max(0, Math.Min(keep, s.SelectionCount)))
             s.Selections.Clear()
             s.Selections.AddRange(kept)
             s.AddSelection(range.Row, range.Column, range.RowCount, range.ColumnCount)

@@ -68,7 +68,8 @@ Public Class DesignerMainCellTests
             Dim s As SheetView = w.SpreadWrapper1.ActiveSheet
             s.Cells(0, 0).Value = "a" : s.Cells(3, 2).Value = "b"
             Mouse(w.SpreadWrapper1, 0, 0)
-            s.AddSelection(3, 2, 1, 1)
+            Mouse(w.SpreadWrapper1, 3, 2, 4, 2, ctrl:=True)
+            Assert.Equal({0, 0, 1, 1, 3, 2, 2, 1}, Range(s, 0).Concat(Range(s, 1)).ToArray())
             Dim seen As New List(Of String)
             Using Boxes(seen, DialogResult.OK)
                 Pick(w.menuEdit_Copy)

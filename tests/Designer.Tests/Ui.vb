@@ -125,9 +125,10 @@ Public Module Ui
 
     ''' <summary>
     ''' Presses a mouse button on the spread over a cell (row and column), a row header (column -1),
-    ''' a column header (row -1) or the corner (both -1), and lets it go over the cell toRow, toColumn.
+    ''' a column header (row -1) or the corner (both -1), and lets it go over the cell toRow, toColumn;
+    ''' with ctrl, Ctrl is held while the button goes down (in Mono's key state, which ModifierKeys reads).
     ''' </summary>
-    Public Sub Mouse(ByVal spread As FpSpread, ByVal row As Integer, ByVal column As Integer, Optional ByVal toRow As Integer = -2, Optional ByVal toColumn As Integer = -2, Optional ByVal button As MouseButtons = MouseButtons.Left)
+    Public Sub Mouse(ByVal spread As FpSpread, ByVal row As Integer, ByVal column As Integer, Optional ByVal toRow As Integer = -2, Optional ByVal toColumn As Integer = -2, Optional ByVal button As MouseButtons = MouseButtons.Left, Optional ByVal ctrl As Boolean = False)
         Dim at = Function(r As Integer, c As Integer)
                      spread.GetSheetTabRectangle(0)
                      Dim rc As Rectangle = CType(GetType(FpSpread).GetMethod("CellRect", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(spread, {Math.Max(r, 0), Math.Max(c, 0)}), Rectangle)
@@ -136,7 +137,15 @@ Public Module Ui
                  End Function
         Dim p As Point = at(row, column)
         Dim q As Point = If(toRow = -2, p, at(toRow, toColumn))
-        Raise(spread, "OnMouseDown", New MouseEventArgs(button, 1, p.X, p.Y, 0))
+        Dim f = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static Or Reflection.BindingFlags.Instance
+        Dim kb As Object = GetType(Form).Assembly.GetType("System.Windows.Forms.XplatUIX11").GetField("Keyboard", f).GetValue(Nothing)
+        Dim held As Byte() = CType(kb.GetType().GetField("key_state_table", f).GetValue(kb), Byte())
+        held(Keys.ControlKey) = If(ctrl, CByte(&H80), CByte(0))
+        Try
+            Raise(spread, "OnMouseDown", New MouseEventArgs(button, 1, p.X, p.Y, 0))
+        Finally
+            held(Keys.ControlKey) = 0
+        End Try
         If q <> p Then Raise(spread, "OnMouseMove", New MouseEventArgs(button, 0, q.X, q.Y, 0))
         Raise(spread, "OnMouseUp", New MouseEventArgs(button, 1, q.X, q.Y, 0))
         Application.DoEvents()
