@@ -1,6 +1,7 @@
 ' Stand-in for the spreadsheet control library (written from this repository's callers):
 ' cells, rows, columns and headers, each a view onto a sheet's cell store. Reading takes the first
 ' cell (row, column) of the view; setting writes every one of them and raises the store's events.
+Imports System.ComponentModel
 Imports FarPoint.Win.Spread.Model
 
 Namespace FarPoint.Win.Spread
@@ -21,6 +22,7 @@ Namespace FarPoint.Win.Spread
             If Sheet.Owner IsNot Nothing Then Sheet.Owner.Invalidate()
         End Sub
 
+        <DefaultValue(CStr(Nothing))>
         Public Property CellType() As CellType.ICellType
             Get
                 Return OwnStyle().CellType
@@ -29,6 +31,7 @@ Namespace FarPoint.Win.Spread
                 SetStyle("CellType", v)
             End Set
         End Property
+        <DefaultValue(False)>
         Public Property Locked() As Boolean
             Get
                 Return OwnStyle().Locked
@@ -37,6 +40,7 @@ Namespace FarPoint.Win.Spread
                 SetStyle("Locked", v)
             End Set
         End Property
+        <DefaultValue(GetType(Color), "")>
         Public Property BackColor() As Color
             Get
                 Return OwnStyle().BackColor
@@ -45,6 +49,7 @@ Namespace FarPoint.Win.Spread
                 SetStyle("BackColor", v)
             End Set
         End Property
+        <DefaultValue(GetType(Color), "")>
         Public Property ForeColor() As Color
             Get
                 Return OwnStyle().ForeColor
@@ -53,6 +58,7 @@ Namespace FarPoint.Win.Spread
                 SetStyle("ForeColor", v)
             End Set
         End Property
+        <DefaultValue(CStr(Nothing))>
         Public Property Font() As Font
             Get
                 Return OwnStyle().Font
@@ -61,6 +67,7 @@ Namespace FarPoint.Win.Spread
                 SetStyle("Font", v)
             End Set
         End Property
+        <DefaultValue(CellHorizontalAlignment.General)>
         Public Property HorizontalAlignment() As CellHorizontalAlignment
             Get
                 Return OwnStyle().HorizontalAlignment
@@ -69,6 +76,7 @@ Namespace FarPoint.Win.Spread
                 SetStyle("HorizontalAlignment", v)
             End Set
         End Property
+        <DefaultValue(CellVerticalAlignment.General)>
         Public Property VerticalAlignment() As CellVerticalAlignment
             Get
                 Return OwnStyle().VerticalAlignment
@@ -77,6 +85,7 @@ Namespace FarPoint.Win.Spread
                 SetStyle("VerticalAlignment", v)
             End Set
         End Property
+        <DefaultValue(CStr(Nothing))>
         Public Property Border() As FarPoint.Win.IBorder
             Get
                 Return OwnStyle().Border
@@ -134,6 +143,7 @@ Namespace FarPoint.Win.Spread
                 Write(Sub(d) d.Value = v, False)
             End Set
         End Property
+        <DefaultValue("")>
         Public Property Text() As String
             Get
                 Return If(Convert.ToString(Own().Value), "")
@@ -142,6 +152,7 @@ Namespace FarPoint.Win.Spread
                 Write(Sub(d) d.Value = v, False)
             End Set
         End Property
+        <DefaultValue("")>
         Public Property Formula() As String
             Get
                 Return If(Own().Formula, "")
@@ -150,6 +161,7 @@ Namespace FarPoint.Win.Spread
                 Write(Sub(d) d.Formula = v, False)
             End Set
         End Property
+        <DefaultValue("")>
         Public Property Note() As String
             Get
                 Return If(Own().Note, "")
@@ -166,6 +178,7 @@ Namespace FarPoint.Win.Spread
                 Write(Sub(d) d.Tag = v, False)
             End Set
         End Property
+        <DefaultValue("")>
         Public Property StyleName() As String
             Get
                 Return Own().StyleName
@@ -174,6 +187,7 @@ Namespace FarPoint.Win.Spread
                 Write(Sub(d) d.StyleName = If(v, ""), True)
             End Set
         End Property
+        <DefaultValue("")>
         Public Property ParentStyleName() As String
             Get
                 Return If(Own().Style.Parent, "")
@@ -206,6 +220,7 @@ Namespace FarPoint.Win.Spread
                 SetStyle("Renderer", v)
             End Set
         End Property
+        <DefaultValue(1)>
         Public Property RowSpan() As Integer
             Get
                 Dim s As CellRange = Area.GetSpan(Row1, Column1)
@@ -215,6 +230,7 @@ Namespace FarPoint.Win.Spread
                 Area.SetSpan(Row1, Column1, v, ColumnSpan)
             End Set
         End Property
+        <DefaultValue(1)>
         Public Property ColumnSpan() As Integer
             Get
                 Dim s As CellRange = Area.GetSpan(Row1, Column1)
@@ -283,6 +299,7 @@ Namespace FarPoint.Win.Spread
                 Return Index1
             End Get
         End Property
+        <DefaultValue(True)>
         Public Property Visible() As Boolean
             Get
                 Return Axis.Visible(Index1)
@@ -291,6 +308,7 @@ Namespace FarPoint.Win.Spread
                 Write(Sub(d) d.Visible = v, False)
             End Set
         End Property
+        <DefaultValue(True)>
         Public Property Resizable() As Boolean
             Get
                 Return Own().Resizable
@@ -299,6 +317,7 @@ Namespace FarPoint.Win.Spread
                 Write(Sub(d) d.Resizable = v, False)
             End Set
         End Property
+        <DefaultValue(CStr(Nothing))>
         Public Property Label() As String
             Get
                 Return Own().Label
@@ -315,6 +334,7 @@ Namespace FarPoint.Win.Spread
                 Write(Sub(d) d.Tag = v, False)
             End Set
         End Property
+        <DefaultValue(CStr(Nothing))>
         Public Property Formula() As String
             Get
                 Return Own().Formula
@@ -346,6 +366,12 @@ Namespace FarPoint.Win.Spread
                 Write(Sub(d) d.Size = v, False)
             End Set
         End Property
+        Public Function ShouldSerializeHeight() As Boolean
+            Return Own().Size >= 0
+        End Function
+        Public Sub ResetHeight()
+            Write(Sub(d) d.Size = -1, False)
+        End Sub
     End Class
 
     Partial Public Class Column
@@ -369,6 +395,12 @@ Namespace FarPoint.Win.Spread
                 Write(Sub(d) d.Size = v, False)
             End Set
         End Property
+        Public Function ShouldSerializeWidth() As Boolean
+            Return Own().Size >= 0
+        End Function
+        Public Sub ResetWidth()
+            Write(Sub(d) d.Size = -1, False)
+        End Sub
         Public Property DataField() As String
             Get
                 Return Own().DataField
@@ -377,6 +409,7 @@ Namespace FarPoint.Win.Spread
                 Write(Sub(d) d.DataField = v, False)
             End Set
         End Property
+        <DefaultValue(False)>
         Public Property AllowAutoSort() As Boolean
             Get
                 Return Own().AllowAutoSort

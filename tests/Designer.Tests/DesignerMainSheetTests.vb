@@ -18,12 +18,13 @@ Public Class DesignerMainSheetTests
     <Fact> Public Sub PropertyGridShowsTheChosenItemEditsItRefusesABlankSheetNameAndResets()
         Using w As DesignerMain = Open(New DesignerMain())
             Dim sw As FpSpread = w.SpreadWrapper1, g As PropertyGrid = w.propGrid
+            Dim reset As MenuItem = CType(GetType(DesignerMain).GetProperty("PGContextReset", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(w), MenuItem)
             Mouse(sw, 1, 1)
             w.cboSelect.SelectedIndex = 0
             Assert.Same(sw, g.SelectedObject)
             Edit(g, "BackColor", Color.Red)
             Assert.Equal(Color.Red, sw.BackColor)
-            CType(GetType(DesignerMain).GetProperty("PGContextReset", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(w), MenuItem).PerformClick()
+            reset.PerformClick()
             Assert.NotEqual(Color.Red, sw.BackColor)
             w.cboSelect.SelectedIndex = 1
             Assert.Same(sw.ActiveSheet, g.SelectedObject)
@@ -36,6 +37,14 @@ Public Class DesignerMainSheetTests
             sw.ActiveSheet.AddSelection(1, 1, 1, 1)
             w.cboSelect.SelectedIndex = 2
             Assert.Equal({1, 1}, {CType(g.SelectedObject, Cell).Row.Index, CType(g.SelectedObject, Cell).Column.Index})
+            Dim c As Cell = sw.ActiveSheet.Cells(1, 1)
+            Edit(g, "Note", "n")
+            Assert.Equal("n", c.Note)
+            reset.PerformClick()
+            Edit(g, "BackColor", Color.Red)
+            Assert.Equal(Color.Red, c.BackColor)
+            reset.PerformClick()
+            Assert.True(c.BackColor.IsEmpty AndAlso c.Note = "")
         End Using
     End Sub
 
