@@ -55,23 +55,14 @@ Namespace FarPoint.Win.Spread.CellType
     ''' <summary>How text runs in a cell.</summary>
     Public Enum TextOrientation
         Horizontal
-        Vertical
-        RotateUp
-        RotateDown
     End Enum
     ''' <summary>Which arrow keys the editor keeps instead of moving to another cell.</summary>
     Public Enum AcceptsArrowKeys
         None
-        LeftRight
-        UpDown
-        All
     End Enum
     ''' <summary>Where text stands next to a picture.</summary>
     Public Enum ButtonTextAlign
         TextBottomPictureTop
-        TextTopPictureBottom
-        TextLeftPictureRight
-        TextRightPictureLeft
     End Enum
     ''' <summary>Which list of a combo box cell the value holds.</summary>
     Public Enum EditorValue
@@ -85,27 +76,16 @@ Namespace FarPoint.Win.Spread.CellType
     ''' <summary>How typing finds an item of a combo box cell.</summary>
     Public Enum AutoSearch
         None
-        SingleCharacter
-        MultipleCharacter
     End Enum
     ''' <summary>Whether a number shows a zero before the decimal point.</summary>
     Public Enum LeadingZero
         UseRegional
-        Yes
-        No
     End Enum
     Public Enum DateTimeFormat
         ShortDate
-        LongDate
-        ShortDateWithTime
-        TimeOnly
-        UserDefined
     End Enum
     Public Enum CharacterSet
         Ascii
-        Alpha
-        AlphaNumeric
-        Numeric
     End Enum
     ''' <summary>The direction a progress bar fills.</summary>
     Public Enum FillDirection
@@ -117,8 +97,6 @@ Namespace FarPoint.Win.Spread.CellType
     ''' <summary>How a picture is drawn in its place.</summary>
     Public Enum RenderStyle
         Normal
-        Stretch
-        Tile
     End Enum
 
     Public Class ButtonCellType

@@ -195,16 +195,12 @@ Namespace FarPoint.Win.Spread.Model
 End Namespace
 
 Namespace FarPoint.Win.Spread
-    ''' <summary>One key of a sort: the column (or row) compared, the order, and an optional comparer of two values.</summary>
+    ''' <summary>One key of a sort: the column (or row) compared and the order (the callers pass no comparer).</summary>
     Public Class SortInfo
-        Public Sub New(ByVal index As Integer, ByVal ascending As Boolean)
-            Me.New(index, ascending, Nothing)
-        End Sub
-        Public Sub New(ByVal index As Integer, ByVal ascending As Boolean, ByVal comparer As System.Collections.IComparer)
-            Me.Index = index : Me.Ascending = ascending : Me.Comparer = comparer
+        Public Sub New(ByVal index As Integer, ByVal ascending As Boolean, Optional ByVal comparer As System.Collections.IComparer = Nothing)
+            Me.Index = index : Me.Ascending = ascending
         End Sub
         Public ReadOnly Property Index() As Integer
         Public ReadOnly Property Ascending() As Boolean
-        Public ReadOnly Property Comparer() As System.Collections.IComparer
     End Class
 End Namespace

@@ -174,9 +174,7 @@ Namespace FarPoint.Win.Spread
                         If k Is Nothing Then Continue For
                         Dim x As Object = valueAt(a, k.Index), y As Object = valueAt(b, k.Index)
                         Dim c As Integer
-                        If k.Comparer IsNot Nothing Then
-                            c = k.Comparer.Compare(x, y)
-                        ElseIf x Is Nothing OrElse y Is Nothing Then
+                        If x Is Nothing OrElse y Is Nothing Then
                             c = If(x Is Nothing, If(y Is Nothing, 0, 1), -1)
                         ElseIf IsNumeric(x) AndAlso IsNumeric(y) Then
                             c = CDbl(x).CompareTo(CDbl(y))

@@ -26,7 +26,6 @@ Namespace FarPoint.Win.Spread
         Public Resizable As Boolean = True
         Public Label As String
         Public Tag As Object
-        Public DataField As String
         Public AllowAutoSort As Boolean
         Public Formula As String
         Public Style As New StyleInfo()

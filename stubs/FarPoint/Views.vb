@@ -401,14 +401,6 @@ Namespace FarPoint.Win.Spread
         Public Sub ResetWidth()
             Write(Sub(d) d.Size = -1, False)
         End Sub
-        Public Property DataField() As String
-            Get
-                Return Own().DataField
-            End Get
-            Set(ByVal v As String)
-                Write(Sub(d) d.DataField = v, False)
-            End Set
-        End Property
         <DefaultValue(False)>
         Public Property AllowAutoSort() As Boolean
             Get
