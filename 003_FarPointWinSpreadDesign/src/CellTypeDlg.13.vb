@@ -151,12 +151,8 @@ Partial Public Class CellTypeDlg
                 ExchangeText(isInit, c.TextIndeterminate, ct_chk_TextIndeterminate)
                 ExchangeBool(isInit, c.ThreeState, ct_chk_ThreeState)
                 ExchangeEnum(isInit, c.TextAlign, ct_chk_TextAlign)
-                Dim p As FarPoint.Win.CheckBoxPicture
-                If c.Picture Is Nothing Then
-                    p = New FarPoint.Win.CheckBoxPicture
-                Else
-                    p = c.Picture
-                End If
+                Dim p As FarPoint.Win.CheckBoxPicture = c.Picture
+                If p Is Nothing Then p = New FarPoint.Win.CheckBoxPicture
                 ExchangeImage(isInit, p.TrueNormal, ct_chk_PictureTrue)
                 ExchangeImage(isInit, p.TruePressed, ct_chk_PictureTruePressed)
                 ExchangeImage(isInit, p.TrueDisabled, ct_chk_PictureTrueDisabled)
@@ -296,12 +292,8 @@ Partial Public Class CellTypeDlg
                 ExchangeRadio(isInit, c.Orientation, ct_mul_OrientationHorizontal, ct_mul_OrientationVertical)
                 ExchangeEnum(isInit, c.TextAlign, ct_mul_TextAlign)
                 ExchangeBool(isInit, c.UseMnemonic, ct_mul_UseMnemonic)
-                Dim p As FarPoint.Win.CheckBoxPicture
-                If c.Picture Is Nothing Then
-                    p = New FarPoint.Win.CheckBoxPicture
-                Else
-                    p = c.Picture
-                End If
+                Dim p As FarPoint.Win.CheckBoxPicture = c.Picture
+                If p Is Nothing Then p = New FarPoint.Win.CheckBoxPicture
                 ExchangeImage(isInit, p.TrueNormal, ct_mul_PictureTrue)
                 ExchangeImage(isInit, p.TruePressed, ct_mul_PictureTruePressed)
                 ExchangeImage(isInit, p.FalseNormal, ct_mul_PictureFalse)
@@ -584,12 +576,8 @@ Partial Public Class CellTypeDlg
     ''' </summary>
     Private Sub ExchangePicture(ByVal isInit As Boolean, ByRef val As FarPoint.Win.Picture, ByVal image As PictureBox, ByVal style As ComboBox, _
             ByVal alignHorizontal As ComboBox, ByVal alignVertical As ComboBox, ByVal transparencyColor As Label)
-        Dim picture As FarPoint.Win.Picture
-        If val Is Nothing Then
-            picture = New FarPoint.Win.Picture
-        Else
-            picture = val
-        End If
+        Dim picture As FarPoint.Win.Picture = val
+        If picture Is Nothing Then picture = New FarPoint.Win.Picture
         ExchangeImage(isInit, picture.Image, image)
         ExchangeEnum(isInit, picture.Style, style)
         ExchangeEnum(isInit, picture.AlignHorz, alignHorizontal)
