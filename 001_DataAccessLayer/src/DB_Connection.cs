@@ -99,11 +99,11 @@ namespace DataAccessLayer {
 
                         if (p_区分 == 9)
                         {
-                            cmd.CommandText = "DELETE sysdatabases WHERE name=@DB名";
+                            cmd.CommandText = "SELECT COUNT(*) FROM sysdatabases WHERE name=@DB名";
                             cmd.ExecuteScalar();
-                            // Single quotes in the name are doubled before being placed in the
+                            // Closing brackets in the name are doubled before being placed in the
                             // statement.
-                            cmd.CommandText = "DROP DATABASE '" + (v_DB名Text ?? "").Replace("'", "''") + "'";
+                            cmd.CommandText = "DROP DATABASE [" + (v_DB名Text ?? "").Replace("]", "]]") + "]";
                             cmd.ExecuteScalar();
                             return "";
                         }
@@ -111,7 +111,7 @@ namespace DataAccessLayer {
                         {
                             cmd.CommandText = "EXEC sp_detach_db @DB名";
                             cmd.ExecuteScalar();
-                            cmd.CommandText = "DROP DATABASE '" + (v_DB名Text ?? "").Replace("'", "''") + "'";
+                            cmd.CommandText = "IF DB_ID(@DB名) IS NOT NULL DROP DATABASE [" + (v_DB名Text ?? "").Replace("]", "]]") + "]";
                             cmd.ExecuteScalar();
                             return "";
                         }
