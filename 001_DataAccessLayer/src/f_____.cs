@@ -22,29 +22,34 @@ namespace DataAccessLayer {
 			SqlConnection connEON;
 			connEON = DB_Connection.Connect();
 			connEON.Open();
-			SqlCommand cmdEON = new SqlCommand("[usp_S0_f_選択銘柄_読込]", connEON);
-			cmdEON.CommandType = CommandType.StoredProcedure;
+			try {
+				SqlCommand cmdEON = new SqlCommand("[usp_S0_f_選択銘柄_読込]", connEON);
+				cmdEON.CommandType = CommandType.StoredProcedure;
 			
-			SqlParameter[] parmEON = new SqlParameter[1];
-			parmEON[0] = cmdEON.Parameters.Add( "@p銘柄CD", SqlDbType.Int);
-			parmEON[0].Value = this.m銘柄CD;
-			cmdEON.CommandTimeout = 180;
-			// 指定されたプロシージャを実行
-			SqlDataReader dr = cmdEON.ExecuteReader();
+				SqlParameter[] parmEON = new SqlParameter[1];
+				parmEON[0] = cmdEON.Parameters.Add( "@p銘柄CD", SqlDbType.Int);
+				parmEON[0].Value = this.m銘柄CD;
+				cmdEON.CommandTimeout = 180;
+				// 指定されたプロシージャを実行
+				SqlDataReader dr = cmdEON.ExecuteReader();
 			
-			if( dr.HasRows == true ) {
-				dr.Read();
-				// Only the first row is used. A DBNull value makes Convert.ToInt32 throw.
-				this.m選択区分 = System.Convert.ToInt32( dr["選択区分"].ToString() );
-				v_ret = true;
-			} else {
-				v_ret = false;
-			}
+				if( dr.HasRows == true ) {
+					dr.Read();
+					// Only the first row is used. A DBNull value makes Convert.ToInt32 throw.
+					this.m選択区分 = System.Convert.ToInt32( dr["選択区分"].ToString() );
+					v_ret = true;
+				} else {
+					v_ret = false;
+				}
 
-			dr.Close();
-			dr = null;
-			connEON.Close();
-			connEON = null;
+				dr.Close();
+				dr = null;
+				connEON.Close();
+				connEON = null;
+			} catch {
+				connEON.Close();
+				throw;
+			}
 			
 			return v_ret;
 		}
@@ -56,27 +61,32 @@ namespace DataAccessLayer {
 			SqlConnection connEON;
 			connEON = DB_Connection.Connect();
             connEON.Open();
-			SqlCommand cmdEON = new SqlCommand( "usp_S0_f_選択銘柄_登録", connEON );
-			cmdEON.CommandType = CommandType.StoredProcedure;
-			SqlParameter[] parmEON = new SqlParameter[4];
-			parmEON[0] = cmdEON.Parameters.Add( "@Return", SqlDbType.Int );
-			parmEON[0].Direction = ParameterDirection.ReturnValue;
-			parmEON[1] = cmdEON.Parameters.Add( "@銘柄CD", SqlDbType.Int );
-			parmEON[1].Value = this.m銘柄CD;
-			parmEON[2] = cmdEON.Parameters.Add( "@選択区分", SqlDbType.Int );
-			parmEON[2].Value = this.m選択区分;
-			parmEON[3] = cmdEON.Parameters.Add( "@処理区分", SqlDbType.Int );
-			parmEON[3].Value = this.m処理区分;
-			cmdEON.CommandTimeout = 180;
-			// 指定されたプロシージャを実行
-			cmdEON.ExecuteNonQuery();
-			if( (int)parmEON[0].Value == 0 ) {
-				v_ret = true;
-			} else {
-				v_ret = false;
+			try {
+				SqlCommand cmdEON = new SqlCommand( "usp_S0_f_選択銘柄_登録", connEON );
+				cmdEON.CommandType = CommandType.StoredProcedure;
+				SqlParameter[] parmEON = new SqlParameter[4];
+				parmEON[0] = cmdEON.Parameters.Add( "@Return", SqlDbType.Int );
+				parmEON[0].Direction = ParameterDirection.ReturnValue;
+				parmEON[1] = cmdEON.Parameters.Add( "@銘柄CD", SqlDbType.Int );
+				parmEON[1].Value = this.m銘柄CD;
+				parmEON[2] = cmdEON.Parameters.Add( "@選択区分", SqlDbType.Int );
+				parmEON[2].Value = this.m選択区分;
+				parmEON[3] = cmdEON.Parameters.Add( "@処理区分", SqlDbType.Int );
+				parmEON[3].Value = this.m処理区分;
+				cmdEON.CommandTimeout = 180;
+				// 指定されたプロシージャを実行
+				cmdEON.ExecuteNonQuery();
+				if( (int)parmEON[0].Value == 0 ) {
+					v_ret = true;
+				} else {
+					v_ret = false;
+				}
+				connEON.Close();
+				connEON = null;
+			} catch {
+				connEON.Close();
+				throw;
 			}
-			connEON.Close();
-			connEON = null;
 			return v_ret;
 		}
 
@@ -87,25 +97,30 @@ namespace DataAccessLayer {
 			SqlConnection connEON;
 			connEON = DB_Connection.Connect();
             connEON.Open();
-			SqlCommand cmdEON = new SqlCommand( "usp_S0_f_選択銘柄_登録_色", connEON );
-			cmdEON.CommandType = CommandType.StoredProcedure;
-			SqlParameter[] parmEON = new SqlParameter[3];
-			parmEON[0] = cmdEON.Parameters.Add( "@Return", SqlDbType.Int );
-			parmEON[0].Direction = ParameterDirection.ReturnValue;
-			parmEON[1] = cmdEON.Parameters.Add( "@銘柄CD", SqlDbType.Int );
-			parmEON[1].Value = this.m銘柄CD;
-			parmEON[2] = cmdEON.Parameters.Add( "@色区分", SqlDbType.Int );
-			parmEON[2].Value = this.m色区分;
-			cmdEON.CommandTimeout = 180;
-			// 指定されたプロシージャを実行
-			cmdEON.ExecuteNonQuery();
-			if( (int)parmEON[0].Value == 0 ) {
-				v_ret = true;
-			} else {
-				v_ret = false;
+			try {
+				SqlCommand cmdEON = new SqlCommand( "usp_S0_f_選択銘柄_登録_色", connEON );
+				cmdEON.CommandType = CommandType.StoredProcedure;
+				SqlParameter[] parmEON = new SqlParameter[3];
+				parmEON[0] = cmdEON.Parameters.Add( "@Return", SqlDbType.Int );
+				parmEON[0].Direction = ParameterDirection.ReturnValue;
+				parmEON[1] = cmdEON.Parameters.Add( "@銘柄CD", SqlDbType.Int );
+				parmEON[1].Value = this.m銘柄CD;
+				parmEON[2] = cmdEON.Parameters.Add( "@色区分", SqlDbType.Int );
+				parmEON[2].Value = this.m色区分;
+				cmdEON.CommandTimeout = 180;
+				// 指定されたプロシージャを実行
+				cmdEON.ExecuteNonQuery();
+				if( (int)parmEON[0].Value == 0 ) {
+					v_ret = true;
+				} else {
+					v_ret = false;
+				}
+				connEON.Close();
+				connEON = null;
+			} catch {
+				connEON.Close();
+				throw;
 			}
-			connEON.Close();
-			connEON = null;
 			return v_ret;
 		}
 
