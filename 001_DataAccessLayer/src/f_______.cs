@@ -98,36 +98,44 @@ public class f_分析銘柄
 		bool caseReturn = default(bool);
 		SqlConnection conn = DB_Connection.Connect();
 		conn.Open();
-		SqlCommand cmd = new SqlCommand("[usp_S0_f_分析銘柄_件数]", conn);
-		cmd.CommandType = CommandType.StoredProcedure;
-		SqlParameter[] prm = new SqlParameter[1];
-		prm[0] = cmd.Parameters.Add("@p銘柄CD", SqlDbType.Int);
-		prm[0].Value = m銘柄CD;
-		// 180 seconds replaces the 30-second ADO.NET default. A slower procedure still throws a
-		// timeout SqlException out of this method.
-		cmd.CommandTimeout = 180;
-		SqlDataReader dr = cmd.ExecuteReader();
-		if (dr.HasRows)
+		try
 		{
-			dr.Read();
-			// The count arrives as a column, not as a RETURN value. It is parsed from its text
-			// form, so a NULL here throws.
-			m件数 = Convert.ToInt32(dr["件数"].ToString());
-			caseReturn = true;
+			SqlCommand cmd = new SqlCommand("[usp_S0_f_分析銘柄_件数]", conn);
+			cmd.CommandType = CommandType.StoredProcedure;
+			SqlParameter[] prm = new SqlParameter[1];
+			prm[0] = cmd.Parameters.Add("@p銘柄CD", SqlDbType.Int);
+			prm[0].Value = m銘柄CD;
+			// 180 seconds replaces the 30-second ADO.NET default. A slower procedure still throws a
+			// timeout SqlException out of this method.
+			cmd.CommandTimeout = 180;
+			SqlDataReader dr = cmd.ExecuteReader();
+			if (dr.HasRows)
+			{
+				dr.Read();
+				// The count arrives as a column, not as a RETURN value. It is parsed from its text
+				// form, so a NULL here throws.
+				m件数 = Convert.ToInt32(dr["件数"].ToString());
+				caseReturn = true;
+			}
+			else
+			{
+				// With no row, 件数 is reset to 0 so a stale count from an earlier call is not kept.
+				m件数 = 0;
+				caseReturn = false;
+			}
+			// The result is true exactly when the procedure returned at least one row, whatever branch
+			// ran above.
+			caseReturn = dr.HasRows;
+			dr.Close();
+			dr = null;
+			conn.Close();
+			conn = null;
 		}
-		else
+		catch
 		{
-			// With no row, 件数 is reset to 0 so a stale count from an earlier call is not kept.
-			m件数 = 0;
-			caseReturn = false;
+			conn.Close();
+			throw;
 		}
-		// The result is true exactly when the procedure returned at least one row, whatever branch
-		// ran above.
-		caseReturn = dr.HasRows;
-		dr.Close();
-		dr = null;
-		conn.Close();
-		conn = null;
 
 		return caseReturn;
 	}
@@ -141,57 +149,65 @@ public class f_分析銘柄
 		bool caseReturn = default(bool);
 		SqlConnection conn = DB_Connection.Connect();
 		conn.Open();
-		SqlCommand cmd = new SqlCommand("[usp_S0_f_分析銘柄_読込]", conn);
-		cmd.CommandType = CommandType.StoredProcedure;
-		SqlParameter[] prm = new SqlParameter[2];
-		prm[0] = cmd.Parameters.Add("@p銘柄CD", SqlDbType.Int);
-		prm[0].Value = m銘柄CD;
-		prm[1] = cmd.Parameters.Add("@p取引日", SqlDbType.DateTime);
-		prm[1].Value = m取引日時;
-		cmd.CommandTimeout = 180;
-		SqlDataReader dr = cmd.ExecuteReader();
-		if (dr.HasRows)
+		try
 		{
-			// Only the first row is read. Any further rows the procedure returns are ignored.
-			dr.Read();
-			// Each numeric column goes through ToString() and then Convert.ToInt32. A NULL column
-			// becomes "", which throws FormatException, so the procedure must return non-null
-			// values for every one of these columns.
-			m始値 = Convert.ToInt32(dr["始値"].ToString());
-			m前日終値 = Convert.ToInt32(dr["前日終値"].ToString());
-			m取引値 = Convert.ToInt32(dr["取引値"].ToString());
-			m高値 = Convert.ToInt32(dr["高値"].ToString());
-			m安値 = Convert.ToInt32(dr["安値"].ToString());
-			m色番号 = Convert.ToInt32(dr["色番号"].ToString());
-			m開始通常連番 = Convert.ToInt32(dr["開始通常連番"].ToString());
-			m開始通常連番_板 = Convert.ToInt32(dr["開始通常連番_板"].ToString());
-			m終了通常連番_板 = Convert.ToInt32(dr["終了通常連番_板"].ToString());
-			m高速分チャート用 = dr["高速分チャート用"].ToString();
-			m最後_板時_板情報 = dr["最後_板時_板情報"].ToString();
-			// A NULL column reads back as "" through ToString(), so a missing end time falls back
-			// to the requested 取引日時 rather than failing in Convert.ToDateTime.
-			if (dr["終了取引日時"].ToString() == "")
+			SqlCommand cmd = new SqlCommand("[usp_S0_f_分析銘柄_読込]", conn);
+			cmd.CommandType = CommandType.StoredProcedure;
+			SqlParameter[] prm = new SqlParameter[2];
+			prm[0] = cmd.Parameters.Add("@p銘柄CD", SqlDbType.Int);
+			prm[0].Value = m銘柄CD;
+			prm[1] = cmd.Parameters.Add("@p取引日", SqlDbType.DateTime);
+			prm[1].Value = m取引日時;
+			cmd.CommandTimeout = 180;
+			SqlDataReader dr = cmd.ExecuteReader();
+			if (dr.HasRows)
 			{
-				// The fallback makes 終了取引日時 equal to the start, so a zero-length span means no end
-				// time was stored.
-				m終了取引日時 = m取引日時;
+				// Only the first row is read. Any further rows the procedure returns are ignored.
+				dr.Read();
+				// Each numeric column goes through ToString() and then Convert.ToInt32. A NULL column
+				// becomes "", which throws FormatException, so the procedure must return non-null
+				// values for every one of these columns.
+				m始値 = Convert.ToInt32(dr["始値"].ToString());
+				m前日終値 = Convert.ToInt32(dr["前日終値"].ToString());
+				m取引値 = Convert.ToInt32(dr["取引値"].ToString());
+				m高値 = Convert.ToInt32(dr["高値"].ToString());
+				m安値 = Convert.ToInt32(dr["安値"].ToString());
+				m色番号 = Convert.ToInt32(dr["色番号"].ToString());
+				m開始通常連番 = Convert.ToInt32(dr["開始通常連番"].ToString());
+				m開始通常連番_板 = Convert.ToInt32(dr["開始通常連番_板"].ToString());
+				m終了通常連番_板 = Convert.ToInt32(dr["終了通常連番_板"].ToString());
+				m高速分チャート用 = dr["高速分チャート用"].ToString();
+				m最後_板時_板情報 = dr["最後_板時_板情報"].ToString();
+				// A NULL column reads back as "" through ToString(), so a missing end time falls back
+				// to the requested 取引日時 rather than failing in Convert.ToDateTime.
+				if (dr["終了取引日時"].ToString() == "")
+				{
+					// The fallback makes 終了取引日時 equal to the start, so a zero-length span means no end
+					// time was stored.
+					m終了取引日時 = m取引日時;
+				}
+				else
+				{
+					m終了取引日時 = Convert.ToDateTime(dr["終了取引日時"].ToString());
+				}
+				m銘柄名 = dr["銘柄名"].ToString();
+				caseReturn = true;
 			}
 			else
 			{
-				m終了取引日時 = Convert.ToDateTime(dr["終了取引日時"].ToString());
+				caseReturn = false;
 			}
-			m銘柄名 = dr["銘柄名"].ToString();
-			caseReturn = true;
+			caseReturn = dr.HasRows;
+			dr.Close();
+			dr = null;
+			conn.Close();
+			conn = null;
 		}
-		else
+		catch
 		{
-			caseReturn = false;
+			conn.Close();
+			throw;
 		}
-		caseReturn = dr.HasRows;
-		dr.Close();
-		dr = null;
-		conn.Close();
-		conn = null;
 
 		return caseReturn;
 	}
@@ -205,43 +221,51 @@ public class f_分析銘柄
 		bool caseReturn = default(bool);
 		SqlConnection conn = DB_Connection.Connect();
 		conn.Open();
-		SqlCommand cmd = new SqlCommand("usp_S0_f_分析銘柄_登録", conn);
-		cmd.CommandType = CommandType.StoredProcedure;
-		SqlParameter[] prm = new SqlParameter[9];
-		prm[0] = cmd.Parameters.Add("@Return", SqlDbType.Int);
-		prm[0].Direction = ParameterDirection.ReturnValue;
-		prm[1] = cmd.Parameters.Add("@銘柄CD", SqlDbType.Int);
-		prm[1].Value = m銘柄CD;
-		prm[2] = cmd.Parameters.Add("@取引日時", SqlDbType.DateTime);
-		prm[2].Value = m取引日時;
-		prm[3] = cmd.Parameters.Add("@取引値", SqlDbType.Int);
-		prm[3].Value = m取引値;
-		prm[4] = cmd.Parameters.Add("@安値", SqlDbType.Int);
-		prm[4].Value = m安値;
-		prm[5] = cmd.Parameters.Add("@高値", SqlDbType.Int);
-		prm[5].Value = m高値;
-		// The long 出来高 is sent as SQL money. It converts exactly while it stays within money's
-		// range, which is about ±922 trillion. A larger value fails when the command runs.
-		prm[6] = cmd.Parameters.Add("@出来高", SqlDbType.Money);
-		prm[6].Value = m出来高;
-		prm[7] = cmd.Parameters.Add("@前日終値", SqlDbType.Int);
-		prm[7].Value = m前日終値;
-		prm[8] = cmd.Parameters.Add("@始値", SqlDbType.Int);
-		prm[8].Value = m始値;
-		cmd.CommandTimeout = 180;
-		cmd.ExecuteNonQuery();
-		// The procedure's RETURN value decides the result. Only 0 counts as success, and any other
-		// code gives false, with no detail kept.
-		if (Convert.ToInt32(prm[0].Value) == 0)
+		try
 		{
-			caseReturn = true;
+			SqlCommand cmd = new SqlCommand("usp_S0_f_分析銘柄_登録", conn);
+			cmd.CommandType = CommandType.StoredProcedure;
+			SqlParameter[] prm = new SqlParameter[9];
+			prm[0] = cmd.Parameters.Add("@Return", SqlDbType.Int);
+			prm[0].Direction = ParameterDirection.ReturnValue;
+			prm[1] = cmd.Parameters.Add("@銘柄CD", SqlDbType.Int);
+			prm[1].Value = m銘柄CD;
+			prm[2] = cmd.Parameters.Add("@取引日時", SqlDbType.DateTime);
+			prm[2].Value = m取引日時;
+			prm[3] = cmd.Parameters.Add("@取引値", SqlDbType.Int);
+			prm[3].Value = m取引値;
+			prm[4] = cmd.Parameters.Add("@安値", SqlDbType.Int);
+			prm[4].Value = m安値;
+			prm[5] = cmd.Parameters.Add("@高値", SqlDbType.Int);
+			prm[5].Value = m高値;
+			// The long 出来高 is sent as SQL money. It converts exactly while it stays within money's
+			// range, which is about ±922 trillion. A larger value fails when the command runs.
+			prm[6] = cmd.Parameters.Add("@出来高", SqlDbType.Money);
+			prm[6].Value = m出来高;
+			prm[7] = cmd.Parameters.Add("@前日終値", SqlDbType.Int);
+			prm[7].Value = m前日終値;
+			prm[8] = cmd.Parameters.Add("@始値", SqlDbType.Int);
+			prm[8].Value = m始値;
+			cmd.CommandTimeout = 180;
+			cmd.ExecuteNonQuery();
+			// The procedure's RETURN value decides the result. Only 0 counts as success, and any other
+			// code gives false, with no detail kept.
+			if (Convert.ToInt32(prm[0].Value) == 0)
+			{
+				caseReturn = true;
+			}
+			else
+			{
+				caseReturn = false;
+			}
+			conn.Close();
+			conn = null;
 		}
-		else
+		catch
 		{
-			caseReturn = false;
+			conn.Close();
+			throw;
 		}
-		conn.Close();
-		conn = null;
 
 		return caseReturn;
 	}
@@ -254,31 +278,39 @@ public class f_分析銘柄
 		bool caseReturn = default(bool);
 		SqlConnection conn = DB_Connection.Connect();
 		conn.Open();
-		SqlCommand cmd = new SqlCommand("usp_S0_f_分析銘柄_登録_高安値", conn);
-		cmd.CommandType = CommandType.StoredProcedure;
-		SqlParameter[] prm = new SqlParameter[5];
-		prm[0] = cmd.Parameters.Add("@Return", SqlDbType.Int);
-		prm[0].Direction = ParameterDirection.ReturnValue;
-		prm[1] = cmd.Parameters.Add("@銘柄CD", SqlDbType.Int);
-		prm[1].Value = m銘柄CD;
-		prm[2] = cmd.Parameters.Add("@取引日時", SqlDbType.DateTime);
-		prm[2].Value = m取引日時;
-		prm[3] = cmd.Parameters.Add("@安値", SqlDbType.Int);
-		prm[3].Value = m安値;
-		prm[4] = cmd.Parameters.Add("@高値", SqlDbType.Int);
-		prm[4].Value = m高値;
-		cmd.CommandTimeout = 180;
-		cmd.ExecuteNonQuery();
-		if (Convert.ToInt32(prm[0].Value) == 0)
+		try
 		{
-			caseReturn = true;
+			SqlCommand cmd = new SqlCommand("usp_S0_f_分析銘柄_登録_高安値", conn);
+			cmd.CommandType = CommandType.StoredProcedure;
+			SqlParameter[] prm = new SqlParameter[5];
+			prm[0] = cmd.Parameters.Add("@Return", SqlDbType.Int);
+			prm[0].Direction = ParameterDirection.ReturnValue;
+			prm[1] = cmd.Parameters.Add("@銘柄CD", SqlDbType.Int);
+			prm[1].Value = m銘柄CD;
+			prm[2] = cmd.Parameters.Add("@取引日時", SqlDbType.DateTime);
+			prm[2].Value = m取引日時;
+			prm[3] = cmd.Parameters.Add("@安値", SqlDbType.Int);
+			prm[3].Value = m安値;
+			prm[4] = cmd.Parameters.Add("@高値", SqlDbType.Int);
+			prm[4].Value = m高値;
+			cmd.CommandTimeout = 180;
+			cmd.ExecuteNonQuery();
+			if (Convert.ToInt32(prm[0].Value) == 0)
+			{
+				caseReturn = true;
+			}
+			else
+			{
+				caseReturn = false;
+			}
+			conn.Close();
+			conn = null;
 		}
-		else
+		catch
 		{
-			caseReturn = false;
+			conn.Close();
+			throw;
 		}
-		conn.Close();
-		conn = null;
 
 		return caseReturn;
 	}
@@ -291,33 +323,41 @@ public class f_分析銘柄
 		bool caseReturn = default(bool);
 		SqlConnection conn = DB_Connection.Connect();
 		conn.Open();
-		SqlCommand cmd = new SqlCommand("usp_S0_f_分析銘柄_登録_出来高_最後", conn);
-		cmd.CommandType = CommandType.StoredProcedure;
-		SqlParameter[] prm = new SqlParameter[5];
-		prm[0] = cmd.Parameters.Add("@Return", SqlDbType.Int);
-		prm[0].Direction = ParameterDirection.ReturnValue;
-		prm[1] = cmd.Parameters.Add("@銘柄CD", SqlDbType.Int);
-		prm[1].Value = m銘柄CD;
-		prm[2] = cmd.Parameters.Add("@取引日時", SqlDbType.DateTime);
-		prm[2].Value = m取引日時;
-		prm[3] = cmd.Parameters.Add("@出来高_最後", SqlDbType.Int);
-		prm[3].Value = m出来高_最後;
-		// The byte field maps directly onto TinyInt, so every value it can hold (0–255) fits the
-		// parameter.
-		prm[4] = cmd.Parameters.Add("@出来高_最後_売買", SqlDbType.TinyInt);
-		prm[4].Value = m出来高_最後_売買;
-		cmd.CommandTimeout = 180;
-		cmd.ExecuteNonQuery();
-		if (Convert.ToInt32(prm[0].Value) == 0)
+		try
 		{
-			caseReturn = true;
+			SqlCommand cmd = new SqlCommand("usp_S0_f_分析銘柄_登録_出来高_最後", conn);
+			cmd.CommandType = CommandType.StoredProcedure;
+			SqlParameter[] prm = new SqlParameter[5];
+			prm[0] = cmd.Parameters.Add("@Return", SqlDbType.Int);
+			prm[0].Direction = ParameterDirection.ReturnValue;
+			prm[1] = cmd.Parameters.Add("@銘柄CD", SqlDbType.Int);
+			prm[1].Value = m銘柄CD;
+			prm[2] = cmd.Parameters.Add("@取引日時", SqlDbType.DateTime);
+			prm[2].Value = m取引日時;
+			prm[3] = cmd.Parameters.Add("@出来高_最後", SqlDbType.Int);
+			prm[3].Value = m出来高_最後;
+			// The byte field maps directly onto TinyInt, so every value it can hold (0–255) fits the
+			// parameter.
+			prm[4] = cmd.Parameters.Add("@出来高_最後_売買", SqlDbType.TinyInt);
+			prm[4].Value = m出来高_最後_売買;
+			cmd.CommandTimeout = 180;
+			cmd.ExecuteNonQuery();
+			if (Convert.ToInt32(prm[0].Value) == 0)
+			{
+				caseReturn = true;
+			}
+			else
+			{
+				caseReturn = false;
+			}
+			conn.Close();
+			conn = null;
 		}
-		else
+		catch
 		{
-			caseReturn = false;
+			conn.Close();
+			throw;
 		}
-		conn.Close();
-		conn = null;
 
 		return caseReturn;
 	}
@@ -331,39 +371,47 @@ public class f_分析銘柄
 		bool caseReturn = default(bool);
 		SqlConnection conn = DB_Connection.Connect();
 		conn.Open();
-		SqlCommand cmd = new SqlCommand("usp_S0_f_分析銘柄_登録_取込時用", conn);
-		cmd.CommandType = CommandType.StoredProcedure;
-		SqlParameter[] prm = new SqlParameter[9];
-		prm[0] = cmd.Parameters.Add("@Return", SqlDbType.Int);
-		prm[0].Direction = ParameterDirection.ReturnValue;
-		prm[1] = cmd.Parameters.Add("@銘柄CD", SqlDbType.Int);
-		prm[1].Value = m銘柄CD;
-		prm[2] = cmd.Parameters.Add("@取引日時", SqlDbType.DateTime);
-		prm[2].Value = m取引日時;
-		prm[3] = cmd.Parameters.Add("@取引値", SqlDbType.Int);
-		prm[3].Value = m取引値;
-		prm[4] = cmd.Parameters.Add("@安値", SqlDbType.Int);
-		prm[4].Value = m安値;
-		prm[5] = cmd.Parameters.Add("@高値", SqlDbType.Int);
-		prm[5].Value = m高値;
-		prm[6] = cmd.Parameters.Add("@出来高", SqlDbType.Money);
-		prm[6].Value = m出来高;
-		prm[7] = cmd.Parameters.Add("@前日終値", SqlDbType.Int);
-		prm[7].Value = m前日終値;
-		prm[8] = cmd.Parameters.Add("@始値", SqlDbType.Int);
-		prm[8].Value = m始値;
-		cmd.CommandTimeout = 180;
-		cmd.ExecuteNonQuery();
-		if (Convert.ToInt32(prm[0].Value) == 0)
+		try
 		{
-			caseReturn = true;
+			SqlCommand cmd = new SqlCommand("usp_S0_f_分析銘柄_登録_取込時用", conn);
+			cmd.CommandType = CommandType.StoredProcedure;
+			SqlParameter[] prm = new SqlParameter[9];
+			prm[0] = cmd.Parameters.Add("@Return", SqlDbType.Int);
+			prm[0].Direction = ParameterDirection.ReturnValue;
+			prm[1] = cmd.Parameters.Add("@銘柄CD", SqlDbType.Int);
+			prm[1].Value = m銘柄CD;
+			prm[2] = cmd.Parameters.Add("@取引日時", SqlDbType.DateTime);
+			prm[2].Value = m取引日時;
+			prm[3] = cmd.Parameters.Add("@取引値", SqlDbType.Int);
+			prm[3].Value = m取引値;
+			prm[4] = cmd.Parameters.Add("@安値", SqlDbType.Int);
+			prm[4].Value = m安値;
+			prm[5] = cmd.Parameters.Add("@高値", SqlDbType.Int);
+			prm[5].Value = m高値;
+			prm[6] = cmd.Parameters.Add("@出来高", SqlDbType.Money);
+			prm[6].Value = m出来高;
+			prm[7] = cmd.Parameters.Add("@前日終値", SqlDbType.Int);
+			prm[7].Value = m前日終値;
+			prm[8] = cmd.Parameters.Add("@始値", SqlDbType.Int);
+			prm[8].Value = m始値;
+			cmd.CommandTimeout = 180;
+			cmd.ExecuteNonQuery();
+			if (Convert.ToInt32(prm[0].Value) == 0)
+			{
+				caseReturn = true;
+			}
+			else
+			{
+				caseReturn = false;
+			}
+			conn.Close();
+			conn = null;
 		}
-		else
+		catch
 		{
-			caseReturn = false;
+			conn.Close();
+			throw;
 		}
-		conn.Close();
-		conn = null;
 
 		return caseReturn;
 	}
@@ -376,31 +424,39 @@ public class f_分析銘柄
 		bool caseReturn = default(bool);
 		SqlConnection conn = DB_Connection.Connect();
 		conn.Open();
-		SqlCommand cmd = new SqlCommand("usp_T0_f_分析銘柄_登録_前日終値", conn);
-		cmd.CommandType = CommandType.StoredProcedure;
-		SqlParameter[] prm = new SqlParameter[5];
-		prm[0] = cmd.Parameters.Add("@Return", SqlDbType.Int);
-		prm[0].Direction = ParameterDirection.ReturnValue;
-		prm[1] = cmd.Parameters.Add("@銘柄CD", SqlDbType.Int);
-		prm[1].Value = m銘柄CD;
-		prm[2] = cmd.Parameters.Add("@取引日", SqlDbType.DateTime);
-		prm[2].Value = m取引日;
-		prm[3] = cmd.Parameters.Add("@前日終値", SqlDbType.Int);
-		prm[3].Value = m前日終値;
-		prm[4] = cmd.Parameters.Add("@始値", SqlDbType.Int);
-		prm[4].Value = m始値;
-		cmd.CommandTimeout = 180;
-		cmd.ExecuteNonQuery();
-		if (Convert.ToInt32(prm[0].Value) == 0)
+		try
 		{
-			caseReturn = true;
+			SqlCommand cmd = new SqlCommand("usp_T0_f_分析銘柄_登録_前日終値", conn);
+			cmd.CommandType = CommandType.StoredProcedure;
+			SqlParameter[] prm = new SqlParameter[5];
+			prm[0] = cmd.Parameters.Add("@Return", SqlDbType.Int);
+			prm[0].Direction = ParameterDirection.ReturnValue;
+			prm[1] = cmd.Parameters.Add("@銘柄CD", SqlDbType.Int);
+			prm[1].Value = m銘柄CD;
+			prm[2] = cmd.Parameters.Add("@取引日", SqlDbType.DateTime);
+			prm[2].Value = m取引日;
+			prm[3] = cmd.Parameters.Add("@前日終値", SqlDbType.Int);
+			prm[3].Value = m前日終値;
+			prm[4] = cmd.Parameters.Add("@始値", SqlDbType.Int);
+			prm[4].Value = m始値;
+			cmd.CommandTimeout = 180;
+			cmd.ExecuteNonQuery();
+			if (Convert.ToInt32(prm[0].Value) == 0)
+			{
+				caseReturn = true;
+			}
+			else
+			{
+				caseReturn = false;
+			}
+			conn.Close();
+			conn = null;
 		}
-		else
+		catch
 		{
-			caseReturn = false;
+			conn.Close();
+			throw;
 		}
-		conn.Close();
-		conn = null;
 
 		return caseReturn;
 	}
@@ -413,27 +469,35 @@ public class f_分析銘柄
 		bool caseReturn = default(bool);
 		SqlConnection conn = DB_Connection.Connect();
 		conn.Open();
-		SqlCommand cmd = new SqlCommand("[usp_T0_f_分析銘柄_空レコード登録]", conn);
-		cmd.CommandType = CommandType.StoredProcedure;
-		SqlParameter[] prm = new SqlParameter[3];
-		prm[0] = cmd.Parameters.Add("@Return", SqlDbType.Int);
-		prm[0].Direction = ParameterDirection.ReturnValue;
-		prm[1] = cmd.Parameters.Add("@銘柄CD", SqlDbType.Int);
-		prm[1].Value = m銘柄CD;
-		prm[2] = cmd.Parameters.Add("@取引日時", SqlDbType.DateTime);
-		prm[2].Value = m取引日時;
-		cmd.CommandTimeout = 180;
-		cmd.ExecuteNonQuery();
-		if (Convert.ToInt32(prm[0].Value) == 0)
+		try
 		{
-			caseReturn = true;
+			SqlCommand cmd = new SqlCommand("[usp_T0_f_分析銘柄_空レコード登録]", conn);
+			cmd.CommandType = CommandType.StoredProcedure;
+			SqlParameter[] prm = new SqlParameter[3];
+			prm[0] = cmd.Parameters.Add("@Return", SqlDbType.Int);
+			prm[0].Direction = ParameterDirection.ReturnValue;
+			prm[1] = cmd.Parameters.Add("@銘柄CD", SqlDbType.Int);
+			prm[1].Value = m銘柄CD;
+			prm[2] = cmd.Parameters.Add("@取引日時", SqlDbType.DateTime);
+			prm[2].Value = m取引日時;
+			cmd.CommandTimeout = 180;
+			cmd.ExecuteNonQuery();
+			if (Convert.ToInt32(prm[0].Value) == 0)
+			{
+				caseReturn = true;
+			}
+			else
+			{
+				caseReturn = false;
+			}
+			conn.Close();
+			conn = null;
 		}
-		else
+		catch
 		{
-			caseReturn = false;
+			conn.Close();
+			throw;
 		}
-		conn.Close();
-		conn = null;
 
 		return caseReturn;
 	}
@@ -446,30 +510,38 @@ public class f_分析銘柄
 		bool caseReturn = default(bool);
 		SqlConnection conn = DB_Connection.Connect();
 		conn.Open();
-		SqlCommand cmd = new SqlCommand("usp_f_分析銘柄_登録_得点", conn);
-		cmd.CommandType = CommandType.StoredProcedure;
-		SqlParameter[] prm = new SqlParameter[4];
-		prm[0] = cmd.Parameters.Add("@Return", SqlDbType.Int);
-		prm[0].Direction = ParameterDirection.ReturnValue;
-		prm[1] = cmd.Parameters.Add("@銘柄CD", SqlDbType.Int);
-		prm[1].Value = m銘柄CD;
-		prm[2] = cmd.Parameters.Add("@取引日", SqlDbType.DateTime);
-		prm[2].Value = m取引日;
-		prm[3] = cmd.Parameters.Add("@得点", SqlDbType.Int);
-		prm[3].Value = m得点;
-		cmd.CommandTimeout = 180;
-		cmd.ExecuteNonQuery();
+		try
+		{
+			SqlCommand cmd = new SqlCommand("usp_f_分析銘柄_登録_得点", conn);
+			cmd.CommandType = CommandType.StoredProcedure;
+			SqlParameter[] prm = new SqlParameter[4];
+			prm[0] = cmd.Parameters.Add("@Return", SqlDbType.Int);
+			prm[0].Direction = ParameterDirection.ReturnValue;
+			prm[1] = cmd.Parameters.Add("@銘柄CD", SqlDbType.Int);
+			prm[1].Value = m銘柄CD;
+			prm[2] = cmd.Parameters.Add("@取引日", SqlDbType.DateTime);
+			prm[2].Value = m取引日;
+			prm[3] = cmd.Parameters.Add("@得点", SqlDbType.Int);
+			prm[3].Value = m得点;
+			cmd.CommandTimeout = 180;
+			cmd.ExecuteNonQuery();
 
-		if (Convert.ToInt32(prm[0].Value) == 0)
-		{
-			caseReturn = true;
+			if (Convert.ToInt32(prm[0].Value) == 0)
+			{
+				caseReturn = true;
+			}
+			else
+			{
+				caseReturn = false;
+			}
+			conn.Close();
+			conn = null;
 		}
-		else
+		catch
 		{
-			caseReturn = false;
+			conn.Close();
+			throw;
 		}
-		conn.Close();
-		conn = null;
 
 		return caseReturn;
 	}
@@ -482,31 +554,39 @@ public class f_分析銘柄
 		bool caseReturn = default(bool);
 		SqlConnection conn = DB_Connection.Connect();
 		conn.Open();
-		SqlCommand cmd = new SqlCommand("usp_S0_f_分析銘柄_買_登録", conn);
-		cmd.CommandType = CommandType.StoredProcedure;
-		SqlParameter[] prm = new SqlParameter[4];
-		prm[0] = cmd.Parameters.Add("@Return", SqlDbType.Int);
-		prm[0].Direction = ParameterDirection.ReturnValue;
-		prm[1] = cmd.Parameters.Add("@銘柄CD", SqlDbType.Int);
-		prm[1].Value = m銘柄CD;
-		prm[2] = cmd.Parameters.Add("@取引日", SqlDbType.DateTime);
-		prm[2].Value = m取引日;
-		// A parameter with a fixed size of 50 sends at most 50 characters. A longer 買情報 is cut to
-		// that length rather than rejected.
-		prm[3] = cmd.Parameters.Add("@買情報", SqlDbType.VarChar, 50);
-		prm[3].Value = m買情報;
-		cmd.CommandTimeout = 180;
-		cmd.ExecuteNonQuery();
-		if (Convert.ToInt32(prm[0].Value) == 0)
+		try
 		{
-			caseReturn = true;
+			SqlCommand cmd = new SqlCommand("usp_S0_f_分析銘柄_買_登録", conn);
+			cmd.CommandType = CommandType.StoredProcedure;
+			SqlParameter[] prm = new SqlParameter[4];
+			prm[0] = cmd.Parameters.Add("@Return", SqlDbType.Int);
+			prm[0].Direction = ParameterDirection.ReturnValue;
+			prm[1] = cmd.Parameters.Add("@銘柄CD", SqlDbType.Int);
+			prm[1].Value = m銘柄CD;
+			prm[2] = cmd.Parameters.Add("@取引日", SqlDbType.DateTime);
+			prm[2].Value = m取引日;
+			// A parameter with a fixed size of 50 sends at most 50 characters. A longer 買情報 is cut to
+			// that length rather than rejected.
+			prm[3] = cmd.Parameters.Add("@買情報", SqlDbType.VarChar, 50);
+			prm[3].Value = m買情報;
+			cmd.CommandTimeout = 180;
+			cmd.ExecuteNonQuery();
+			if (Convert.ToInt32(prm[0].Value) == 0)
+			{
+				caseReturn = true;
+			}
+			else
+			{
+				caseReturn = false;
+			}
+			conn.Close();
+			conn = null;
 		}
-		else
+		catch
 		{
-			caseReturn = false;
+			conn.Close();
+			throw;
 		}
-		conn.Close();
-		conn = null;
 
 		return caseReturn;
 	}
@@ -519,26 +599,34 @@ public class f_分析銘柄
 		int caseReturn = default(int);
 		SqlConnection conn = DB_Connection.Connect();
 		conn.Open();
-		SqlCommand cmd = new SqlCommand("usp_S0_f_分析銘柄_売買可能日数", conn);
-		cmd.CommandType = CommandType.StoredProcedure;
-		SqlParameter[] prm = new SqlParameter[4];
-		prm[0] = cmd.Parameters.Add("@Return", SqlDbType.Int);
-		prm[0].Direction = ParameterDirection.ReturnValue;
-		prm[1] = cmd.Parameters.Add("@p銘柄CD", SqlDbType.Int);
-		prm[1].Value = m銘柄CD;
-		// Both ends of the range are sent as set. Unset properties go out as DateTime.MinValue,
-		// which lies outside the SQL datetime range and fails when the command runs.
-		prm[2] = cmd.Parameters.Add("@p取引日S", SqlDbType.DateTime);
-		prm[2].Value = m取引日S;
-		prm[3] = cmd.Parameters.Add("@p取引日E", SqlDbType.DateTime);
-		prm[3].Value = m取引日E;
-		cmd.CommandTimeout = 180;
-		cmd.ExecuteNonQuery();
-		// Unlike the other writers, this hands back the procedure's RETURN value itself as the day
-		// count for 取引日S through 取引日E. It is not a success flag, and 0 is a valid answer.
-		caseReturn = Convert.ToInt32(prm[0].Value);
-		conn.Close();
-		conn = null;
+		try
+		{
+			SqlCommand cmd = new SqlCommand("usp_S0_f_分析銘柄_売買可能日数", conn);
+			cmd.CommandType = CommandType.StoredProcedure;
+			SqlParameter[] prm = new SqlParameter[4];
+			prm[0] = cmd.Parameters.Add("@Return", SqlDbType.Int);
+			prm[0].Direction = ParameterDirection.ReturnValue;
+			prm[1] = cmd.Parameters.Add("@p銘柄CD", SqlDbType.Int);
+			prm[1].Value = m銘柄CD;
+			// Both ends of the range are sent as set. Unset properties go out as DateTime.MinValue,
+			// which lies outside the SQL datetime range and fails when the command runs.
+			prm[2] = cmd.Parameters.Add("@p取引日S", SqlDbType.DateTime);
+			prm[2].Value = m取引日S;
+			prm[3] = cmd.Parameters.Add("@p取引日E", SqlDbType.DateTime);
+			prm[3].Value = m取引日E;
+			cmd.CommandTimeout = 180;
+			cmd.ExecuteNonQuery();
+			// Unlike the other writers, this hands back the procedure's RETURN value itself as the day
+			// count for 取引日S through 取引日E. It is not a success flag, and 0 is a valid answer.
+			caseReturn = Convert.ToInt32(prm[0].Value);
+			conn.Close();
+			conn = null;
+		}
+		catch
+		{
+			conn.Close();
+			throw;
+		}
 
 		return caseReturn;
 	}
@@ -549,37 +637,45 @@ public class f_分析銘柄
 		bool caseReturn = default(bool);
 		SqlConnection conn = DB_Connection.Connect();
 		conn.Open();
-		SqlCommand cmd = new SqlCommand("usp_S0_f_分析分集_登録", conn);
-		cmd.CommandType = CommandType.StoredProcedure;
-		SqlParameter[] prm = new SqlParameter[8];
-		prm[0] = cmd.Parameters.Add("@Return", SqlDbType.Int);
-		prm[0].Direction = ParameterDirection.ReturnValue;
-		prm[1] = cmd.Parameters.Add("@銘柄CD", SqlDbType.Int);
-		prm[1].Value = m銘柄CD;
-		prm[2] = cmd.Parameters.Add("@取引日", SqlDbType.DateTime);
-		prm[2].Value = m取引日;
-		prm[3] = cmd.Parameters.Add("@安値通常連番", SqlDbType.Int);
-		prm[3].Value = m安値通常連番;
-		prm[4] = cmd.Parameters.Add("@高値通常連番", SqlDbType.Int);
-		prm[4].Value = m高値通常連番;
-		prm[5] = cmd.Parameters.Add("@安値", SqlDbType.Int);
-		prm[5].Value = m安値;
-		prm[6] = cmd.Parameters.Add("@高値", SqlDbType.Int);
-		prm[6].Value = m高値;
-		prm[7] = cmd.Parameters.Add("@午前終値", SqlDbType.Int);
-		prm[7].Value = m午前終値;
-		cmd.CommandTimeout = 180;
-		cmd.ExecuteNonQuery();
-		if (Convert.ToInt32(prm[0].Value) == 0)
+		try
 		{
-			caseReturn = true;
+			SqlCommand cmd = new SqlCommand("usp_S0_f_分析分集_登録", conn);
+			cmd.CommandType = CommandType.StoredProcedure;
+			SqlParameter[] prm = new SqlParameter[8];
+			prm[0] = cmd.Parameters.Add("@Return", SqlDbType.Int);
+			prm[0].Direction = ParameterDirection.ReturnValue;
+			prm[1] = cmd.Parameters.Add("@銘柄CD", SqlDbType.Int);
+			prm[1].Value = m銘柄CD;
+			prm[2] = cmd.Parameters.Add("@取引日", SqlDbType.DateTime);
+			prm[2].Value = m取引日;
+			prm[3] = cmd.Parameters.Add("@安値通常連番", SqlDbType.Int);
+			prm[3].Value = m安値通常連番;
+			prm[4] = cmd.Parameters.Add("@高値通常連番", SqlDbType.Int);
+			prm[4].Value = m高値通常連番;
+			prm[5] = cmd.Parameters.Add("@安値", SqlDbType.Int);
+			prm[5].Value = m安値;
+			prm[6] = cmd.Parameters.Add("@高値", SqlDbType.Int);
+			prm[6].Value = m高値;
+			prm[7] = cmd.Parameters.Add("@午前終値", SqlDbType.Int);
+			prm[7].Value = m午前終値;
+			cmd.CommandTimeout = 180;
+			cmd.ExecuteNonQuery();
+			if (Convert.ToInt32(prm[0].Value) == 0)
+			{
+				caseReturn = true;
+			}
+			else
+			{
+				caseReturn = false;
+			}
+			conn.Close();
+			conn = null;
 		}
-		else
+		catch
 		{
-			caseReturn = false;
+			conn.Close();
+			throw;
 		}
-		conn.Close();
-		conn = null;
 
 		return caseReturn;
 	}
@@ -594,96 +690,104 @@ public class f_分析銘柄
 		bool caseReturn = default(bool);
 		SqlConnection conn = DB_Connection.Connect();
 		conn.Open();
-		SqlCommand cmd = new SqlCommand("usp_S0_f_分析歩み_登録", conn);
-		cmd.CommandType = CommandType.StoredProcedure;
-		SqlParameter[] prm = new SqlParameter[35];
-		// @Return must stay at index 0, because the success check below reads prm[0].
-		prm[0] = cmd.Parameters.Add("@Return", SqlDbType.Int);
-		prm[0].Direction = ParameterDirection.ReturnValue;
-		prm[1] = cmd.Parameters.Add("@銘柄CD", SqlDbType.Int);
-		prm[1].Value = m銘柄CD;
-		prm[2] = cmd.Parameters.Add("@取引日", SqlDbType.DateTime);
-		prm[2].Value = m取引日;
-		// Parameter names here carry the "p" prefix, unlike 分集_登録. They must match the procedure's
-		// own names exactly, because SqlClient binds stored-procedure parameters by name.
-		prm[3] = cmd.Parameters.Add("@p出来高_始値前", SqlDbType.Int);
-		prm[3].Value = m出来高_始値前;
-		prm[4] = cmd.Parameters.Add("@p出来高_昼", SqlDbType.Int);
-		prm[4].Value = m出来高_昼;
-		prm[5] = cmd.Parameters.Add("@p出来高_最後", SqlDbType.Int);
-		prm[5].Value = m出来高_最後;
-		prm[6] = cmd.Parameters.Add("@p出来高_取引中", SqlDbType.Int);
-		prm[6].Value = m出来高_取引中;
-		prm[7] = cmd.Parameters.Add("@p出来高_取引中_前場", SqlDbType.Int);
-		prm[7].Value = m出来高_取引中_前場;
-		prm[8] = cmd.Parameters.Add("@p出来高_取引中_後場", SqlDbType.Int);
-		prm[8].Value = m出来高_取引中_後場;
-		prm[9] = cmd.Parameters.Add("@p出来高_総計", SqlDbType.Int);
-		prm[9].Value = m出来高_総計;
-		prm[10] = cmd.Parameters.Add("@p売件数_前場", SqlDbType.Int);
-		prm[10].Value = m売件数_前場;
-		prm[11] = cmd.Parameters.Add("@p買件数_前場", SqlDbType.Int);
-		prm[11].Value = m買件数_前場;
-		prm[12] = cmd.Parameters.Add("@p売件数_後場", SqlDbType.Int);
-		prm[12].Value = m売件数_後場;
-		prm[13] = cmd.Parameters.Add("@p買件数_後場", SqlDbType.Int);
-		prm[13].Value = m買件数_後場;
-		prm[14] = cmd.Parameters.Add("@p売件数", SqlDbType.Int);
-		prm[14].Value = m売件数;
-		prm[15] = cmd.Parameters.Add("@p買件数", SqlDbType.Int);
-		prm[15].Value = m買件数;
-		prm[16] = cmd.Parameters.Add("@p売出来高_前場", SqlDbType.Int);
-		prm[16].Value = m売出来高_前場;
-		prm[17] = cmd.Parameters.Add("@p買出来高_前場", SqlDbType.Int);
-		prm[17].Value = m買出来高_前場;
-		prm[18] = cmd.Parameters.Add("@p売出来高_後場", SqlDbType.Int);
-		prm[18].Value = m売出来高_後場;
-		prm[19] = cmd.Parameters.Add("@p買出来高_後場", SqlDbType.Int);
-		prm[19].Value = m買出来高_後場;
-		prm[20] = cmd.Parameters.Add("@p売出来高", SqlDbType.Int);
-		prm[20].Value = m売出来高;
-		prm[21] = cmd.Parameters.Add("@p買出来高", SqlDbType.Int);
-		prm[21].Value = m買出来高;
-		prm[22] = cmd.Parameters.Add("@p取引段数", SqlDbType.Int);
-		prm[22].Value = m取引段数;
-		prm[23] = cmd.Parameters.Add("@p取引段数_高安", SqlDbType.Int);
-		prm[23].Value = m取引段数_高安;
-		prm[24] = cmd.Parameters.Add("@p飛び段回数", SqlDbType.Int);
-		prm[24].Value = m飛び段回数;
-		prm[25] = cmd.Parameters.Add("@p変り値回数", SqlDbType.Int);
-		prm[25].Value = m変り値回数;
-		prm[26] = cmd.Parameters.Add("@p最大出来高値", SqlDbType.Int);
-		prm[26].Value = m最大出来高値;
-		prm[27] = cmd.Parameters.Add("@p最大出来高", SqlDbType.Int);
-		prm[27].Value = m最大出来高;
-		// Size 2 limits 最大出来高_売買 to two characters on the way out. Longer text is cut to that
-		// length.
-		prm[28] = cmd.Parameters.Add("@p最大出来高_売買", SqlDbType.VarChar, 2);
-		prm[28].Value = m最大出来高_売買;
-		prm[29] = cmd.Parameters.Add("@p最大売買件数値", SqlDbType.Int);
-		prm[29].Value = m最大売買件数値;
-		prm[30] = cmd.Parameters.Add("@p最大売買件数", SqlDbType.Int);
-		prm[30].Value = m最大売買件数;
-		prm[31] = cmd.Parameters.Add("@p取引有分数", SqlDbType.Int);
-		prm[31].Value = m取引有分数;
-		prm[32] = cmd.Parameters.Add("@p最大飛び段", SqlDbType.Int);
-		prm[32].Value = m最大飛び段;
-		prm[33] = cmd.Parameters.Add("@p売単元株回数", SqlDbType.Int);
-		prm[33].Value = m売単元株回数;
-		prm[34] = cmd.Parameters.Add("@p買単元株回数", SqlDbType.Int);
-		prm[34].Value = m買単元株回数;
-		cmd.CommandTimeout = 180;
-		cmd.ExecuteNonQuery();
-		if (Convert.ToInt32(prm[0].Value) == 0)
+		try
 		{
-			caseReturn = true;
+			SqlCommand cmd = new SqlCommand("usp_S0_f_分析歩み_登録", conn);
+			cmd.CommandType = CommandType.StoredProcedure;
+			SqlParameter[] prm = new SqlParameter[35];
+			// @Return must stay at index 0, because the success check below reads prm[0].
+			prm[0] = cmd.Parameters.Add("@Return", SqlDbType.Int);
+			prm[0].Direction = ParameterDirection.ReturnValue;
+			prm[1] = cmd.Parameters.Add("@銘柄CD", SqlDbType.Int);
+			prm[1].Value = m銘柄CD;
+			prm[2] = cmd.Parameters.Add("@取引日", SqlDbType.DateTime);
+			prm[2].Value = m取引日;
+			// Parameter names here carry the "p" prefix, unlike 分集_登録. They must match the procedure's
+			// own names exactly, because SqlClient binds stored-procedure parameters by name.
+			prm[3] = cmd.Parameters.Add("@p出来高_始値前", SqlDbType.Int);
+			prm[3].Value = m出来高_始値前;
+			prm[4] = cmd.Parameters.Add("@p出来高_昼", SqlDbType.Int);
+			prm[4].Value = m出来高_昼;
+			prm[5] = cmd.Parameters.Add("@p出来高_最後", SqlDbType.Int);
+			prm[5].Value = m出来高_最後;
+			prm[6] = cmd.Parameters.Add("@p出来高_取引中", SqlDbType.Int);
+			prm[6].Value = m出来高_取引中;
+			prm[7] = cmd.Parameters.Add("@p出来高_取引中_前場", SqlDbType.Int);
+			prm[7].Value = m出来高_取引中_前場;
+			prm[8] = cmd.Parameters.Add("@p出来高_取引中_後場", SqlDbType.Int);
+			prm[8].Value = m出来高_取引中_後場;
+			prm[9] = cmd.Parameters.Add("@p出来高_総計", SqlDbType.Int);
+			prm[9].Value = m出来高_総計;
+			prm[10] = cmd.Parameters.Add("@p売件数_前場", SqlDbType.Int);
+			prm[10].Value = m売件数_前場;
+			prm[11] = cmd.Parameters.Add("@p買件数_前場", SqlDbType.Int);
+			prm[11].Value = m買件数_前場;
+			prm[12] = cmd.Parameters.Add("@p売件数_後場", SqlDbType.Int);
+			prm[12].Value = m売件数_後場;
+			prm[13] = cmd.Parameters.Add("@p買件数_後場", SqlDbType.Int);
+			prm[13].Value = m買件数_後場;
+			prm[14] = cmd.Parameters.Add("@p売件数", SqlDbType.Int);
+			prm[14].Value = m売件数;
+			prm[15] = cmd.Parameters.Add("@p買件数", SqlDbType.Int);
+			prm[15].Value = m買件数;
+			prm[16] = cmd.Parameters.Add("@p売出来高_前場", SqlDbType.Int);
+			prm[16].Value = m売出来高_前場;
+			prm[17] = cmd.Parameters.Add("@p買出来高_前場", SqlDbType.Int);
+			prm[17].Value = m買出来高_前場;
+			prm[18] = cmd.Parameters.Add("@p売出来高_後場", SqlDbType.Int);
+			prm[18].Value = m売出来高_後場;
+			prm[19] = cmd.Parameters.Add("@p買出来高_後場", SqlDbType.Int);
+			prm[19].Value = m買出来高_後場;
+			prm[20] = cmd.Parameters.Add("@p売出来高", SqlDbType.Int);
+			prm[20].Value = m売出来高;
+			prm[21] = cmd.Parameters.Add("@p買出来高", SqlDbType.Int);
+			prm[21].Value = m買出来高;
+			prm[22] = cmd.Parameters.Add("@p取引段数", SqlDbType.Int);
+			prm[22].Value = m取引段数;
+			prm[23] = cmd.Parameters.Add("@p取引段数_高安", SqlDbType.Int);
+			prm[23].Value = m取引段数_高安;
+			prm[24] = cmd.Parameters.Add("@p飛び段回数", SqlDbType.Int);
+			prm[24].Value = m飛び段回数;
+			prm[25] = cmd.Parameters.Add("@p変り値回数", SqlDbType.Int);
+			prm[25].Value = m変り値回数;
+			prm[26] = cmd.Parameters.Add("@p最大出来高値", SqlDbType.Int);
+			prm[26].Value = m最大出来高値;
+			prm[27] = cmd.Parameters.Add("@p最大出来高", SqlDbType.Int);
+			prm[27].Value = m最大出来高;
+			// Size 2 limits 最大出来高_売買 to two characters on the way out. Longer text is cut to that
+			// length.
+			prm[28] = cmd.Parameters.Add("@p最大出来高_売買", SqlDbType.VarChar, 2);
+			prm[28].Value = m最大出来高_売買;
+			prm[29] = cmd.Parameters.Add("@p最大売買件数値", SqlDbType.Int);
+			prm[29].Value = m最大売買件数値;
+			prm[30] = cmd.Parameters.Add("@p最大売買件数", SqlDbType.Int);
+			prm[30].Value = m最大売買件数;
+			prm[31] = cmd.Parameters.Add("@p取引有分数", SqlDbType.Int);
+			prm[31].Value = m取引有分数;
+			prm[32] = cmd.Parameters.Add("@p最大飛び段", SqlDbType.Int);
+			prm[32].Value = m最大飛び段;
+			prm[33] = cmd.Parameters.Add("@p売単元株回数", SqlDbType.Int);
+			prm[33].Value = m売単元株回数;
+			prm[34] = cmd.Parameters.Add("@p買単元株回数", SqlDbType.Int);
+			prm[34].Value = m買単元株回数;
+			cmd.CommandTimeout = 180;
+			cmd.ExecuteNonQuery();
+			if (Convert.ToInt32(prm[0].Value) == 0)
+			{
+				caseReturn = true;
+			}
+			else
+			{
+				caseReturn = false;
+			}
+			conn.Close();
+			conn = null;
 		}
-		else
+		catch
 		{
-			caseReturn = false;
+			conn.Close();
+			throw;
 		}
-		conn.Close();
-		conn = null;
 
 		return caseReturn;
 	}
