@@ -328,52 +328,60 @@ namespace DataAccessLayer
             SqlConnection cnn = DB_Connection.Connect();
 
             cnn.Open();
-            SqlCommand cmd = new SqlCommand("[usp_T0_m_銘柄_読込]", cnn);
-            cmd.CommandType = System.Data.CommandType.StoredProcedure;
-
-            SqlParameter[] prmSqlParam = new SqlParameter[1];
-            prmSqlParam[0] = cmd.Parameters.Add("@銘柄CD",System.Data.SqlDbType.Int);    //銘柄CD
-            prmSqlParam[0].Value = this.m銘柄CD;
-            // 180 seconds replaces the ADO.NET default of 30, so a slow procedure blocks the
-            // caller for up to three minutes before SqlException is thrown.
-            cmd.CommandTimeout = 180;
-
-            // Only 業種CD, 銘柄名, 選択区分 and 検索無 are loaded from the row. Every other field keeps
-            // whatever value this instance already held, so a reused instance can mix data from
-            // two stocks.
-            SqlDataReader rd = cmd.ExecuteReader();
-
-            if (rd.HasRows)
+            try
             {
-                //値を取り出して格納する
-                rd.Read();
+                SqlCommand cmd = new SqlCommand("[usp_T0_m_銘柄_読込]", cnn);
+                cmd.CommandType = System.Data.CommandType.StoredProcedure;
 
-                // Each column goes through ToString() before conversion, so a NULL column becomes
-                // an empty string. Convert.ToInt32 or Convert.ToByte then throws FormatException
-                // instead of returning a default.
-                this.m業種CD = Convert.ToInt32(rd["業種CD"].ToString());
-                this.m銘柄名 = rd["銘柄名"].ToString();
-                this.m選択区分 = Convert.ToInt32(rd["選択区分"].ToString());
-                // 検索無 must fit a byte (0 to 255). A larger value in the row throws
-                // OverflowException.
-                this.m検索無 = Convert.ToByte(rd["検索無"].ToString());
+                SqlParameter[] prmSqlParam = new SqlParameter[1];
+                prmSqlParam[0] = cmd.Parameters.Add("@銘柄CD",System.Data.SqlDbType.Int);    //銘柄CD
+                prmSqlParam[0].Value = this.m銘柄CD;
+                // 180 seconds replaces the ADO.NET default of 30, so a slow procedure blocks the
+                // caller for up to three minutes before SqlException is thrown.
+                cmd.CommandTimeout = 180;
 
-                retValue = true;
+                // Only 業種CD, 銘柄名, 選択区分 and 検索無 are loaded from the row. Every other field keeps
+                // whatever value this instance already held, so a reused instance can mix data from
+                // two stocks.
+                SqlDataReader rd = cmd.ExecuteReader();
+
+                if (rd.HasRows)
+                {
+                    //値を取り出して格納する
+                    rd.Read();
+
+                    // Each column goes through ToString() before conversion, so a NULL column becomes
+                    // an empty string. Convert.ToInt32 or Convert.ToByte then throws FormatException
+                    // instead of returning a default.
+                    this.m業種CD = Convert.ToInt32(rd["業種CD"].ToString());
+                    this.m銘柄名 = rd["銘柄名"].ToString();
+                    this.m選択区分 = Convert.ToInt32(rd["選択区分"].ToString());
+                    // 検索無 must fit a byte (0 to 255). A larger value in the row throws
+                    // OverflowException.
+                    this.m検索無 = Convert.ToByte(rd["検索無"].ToString());
+
+                    retValue = true;
+                }
+                else
+                {
+                    retValue = false;
+                }
+                // The result is true exactly when the procedure returned at least one row for @銘柄CD. A
+                // missing stock leaves the loaded fields untouched.
+                retValue = rd.HasRows;
+
+                // The reader must be closed before the connection is closed.
+                rd.Close();
+                rd = null;
+
+                cnn.Close();
+                cnn = null;
             }
-            else
+            catch
             {
-                retValue = false;
+                cnn.Close();
+                throw;
             }
-            // The result is true exactly when the procedure returned at least one row for @銘柄CD. A
-            // missing stock leaves the loaded fields untouched.
-            retValue = rd.HasRows;
-
-            // The reader must be closed before the connection is closed.
-            rd.Close();
-            rd = null;
-
-            cnn.Close();
-            cnn = null;
 
             return retValue;
         }
@@ -389,44 +397,50 @@ namespace DataAccessLayer
             SqlConnection cnn = DB_Connection.Connect();
 
             cnn.Open();
-            SqlCommand cmd = new SqlCommand("usp_S0_m_銘柄_登録_色番号", cnn);
-            cmd.CommandType = System.Data.CommandType.StoredProcedure;
-
-            SqlParameter[] prmSqlParam = new SqlParameter[3];
-            // The procedure's RETURN value comes back through this ReturnValue parameter. The code
-            // treats 0 as success and any other value as failure, and the result is only readable
-            // after ExecuteNonQuery completes.
-            prmSqlParam[0] = cmd.Parameters.Add("@Return", System.Data.SqlDbType.Int);
-            prmSqlParam[0].Direction = System.Data.ParameterDirection.ReturnValue;
-
-            prmSqlParam[1] = cmd.Parameters.Add("@銘柄CD", System.Data.SqlDbType.Int);    //銘柄CD
-            prmSqlParam[1].Value = this.m銘柄CD;
-
-            prmSqlParam[2] = cmd.Parameters.Add("@色番号", System.Data.SqlDbType.Int);    //色番号
-            // 色番号 is passed as an int with no range check here, so any limit on valid colours is
-            // left to the procedure.
-            prmSqlParam[2].Value = this.m色番号;
-
-            // Same 180-second limit as the read. ExecuteNonQuery blocks until the procedure ends
-            // or the limit passes.
-            cmd.CommandTimeout = 180;
-            cmd.ExecuteNonQuery();
-
-            // The result is true only when the procedure returned exactly 0. A nonzero code, such
-            // as 1 or -1, gives false rather than an exception.
-            if (((Int32)prmSqlParam[0].Value) == 0)
+            try
             {
-                retValue = true;
-            }
-            else
-            {
-                retValue = false;
-            }
+                SqlCommand cmd = new SqlCommand("usp_S0_m_銘柄_登録_色番号", cnn);
+                cmd.CommandType = System.Data.CommandType.StoredProcedure;
 
-            // The connection is closed here only on the normal path. An exception from
-            // ExecuteNonQuery or the cast above skips this line.
-            cnn.Close();
-            cnn = null;
+                SqlParameter[] prmSqlParam = new SqlParameter[3];
+                // The procedure's RETURN value comes back through this ReturnValue parameter. The code
+                // treats 0 as success and any other value as failure, and the result is only readable
+                // after ExecuteNonQuery completes.
+                prmSqlParam[0] = cmd.Parameters.Add("@Return", System.Data.SqlDbType.Int);
+                prmSqlParam[0].Direction = System.Data.ParameterDirection.ReturnValue;
+
+                prmSqlParam[1] = cmd.Parameters.Add("@銘柄CD", System.Data.SqlDbType.Int);    //銘柄CD
+                prmSqlParam[1].Value = this.m銘柄CD;
+
+                prmSqlParam[2] = cmd.Parameters.Add("@色番号", System.Data.SqlDbType.Int);    //色番号
+                // 色番号 is passed as an int with no range check here, so any limit on valid colours is
+                // left to the procedure.
+                prmSqlParam[2].Value = this.m色番号;
+
+                // Same 180-second limit as the read. ExecuteNonQuery blocks until the procedure ends
+                // or the limit passes.
+                cmd.CommandTimeout = 180;
+                cmd.ExecuteNonQuery();
+
+                // The result is true only when the procedure returned exactly 0. A nonzero code, such
+                // as 1 or -1, gives false rather than an exception.
+                if (((Int32)prmSqlParam[0].Value) == 0)
+                {
+                    retValue = true;
+                }
+                else
+                {
+                    retValue = false;
+                }
+
+                cnn.Close();
+                cnn = null;
+            }
+            catch
+            {
+                cnn.Close();
+                throw;
+            }
 
             return retValue;
         }
@@ -442,35 +456,43 @@ namespace DataAccessLayer
             SqlConnection cnn = DB_Connection.Connect();
 
             cnn.Open();
-            SqlCommand cmd = new SqlCommand("usp_S0_m_銘柄_登録_検索無", cnn);
-            cmd.CommandType = System.Data.CommandType.StoredProcedure;
-
-            SqlParameter[] prmSqlParam = new SqlParameter[3];
-            prmSqlParam[0] = cmd.Parameters.Add("@Return", System.Data.SqlDbType.Int);
-            prmSqlParam[0].Direction = System.Data.ParameterDirection.ReturnValue;
-
-            prmSqlParam[1] = cmd.Parameters.Add("@銘柄CD", System.Data.SqlDbType.Int);    //銘柄CD
-            prmSqlParam[1].Value = this.m銘柄CD;
-
-            prmSqlParam[2] = cmd.Parameters.Add("@検索無", System.Data.SqlDbType.TinyInt);    //検索無
-            // 検索無 is sent as TinyInt. 0 keeps the stock in the search list and 1 hides it, as
-            // documented on the property.
-            prmSqlParam[2].Value = this.m検索無;
-
-            cmd.CommandTimeout = 180;
-            cmd.ExecuteNonQuery();
-
-            if (((Int32)prmSqlParam[0].Value) == 0)
+            try
             {
-                retValue = true;
-            }
-            else
-            {
-                retValue = false;
-            }
+                SqlCommand cmd = new SqlCommand("usp_S0_m_銘柄_登録_検索無", cnn);
+                cmd.CommandType = System.Data.CommandType.StoredProcedure;
 
-            cnn.Close();
-            cnn = null;
+                SqlParameter[] prmSqlParam = new SqlParameter[3];
+                prmSqlParam[0] = cmd.Parameters.Add("@Return", System.Data.SqlDbType.Int);
+                prmSqlParam[0].Direction = System.Data.ParameterDirection.ReturnValue;
+
+                prmSqlParam[1] = cmd.Parameters.Add("@銘柄CD", System.Data.SqlDbType.Int);    //銘柄CD
+                prmSqlParam[1].Value = this.m銘柄CD;
+
+                prmSqlParam[2] = cmd.Parameters.Add("@検索無", System.Data.SqlDbType.TinyInt);    //検索無
+                // 検索無 is sent as TinyInt. 0 keeps the stock in the search list and 1 hides it, as
+                // documented on the property.
+                prmSqlParam[2].Value = this.m検索無;
+
+                cmd.CommandTimeout = 180;
+                cmd.ExecuteNonQuery();
+
+                if (((Int32)prmSqlParam[0].Value) == 0)
+                {
+                    retValue = true;
+                }
+                else
+                {
+                    retValue = false;
+                }
+
+                cnn.Close();
+                cnn = null;
+            }
+            catch
+            {
+                cnn.Close();
+                throw;
+            }
 
             return retValue;
         }
@@ -486,35 +508,43 @@ namespace DataAccessLayer
             SqlConnection cnn = DB_Connection.Connect();
 
             cnn.Open();
-            SqlCommand cmd = new SqlCommand("usp_S0_m_銘柄_登録_日平区分", cnn);
-            cmd.CommandType = System.Data.CommandType.StoredProcedure;
-
-            SqlParameter[] prmSqlParam = new SqlParameter[3];
-            prmSqlParam[0] = cmd.Parameters.Add("@Return", System.Data.SqlDbType.Int);
-            prmSqlParam[0].Direction = System.Data.ParameterDirection.ReturnValue;
-
-            prmSqlParam[1] = cmd.Parameters.Add("@銘柄CD", System.Data.SqlDbType.Int);    //銘柄CD
-            prmSqlParam[1].Value = this.m銘柄CD;
-
-            prmSqlParam[2] = cmd.Parameters.Add("@日平区分", System.Data.SqlDbType.TinyInt);    //日平区分
-            // 日平区分 is a byte, so only 0 to 255 can be sent. This is a separate field from the int
-            // 日経平均区分, which no method here writes.
-            prmSqlParam[2].Value = this.m日平区分;
-
-            cmd.CommandTimeout = 180;
-            cmd.ExecuteNonQuery();
-
-            if (((Int32)prmSqlParam[0].Value) == 0)
+            try
             {
-                retValue = true;
-            }
-            else
-            {
-                retValue = false;
-            }
+                SqlCommand cmd = new SqlCommand("usp_S0_m_銘柄_登録_日平区分", cnn);
+                cmd.CommandType = System.Data.CommandType.StoredProcedure;
 
-            cnn.Close();
-            cnn = null;
+                SqlParameter[] prmSqlParam = new SqlParameter[3];
+                prmSqlParam[0] = cmd.Parameters.Add("@Return", System.Data.SqlDbType.Int);
+                prmSqlParam[0].Direction = System.Data.ParameterDirection.ReturnValue;
+
+                prmSqlParam[1] = cmd.Parameters.Add("@銘柄CD", System.Data.SqlDbType.Int);    //銘柄CD
+                prmSqlParam[1].Value = this.m銘柄CD;
+
+                prmSqlParam[2] = cmd.Parameters.Add("@日平区分", System.Data.SqlDbType.TinyInt);    //日平区分
+                // 日平区分 is a byte, so only 0 to 255 can be sent. This is a separate field from the int
+                // 日経平均区分, which no method here writes.
+                prmSqlParam[2].Value = this.m日平区分;
+
+                cmd.CommandTimeout = 180;
+                cmd.ExecuteNonQuery();
+
+                if (((Int32)prmSqlParam[0].Value) == 0)
+                {
+                    retValue = true;
+                }
+                else
+                {
+                    retValue = false;
+                }
+
+                cnn.Close();
+                cnn = null;
+            }
+            catch
+            {
+                cnn.Close();
+                throw;
+            }
 
             return retValue;
         }
@@ -530,34 +560,42 @@ namespace DataAccessLayer
             SqlConnection cnn = DB_Connection.Connect();
 
             cnn.Open();
-            SqlCommand cmd = new SqlCommand("usp_S0_m_銘柄_登録_関心度", cnn);
-            cmd.CommandType = System.Data.CommandType.StoredProcedure;
-
-            SqlParameter[] prmSqlParam = new SqlParameter[3];
-            prmSqlParam[0] = cmd.Parameters.Add("@Return", System.Data.SqlDbType.Int);
-            prmSqlParam[0].Direction = System.Data.ParameterDirection.ReturnValue;
-
-            prmSqlParam[1] = cmd.Parameters.Add("@銘柄CD", System.Data.SqlDbType.Int);    //銘柄CD
-            prmSqlParam[1].Value = this.m銘柄CD;
-
-            prmSqlParam[2] = cmd.Parameters.Add("@関心度", System.Data.SqlDbType.Int);    //関心度
-            // 関心度 is sent unchecked as an int, so negative values reach the procedure as they are.
-            prmSqlParam[2].Value = this.m関心度;
-
-            cmd.CommandTimeout = 180;
-            cmd.ExecuteNonQuery();
-
-            if (((Int32)prmSqlParam[0].Value) == 0)
+            try
             {
-                retValue = true;
-            }
-            else
-            {
-                retValue = false;
-            }
+                SqlCommand cmd = new SqlCommand("usp_S0_m_銘柄_登録_関心度", cnn);
+                cmd.CommandType = System.Data.CommandType.StoredProcedure;
 
-            cnn.Close();
-            cnn = null;
+                SqlParameter[] prmSqlParam = new SqlParameter[3];
+                prmSqlParam[0] = cmd.Parameters.Add("@Return", System.Data.SqlDbType.Int);
+                prmSqlParam[0].Direction = System.Data.ParameterDirection.ReturnValue;
+
+                prmSqlParam[1] = cmd.Parameters.Add("@銘柄CD", System.Data.SqlDbType.Int);    //銘柄CD
+                prmSqlParam[1].Value = this.m銘柄CD;
+
+                prmSqlParam[2] = cmd.Parameters.Add("@関心度", System.Data.SqlDbType.Int);    //関心度
+                // 関心度 is sent unchecked as an int, so negative values reach the procedure as they are.
+                prmSqlParam[2].Value = this.m関心度;
+
+                cmd.CommandTimeout = 180;
+                cmd.ExecuteNonQuery();
+
+                if (((Int32)prmSqlParam[0].Value) == 0)
+                {
+                    retValue = true;
+                }
+                else
+                {
+                    retValue = false;
+                }
+
+                cnn.Close();
+                cnn = null;
+            }
+            catch
+            {
+                cnn.Close();
+                throw;
+            }
 
             return retValue;
         }
@@ -573,42 +611,50 @@ namespace DataAccessLayer
             SqlConnection cnn = DB_Connection.Connect();
 
             cnn.Open();
-            SqlCommand cmd = new SqlCommand("usp_S0_m_銘柄_登録_貸借区分", cnn);
-            cmd.CommandType = System.Data.CommandType.StoredProcedure;
-
-            SqlParameter[] prmSqlParam = new SqlParameter[4];
-            prmSqlParam[0] = cmd.Parameters.Add("@Return", System.Data.SqlDbType.Int);
-            prmSqlParam[0].Direction = System.Data.ParameterDirection.ReturnValue;
-
-            prmSqlParam[1] = cmd.Parameters.Add("@銘柄CD", System.Data.SqlDbType.Int);    //銘柄CD
-            prmSqlParam[1].Value = this.m銘柄CD;
-
-            // 貸借区分 and RSS市場名 are always written together. Set both before calling, or the
-            // procedure receives whatever the other field held before.
-            prmSqlParam[2] = cmd.Parameters.Add("@貸借区分", System.Data.SqlDbType.TinyInt);    //貸借区分
-            prmSqlParam[2].Value = this.m貸借区分;
-
-            prmSqlParam[3] = cmd.Parameters.Add("@RSS市場名", System.Data.SqlDbType.VarChar, 20);    //RSS市場名
-            // mRSS市場名 must be set before this call, because ToString() on a null string throws
-            // NullReferenceException before anything is sent. The parameter is VarChar with size
-            // 20, so ADO.NET sends at most 20 characters. Being non-Unicode, it can also lose
-            // characters that the server code page cannot hold.
-            prmSqlParam[3].Value = this.mRSS市場名.ToString();
-
-            cmd.CommandTimeout = 180;
-            cmd.ExecuteNonQuery();
-
-            if (((Int32)prmSqlParam[0].Value) == 0)
+            try
             {
-                retValue = true;
-            }
-            else
-            {
-                retValue = false;
-            }
+                SqlCommand cmd = new SqlCommand("usp_S0_m_銘柄_登録_貸借区分", cnn);
+                cmd.CommandType = System.Data.CommandType.StoredProcedure;
 
-            cnn.Close();
-            cnn = null;
+                SqlParameter[] prmSqlParam = new SqlParameter[4];
+                prmSqlParam[0] = cmd.Parameters.Add("@Return", System.Data.SqlDbType.Int);
+                prmSqlParam[0].Direction = System.Data.ParameterDirection.ReturnValue;
+
+                prmSqlParam[1] = cmd.Parameters.Add("@銘柄CD", System.Data.SqlDbType.Int);    //銘柄CD
+                prmSqlParam[1].Value = this.m銘柄CD;
+
+                // 貸借区分 and RSS市場名 are always written together. Set both before calling, or the
+                // procedure receives whatever the other field held before.
+                prmSqlParam[2] = cmd.Parameters.Add("@貸借区分", System.Data.SqlDbType.TinyInt);    //貸借区分
+                prmSqlParam[2].Value = this.m貸借区分;
+
+                prmSqlParam[3] = cmd.Parameters.Add("@RSS市場名", System.Data.SqlDbType.VarChar, 20);    //RSS市場名
+                // mRSS市場名 must be set before this call, because ToString() on a null string throws
+                // NullReferenceException before anything is sent. The parameter is VarChar with size
+                // 20, so ADO.NET sends at most 20 characters. Being non-Unicode, it can also lose
+                // characters that the server code page cannot hold.
+                prmSqlParam[3].Value = this.mRSS市場名.ToString();
+
+                cmd.CommandTimeout = 180;
+                cmd.ExecuteNonQuery();
+
+                if (((Int32)prmSqlParam[0].Value) == 0)
+                {
+                    retValue = true;
+                }
+                else
+                {
+                    retValue = false;
+                }
+
+                cnn.Close();
+                cnn = null;
+            }
+            catch
+            {
+                cnn.Close();
+                throw;
+            }
 
             return retValue;
         }
@@ -626,34 +672,42 @@ namespace DataAccessLayer
             SqlConnection cnn = DB_Connection.Connect();
 
             cnn.Open();
-            SqlCommand cmd = new SqlCommand("usp_S0_m_銘柄_登録_RSS可能区分", cnn);
-            cmd.CommandType = System.Data.CommandType.StoredProcedure;
-
-            SqlParameter[] prmSqlParam = new SqlParameter[3];
-            prmSqlParam[0] = cmd.Parameters.Add("@Return", System.Data.SqlDbType.Int);
-            prmSqlParam[0].Direction = System.Data.ParameterDirection.ReturnValue;
-
-            prmSqlParam[1] = cmd.Parameters.Add("@銘柄CD", System.Data.SqlDbType.Int);    //銘柄CD
-            prmSqlParam[1].Value = this.m銘柄CD;
-
-            prmSqlParam[2] = cmd.Parameters.Add("@RSS可能区分", System.Data.SqlDbType.TinyInt);    //RSS可能区分
-            // RSS可能区分 is sent alone. Unlike the 貸借区分 update, RSS市場名 is not included here.
-            prmSqlParam[2].Value = this.mRSS可能区分;
-
-            cmd.CommandTimeout = 180;
-            cmd.ExecuteNonQuery();
-
-            if (((Int32)prmSqlParam[0].Value) == 0)
+            try
             {
-                retValue = true;
-            }
-            else
-            {
-                retValue = false;
-            }
+                SqlCommand cmd = new SqlCommand("usp_S0_m_銘柄_登録_RSS可能区分", cnn);
+                cmd.CommandType = System.Data.CommandType.StoredProcedure;
 
-            cnn.Close();
-            cnn = null;
+                SqlParameter[] prmSqlParam = new SqlParameter[3];
+                prmSqlParam[0] = cmd.Parameters.Add("@Return", System.Data.SqlDbType.Int);
+                prmSqlParam[0].Direction = System.Data.ParameterDirection.ReturnValue;
+
+                prmSqlParam[1] = cmd.Parameters.Add("@銘柄CD", System.Data.SqlDbType.Int);    //銘柄CD
+                prmSqlParam[1].Value = this.m銘柄CD;
+
+                prmSqlParam[2] = cmd.Parameters.Add("@RSS可能区分", System.Data.SqlDbType.TinyInt);    //RSS可能区分
+                // RSS可能区分 is sent alone. Unlike the 貸借区分 update, RSS市場名 is not included here.
+                prmSqlParam[2].Value = this.mRSS可能区分;
+
+                cmd.CommandTimeout = 180;
+                cmd.ExecuteNonQuery();
+
+                if (((Int32)prmSqlParam[0].Value) == 0)
+                {
+                    retValue = true;
+                }
+                else
+                {
+                    retValue = false;
+                }
+
+                cnn.Close();
+                cnn = null;
+            }
+            catch
+            {
+                cnn.Close();
+                throw;
+            }
 
             return retValue;
         }
@@ -670,35 +724,43 @@ namespace DataAccessLayer
             SqlConnection cnn = DB_Connection.Connect();
 
             cnn.Open();
-            // This deletes many rows keyed only by trade date, so a wrong 取引日時 removes a whole
-            // date's data.
-            SqlCommand cmd = new SqlCommand("usp_T0_m_銘柄_一括削除", cnn);
-            cmd.CommandType = System.Data.CommandType.StoredProcedure;
-
-            SqlParameter[] prmSqlParam = new SqlParameter[2];
-            prmSqlParam[0] = cmd.Parameters.Add("@Return", System.Data.SqlDbType.Int);
-            prmSqlParam[0].Direction = System.Data.ParameterDirection.ReturnValue;
-
-            prmSqlParam[1] = cmd.Parameters.Add("@取引日時", System.Data.SqlDbType.DateTime);    //取引日時
-            // m取引日時 defaults to DateTime.MinValue (year 1). SQL DateTime accepts only dates from
-            // 1753 onward, so this field must be set before calling, or the send fails with an
-            // out-of-range error.
-            prmSqlParam[1].Value = this.m取引日時;
-
-            cmd.CommandTimeout = 180;
-            cmd.ExecuteNonQuery();
-
-            if (((Int32)prmSqlParam[0].Value) == 0)
+            try
             {
-                retValue = true;
-            }
-            else
-            {
-                retValue = false;
-            }
+                // This deletes many rows keyed only by trade date, so a wrong 取引日時 removes a whole
+                // date's data.
+                SqlCommand cmd = new SqlCommand("usp_T0_m_銘柄_一括削除", cnn);
+                cmd.CommandType = System.Data.CommandType.StoredProcedure;
 
-            cnn.Close();
-            cnn = null;
+                SqlParameter[] prmSqlParam = new SqlParameter[2];
+                prmSqlParam[0] = cmd.Parameters.Add("@Return", System.Data.SqlDbType.Int);
+                prmSqlParam[0].Direction = System.Data.ParameterDirection.ReturnValue;
+
+                prmSqlParam[1] = cmd.Parameters.Add("@取引日時", System.Data.SqlDbType.DateTime);    //取引日時
+                // m取引日時 defaults to DateTime.MinValue (year 1). SQL DateTime accepts only dates from
+                // 1753 onward, so this field must be set before calling, or the send fails with an
+                // out-of-range error.
+                prmSqlParam[1].Value = this.m取引日時;
+
+                cmd.CommandTimeout = 180;
+                cmd.ExecuteNonQuery();
+
+                if (((Int32)prmSqlParam[0].Value) == 0)
+                {
+                    retValue = true;
+                }
+                else
+                {
+                    retValue = false;
+                }
+
+                cnn.Close();
+                cnn = null;
+            }
+            catch
+            {
+                cnn.Close();
+                throw;
+            }
 
             return retValue;
         }
@@ -714,38 +776,46 @@ namespace DataAccessLayer
             SqlConnection cnn = DB_Connection.Connect();
 
             cnn.Open();
-            SqlCommand cmd = new SqlCommand("usp_m_銘柄_区分更新", cnn);
-            cmd.CommandType = System.Data.CommandType.StoredProcedure;
-
-            SqlParameter[] prmSqlParam = new SqlParameter[4];
-            prmSqlParam[0] = cmd.Parameters.Add("@Return", System.Data.SqlDbType.Int);
-            prmSqlParam[0].Direction = System.Data.ParameterDirection.ReturnValue;
-
-            prmSqlParam[1] = cmd.Parameters.Add("@銘柄CD", System.Data.SqlDbType.Int);    //銘柄CD
-            prmSqlParam[1].Value = this.m銘柄CD;
-
-            // 取込区分 and 分析対象区分 are always updated together. Set both before calling, or the unset
-            // one is overwritten with its current field value, which is 0 on a fresh instance.
-            prmSqlParam[2] = cmd.Parameters.Add("@取込区分", System.Data.SqlDbType.TinyInt);    //取込区分
-            prmSqlParam[2].Value = this.m取込区分;
-
-            prmSqlParam[3] = cmd.Parameters.Add("@分析対象区分", System.Data.SqlDbType.Int);    //分析対象区分
-            prmSqlParam[3].Value = this.m分析対象区分;
-
-            cmd.CommandTimeout = 180;
-            cmd.ExecuteNonQuery();
-
-            if (((Int32)prmSqlParam[0].Value) == 0)
+            try
             {
-                retValue = true;
-            }
-            else
-            {
-                retValue = false;
-            }
+                SqlCommand cmd = new SqlCommand("usp_m_銘柄_区分更新", cnn);
+                cmd.CommandType = System.Data.CommandType.StoredProcedure;
 
-            cnn.Close();
-            cnn = null;
+                SqlParameter[] prmSqlParam = new SqlParameter[4];
+                prmSqlParam[0] = cmd.Parameters.Add("@Return", System.Data.SqlDbType.Int);
+                prmSqlParam[0].Direction = System.Data.ParameterDirection.ReturnValue;
+
+                prmSqlParam[1] = cmd.Parameters.Add("@銘柄CD", System.Data.SqlDbType.Int);    //銘柄CD
+                prmSqlParam[1].Value = this.m銘柄CD;
+
+                // 取込区分 and 分析対象区分 are always updated together. Set both before calling, or the unset
+                // one is overwritten with its current field value, which is 0 on a fresh instance.
+                prmSqlParam[2] = cmd.Parameters.Add("@取込区分", System.Data.SqlDbType.TinyInt);    //取込区分
+                prmSqlParam[2].Value = this.m取込区分;
+
+                prmSqlParam[3] = cmd.Parameters.Add("@分析対象区分", System.Data.SqlDbType.Int);    //分析対象区分
+                prmSqlParam[3].Value = this.m分析対象区分;
+
+                cmd.CommandTimeout = 180;
+                cmd.ExecuteNonQuery();
+
+                if (((Int32)prmSqlParam[0].Value) == 0)
+                {
+                    retValue = true;
+                }
+                else
+                {
+                    retValue = false;
+                }
+
+                cnn.Close();
+                cnn = null;
+            }
+            catch
+            {
+                cnn.Close();
+                throw;
+            }
 
             return retValue;
         }
