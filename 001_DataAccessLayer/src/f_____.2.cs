@@ -27,35 +27,40 @@ namespace DataAccessLayer {
 			SqlConnection connEON;
 			connEON = DB_Connection.Connect();
             connEON.Open();
-			SqlCommand cmdEON = new SqlCommand( "[usp_S0_f_業種平均_登録]", connEON );
-			cmdEON.CommandType = CommandType.StoredProcedure;
-			SqlParameter[] parmEON = new SqlParameter[7];
-			parmEON[0] = cmdEON.Parameters.Add( "@Return", SqlDbType.Int );
-			parmEON[0].Direction = ParameterDirection.ReturnValue;
-			parmEON[1] = cmdEON.Parameters.Add( "@p業種CD", SqlDbType.Int );
-			parmEON[1].Value = this.m業種CD;
-			parmEON[2] = cmdEON.Parameters.Add( "@p取引日時", SqlDbType.DateTime );
-			parmEON[2].Value = this.m取引日時;
-			parmEON[3] = cmdEON.Parameters.Add( "@p全件数", SqlDbType.Int );
-			parmEON[3].Value = this.m全件数;
-			parmEON[4] = cmdEON.Parameters.Add( "@p上昇件数", SqlDbType.Int );
-			parmEON[4].Value = this.m上昇件数;
-			parmEON[5] = cmdEON.Parameters.Add( "@p下降件数", SqlDbType.Int );
-			parmEON[5].Value = this.m下降件数;
-			// No precision or scale is set on this Decimal parameter, so it is inferred from the
-			// value of 平均率.
-			parmEON[6] = cmdEON.Parameters.Add( "@p平均率", SqlDbType.Decimal );
-			parmEON[6].Value = this.m平均率;
-			cmdEON.CommandTimeout = 180;
-			// 指定されたプロシージャを実行
-			cmdEON.ExecuteNonQuery();
-			if( (int)parmEON[0].Value == 0 ) {
-				v_ret = true;
-			} else {
-				v_ret = false;
+			try {
+				SqlCommand cmdEON = new SqlCommand( "[usp_S0_f_業種平均_登録]", connEON );
+				cmdEON.CommandType = CommandType.StoredProcedure;
+				SqlParameter[] parmEON = new SqlParameter[7];
+				parmEON[0] = cmdEON.Parameters.Add( "@Return", SqlDbType.Int );
+				parmEON[0].Direction = ParameterDirection.ReturnValue;
+				parmEON[1] = cmdEON.Parameters.Add( "@p業種CD", SqlDbType.Int );
+				parmEON[1].Value = this.m業種CD;
+				parmEON[2] = cmdEON.Parameters.Add( "@p取引日時", SqlDbType.DateTime );
+				parmEON[2].Value = this.m取引日時;
+				parmEON[3] = cmdEON.Parameters.Add( "@p全件数", SqlDbType.Int );
+				parmEON[3].Value = this.m全件数;
+				parmEON[4] = cmdEON.Parameters.Add( "@p上昇件数", SqlDbType.Int );
+				parmEON[4].Value = this.m上昇件数;
+				parmEON[5] = cmdEON.Parameters.Add( "@p下降件数", SqlDbType.Int );
+				parmEON[5].Value = this.m下降件数;
+				// No precision or scale is set on this Decimal parameter, so it is inferred from the
+				// value of 平均率.
+				parmEON[6] = cmdEON.Parameters.Add( "@p平均率", SqlDbType.Decimal );
+				parmEON[6].Value = this.m平均率;
+				cmdEON.CommandTimeout = 180;
+				// 指定されたプロシージャを実行
+				cmdEON.ExecuteNonQuery();
+				if( (int)parmEON[0].Value == 0 ) {
+					v_ret = true;
+				} else {
+					v_ret = false;
+				}
+				connEON.Close();
+				connEON = null;
+			} catch {
+				connEON.Close();
+				throw;
 			}
-			connEON.Close();
-			connEON = null;
 			return v_ret;
 		}
 

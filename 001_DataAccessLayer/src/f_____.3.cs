@@ -57,51 +57,59 @@ namespace DataAccessLayer
 			// The connection is opened per call and is not shared between methods.
 			SqlConnection sqlcon = DB_Connection.Connect();
 			sqlcon.Open();
-			SqlCommand sqlcom = new SqlCommand("usp_S0_f_買売情報_読込", sqlcon);
-			sqlcom.CommandType = CommandType.StoredProcedure;
-
-			// The array indexes follow the order of the Add calls. If you insert a parameter,
-			// renumber every param[n] assignment below, or values go to the wrong procedure
-			// arguments.
-			SqlParameter[] param = {
-				sqlcom.Parameters.Add("@p銘柄CD",SqlDbType.Int),
-				sqlcom.Parameters.Add("@p取引日",SqlDbType.DateTime),
-				sqlcom.Parameters.Add("@pST検索番号", SqlDbType.VarChar, 30),
-				sqlcom.Parameters.Add("@p最初通常連番", SqlDbType.Int)
-			};
-			param[0].Value = m銘柄CD;
-			// SqlDbType.DateTime only accepts dates from 1753 onward. An unset DateTime
-			// (DateTime.MinValue) falls outside that range, so set 取引日 before calling.
-			param[1].Value = m取引日;
-			param[2].Value = mST検索番号;
-			param[3].Value = m最初通常連番;
-
-			// This is 180 seconds, against the SqlCommand default of 30. Each method here sets the
-			// same value.
-			sqlcom.CommandTimeout = 180;
-
-			SqlDataReader sdr = sqlcom.ExecuteReader();
-			// Returns true only when the procedure produced at least one row. An empty result
-			// gives false and is not an error.
-			if (sdr.HasRows)
+			try
 			{
-				sdr.Read();
-				bx = true;
+				SqlCommand sqlcom = new SqlCommand("usp_S0_f_買売情報_読込", sqlcon);
+				sqlcom.CommandType = CommandType.StoredProcedure;
+
+				// The array indexes follow the order of the Add calls. If you insert a parameter,
+				// renumber every param[n] assignment below, or values go to the wrong procedure
+				// arguments.
+				SqlParameter[] param = {
+					sqlcom.Parameters.Add("@p銘柄CD",SqlDbType.Int),
+					sqlcom.Parameters.Add("@p取引日",SqlDbType.DateTime),
+					sqlcom.Parameters.Add("@pST検索番号", SqlDbType.VarChar, 30),
+					sqlcom.Parameters.Add("@p最初通常連番", SqlDbType.Int)
+				};
+				param[0].Value = m銘柄CD;
+				// SqlDbType.DateTime only accepts dates from 1753 onward. An unset DateTime
+				// (DateTime.MinValue) falls outside that range, so set 取引日 before calling.
+				param[1].Value = m取引日;
+				param[2].Value = mST検索番号;
+				param[3].Value = m最初通常連番;
+
+				// This is 180 seconds, against the SqlCommand default of 30. Each method here sets the
+				// same value.
+				sqlcom.CommandTimeout = 180;
+
+				SqlDataReader sdr = sqlcom.ExecuteReader();
+				// Returns true only when the procedure produced at least one row. An empty result
+				// gives false and is not an error.
+				if (sdr.HasRows)
+				{
+					sdr.Read();
+					bx = true;
+				}
+				else
+				{
+					bx = false;
+				}
+
+				bx = sdr.HasRows;
+
+				// Close the reader before the connection, because the reader holds the connection open
+				// while it is in use.
+				sdr.Close();
+				sdr = null;
+
+				sqlcon.Close();
+				sqlcon = null;
 			}
-			else
+			catch
 			{
-				bx = false;
+				sqlcon.Close();
+				throw;
 			}
-
-			bx = sdr.HasRows;
-
-			// Close the reader before the connection, because the reader holds the connection open
-			// while it is in use.
-			sdr.Close();
-			sdr = null;
-
-			sqlcon.Close();
-			sqlcon = null;
 
 			return bx;
 		}
@@ -112,30 +120,38 @@ namespace DataAccessLayer
 			bool bx;
 			SqlConnection sqlcon = DB_Connection.Connect();
 			sqlcon.Open();
-			SqlCommand sqlcom = new SqlCommand("[usp_S0_f_買売STSG_削除]", sqlcon);
-			sqlcom.CommandType = CommandType.StoredProcedure;
-			SqlParameter[] param = {
-				sqlcom.Parameters.Add("@Return",SqlDbType.Int),
-				sqlcom.Parameters.Add("@pST検索番号", SqlDbType.VarChar, 30)
-			};
-			// The ReturnValue parameter receives the procedure's RETURN code. Every method in this
-			// class treats 0 as success and any other value as failure.
-			param[0].Direction = ParameterDirection.ReturnValue;
-			param[1].Value = mST検索番号;
-			sqlcom.CommandTimeout = 180;
-			sqlcom.ExecuteNonQuery();
-			// The return code is read only after ExecuteNonQuery has finished, because ReturnValue
-			// parameters are filled in once execution completes.
-			if ((int)param[0].Value == 0)
+			try
 			{
-				bx = true;
+				SqlCommand sqlcom = new SqlCommand("[usp_S0_f_買売STSG_削除]", sqlcon);
+				sqlcom.CommandType = CommandType.StoredProcedure;
+				SqlParameter[] param = {
+					sqlcom.Parameters.Add("@Return",SqlDbType.Int),
+					sqlcom.Parameters.Add("@pST検索番号", SqlDbType.VarChar, 30)
+				};
+				// The ReturnValue parameter receives the procedure's RETURN code. Every method in this
+				// class treats 0 as success and any other value as failure.
+				param[0].Direction = ParameterDirection.ReturnValue;
+				param[1].Value = mST検索番号;
+				sqlcom.CommandTimeout = 180;
+				sqlcom.ExecuteNonQuery();
+				// The return code is read only after ExecuteNonQuery has finished, because ReturnValue
+				// parameters are filled in once execution completes.
+				if ((int)param[0].Value == 0)
+				{
+					bx = true;
+				}
+				else
+				{
+					bx = false;
+				}
+				sqlcon.Close();
+				sqlcon = null;
 			}
-			else
+			catch
 			{
-				bx = false;
+				sqlcon.Close();
+				throw;
 			}
-			sqlcon.Close();
-			sqlcon = null;
 			return bx;
 		}
 
@@ -145,26 +161,34 @@ namespace DataAccessLayer
 			bool bx;
 			SqlConnection sqlcon = DB_Connection.Connect();
 			sqlcon.Open();
-			SqlCommand sqlcom = new SqlCommand("[usp_S0_f_買売SG_削除]", sqlcon);
-			sqlcom.CommandType = CommandType.StoredProcedure;
-			SqlParameter[] param = {
-				sqlcom.Parameters.Add("@Return",SqlDbType.Int),
-				sqlcom.Parameters.Add("@pSG作成番号", SqlDbType.VarChar, 20)
-			};
-			param[0].Direction = ParameterDirection.ReturnValue;
-			param[1].Value = mSG作成番号;
-			sqlcom.CommandTimeout = 180;
-			sqlcom.ExecuteNonQuery();
-			if ((int)param[0].Value == 0)
+			try
 			{
-				bx = true;
+				SqlCommand sqlcom = new SqlCommand("[usp_S0_f_買売SG_削除]", sqlcon);
+				sqlcom.CommandType = CommandType.StoredProcedure;
+				SqlParameter[] param = {
+					sqlcom.Parameters.Add("@Return",SqlDbType.Int),
+					sqlcom.Parameters.Add("@pSG作成番号", SqlDbType.VarChar, 20)
+				};
+				param[0].Direction = ParameterDirection.ReturnValue;
+				param[1].Value = mSG作成番号;
+				sqlcom.CommandTimeout = 180;
+				sqlcom.ExecuteNonQuery();
+				if ((int)param[0].Value == 0)
+				{
+					bx = true;
+				}
+				else
+				{
+					bx = false;
+				}
+				sqlcon.Close();
+				sqlcon = null;
 			}
-			else
+			catch
 			{
-				bx = false;
+				sqlcon.Close();
+				throw;
 			}
-			sqlcon.Close();
-			sqlcon = null;
 			return bx;
 		}
 
@@ -174,32 +198,40 @@ namespace DataAccessLayer
 			bool bx;
 			SqlConnection sqlcon = DB_Connection.Connect();
 			sqlcon.Open();
-			SqlCommand sqlcom = new SqlCommand("[usp_S0_f_買売情報_範囲クリア]", sqlcon);
-			sqlcom.CommandType = CommandType.StoredProcedure;
-			SqlParameter[] param = {
-				sqlcom.Parameters.Add("@Return",SqlDbType.Int),
-				sqlcom.Parameters.Add("@pST検索番号", SqlDbType.VarChar, 30),
-				sqlcom.Parameters.Add("@p銘柄CD",SqlDbType.Int),
-				sqlcom.Parameters.Add("@p取引日S",SqlDbType.DateTime),
-				sqlcom.Parameters.Add("@p取引日E",SqlDbType.DateTime)
-			};
-			param[0].Direction = ParameterDirection.ReturnValue;
-			param[1].Value = mST検索番号;
-			param[2].Value = m銘柄CD;
-			param[3].Value = m取引日S;
-			param[4].Value = m取引日E;
-			sqlcom.CommandTimeout = 180;
-			sqlcom.ExecuteNonQuery();
-			if ((int)param[0].Value == 0)
+			try
 			{
-				bx = true;
+				SqlCommand sqlcom = new SqlCommand("[usp_S0_f_買売情報_範囲クリア]", sqlcon);
+				sqlcom.CommandType = CommandType.StoredProcedure;
+				SqlParameter[] param = {
+					sqlcom.Parameters.Add("@Return",SqlDbType.Int),
+					sqlcom.Parameters.Add("@pST検索番号", SqlDbType.VarChar, 30),
+					sqlcom.Parameters.Add("@p銘柄CD",SqlDbType.Int),
+					sqlcom.Parameters.Add("@p取引日S",SqlDbType.DateTime),
+					sqlcom.Parameters.Add("@p取引日E",SqlDbType.DateTime)
+				};
+				param[0].Direction = ParameterDirection.ReturnValue;
+				param[1].Value = mST検索番号;
+				param[2].Value = m銘柄CD;
+				param[3].Value = m取引日S;
+				param[4].Value = m取引日E;
+				sqlcom.CommandTimeout = 180;
+				sqlcom.ExecuteNonQuery();
+				if ((int)param[0].Value == 0)
+				{
+					bx = true;
+				}
+				else
+				{
+					bx = false;
+				}
+				sqlcon.Close();
+				sqlcon = null;
 			}
-			else
+			catch
 			{
-				bx = false;
+				sqlcon.Close();
+				throw;
 			}
-			sqlcon.Close();
-			sqlcon = null;
 			return bx;
 		}
 
@@ -209,34 +241,42 @@ namespace DataAccessLayer
 			bool bx;
 			SqlConnection sqlcon = DB_Connection.Connect();
 			sqlcon.Open();
-			SqlCommand sqlcom = new SqlCommand("[usp_S0_f_買売情報_登録]", sqlcon);
-			sqlcom.CommandType = CommandType.StoredProcedure;
-			SqlParameter[] param = {
-				sqlcom.Parameters.Add("@Return",SqlDbType.Int),
-				sqlcom.Parameters.Add("@p銘柄CD",SqlDbType.Int),
-				sqlcom.Parameters.Add("@p取引日",SqlDbType.DateTime),
-				sqlcom.Parameters.Add("@pST検索番号", SqlDbType.VarChar, 30),
-				sqlcom.Parameters.Add("@p最初通常連番", SqlDbType.Int),
-				sqlcom.Parameters.Add("@p作成日", SqlDbType.DateTime)
-			};
-			param[0].Direction = ParameterDirection.ReturnValue;
-			param[1].Value = m銘柄CD;
-			param[2].Value = m取引日;
-			param[3].Value = mST検索番号;
-			param[4].Value = m最初通常連番;
-			param[5].Value = m作成日;
-			sqlcom.CommandTimeout = 180;
-			sqlcom.ExecuteNonQuery();
-			if ((int)param[0].Value == 0)
+			try
 			{
-				bx = true;
+				SqlCommand sqlcom = new SqlCommand("[usp_S0_f_買売情報_登録]", sqlcon);
+				sqlcom.CommandType = CommandType.StoredProcedure;
+				SqlParameter[] param = {
+					sqlcom.Parameters.Add("@Return",SqlDbType.Int),
+					sqlcom.Parameters.Add("@p銘柄CD",SqlDbType.Int),
+					sqlcom.Parameters.Add("@p取引日",SqlDbType.DateTime),
+					sqlcom.Parameters.Add("@pST検索番号", SqlDbType.VarChar, 30),
+					sqlcom.Parameters.Add("@p最初通常連番", SqlDbType.Int),
+					sqlcom.Parameters.Add("@p作成日", SqlDbType.DateTime)
+				};
+				param[0].Direction = ParameterDirection.ReturnValue;
+				param[1].Value = m銘柄CD;
+				param[2].Value = m取引日;
+				param[3].Value = mST検索番号;
+				param[4].Value = m最初通常連番;
+				param[5].Value = m作成日;
+				sqlcom.CommandTimeout = 180;
+				sqlcom.ExecuteNonQuery();
+				if ((int)param[0].Value == 0)
+				{
+					bx = true;
+				}
+				else
+				{
+					bx = false;
+				}
+				sqlcon.Close();
+				sqlcon = null;
 			}
-			else
+			catch
 			{
-				bx = false;
+				sqlcon.Close();
+				throw;
 			}
-			sqlcon.Close();
-			sqlcon = null;
 			return bx;
 		}
 
@@ -249,60 +289,68 @@ namespace DataAccessLayer
 			bool bx;
 			SqlConnection sqlcon = DB_Connection.Connect();
 			sqlcon.Open();
-			SqlCommand sqlcom = new SqlCommand("[usp_S0_f_買売ST_登録]", sqlcon);
-			sqlcom.CommandType = CommandType.StoredProcedure;
-			SqlParameter[] param = {
-				sqlcom.Parameters.Add("@Return",SqlDbType.Int),
-				sqlcom.Parameters.Add("@pST検索番号", SqlDbType.VarChar, 30),
-				sqlcom.Parameters.Add("@pST処理有", SqlDbType.Int),
-				sqlcom.Parameters.Add("@pST買売区分", SqlDbType.Int),
-				sqlcom.Parameters.Add("@pST分足必要", SqlDbType.Int),
-				sqlcom.Parameters.Add("@pST買売値区分", SqlDbType.Int),
-				sqlcom.Parameters.Add("@pST売買選択区分", SqlDbType.Int),
-				sqlcom.Parameters.Add("@pST正式名", SqlDbType.VarChar, 50),
-				sqlcom.Parameters.Add("@pST短縮名", SqlDbType.VarChar, 20),
-				sqlcom.Parameters.Add("@pST得点",SqlDbType.Int),
-				sqlcom.Parameters.Add("@pST説明", SqlDbType.VarChar, 200),
-				sqlcom.Parameters.Add("@pST参考URL", SqlDbType.VarChar, 100),
-				sqlcom.Parameters.Add("@pST記号", SqlDbType.Int),
-				sqlcom.Parameters.Add("@pST方向", SqlDbType.Int),
-				sqlcom.Parameters.Add("@pST加算点有効", SqlDbType.Int),
-				sqlcom.Parameters.Add("@pST加算点", SqlDbType.Int),
-				sqlcom.Parameters.Add("@pST表示有", SqlDbType.Int),
-				sqlcom.Parameters.Add("@pST勝率", SqlDbType.Int),
-				sqlcom.Parameters.Add("@pST前方向", SqlDbType.Int)
-			};
-			param[0].Direction = ParameterDirection.ReturnValue;
-			param[1].Value = mST検索番号;
-			param[2].Value = mST処理有;
-			param[3].Value = mST買売区分;
-			param[4].Value = mST分足必要;
-			param[5].Value = mST買売値区分;
-			param[6].Value = mST売買選択区分;
-			param[7].Value = mST正式名;
-			param[8].Value = mST短縮名;
-			param[9].Value = mST得点;
-			param[10].Value = mST説明;
-			param[11].Value = mST参考URL;
-			param[12].Value = mST記号;
-			param[13].Value = mST方向;
-			param[14].Value = mST加算点有効;
-			param[15].Value = mST加算点;
-			param[16].Value = mST表示有;
-			param[17].Value = mST勝率;
-			param[18].Value = mST前方向;
-			sqlcom.CommandTimeout = 180;
-			sqlcom.ExecuteNonQuery();
-			if ((int)param[0].Value == 0)
+			try
 			{
-				bx = true;
+				SqlCommand sqlcom = new SqlCommand("[usp_S0_f_買売ST_登録]", sqlcon);
+				sqlcom.CommandType = CommandType.StoredProcedure;
+				SqlParameter[] param = {
+					sqlcom.Parameters.Add("@Return",SqlDbType.Int),
+					sqlcom.Parameters.Add("@pST検索番号", SqlDbType.VarChar, 30),
+					sqlcom.Parameters.Add("@pST処理有", SqlDbType.Int),
+					sqlcom.Parameters.Add("@pST買売区分", SqlDbType.Int),
+					sqlcom.Parameters.Add("@pST分足必要", SqlDbType.Int),
+					sqlcom.Parameters.Add("@pST買売値区分", SqlDbType.Int),
+					sqlcom.Parameters.Add("@pST売買選択区分", SqlDbType.Int),
+					sqlcom.Parameters.Add("@pST正式名", SqlDbType.VarChar, 50),
+					sqlcom.Parameters.Add("@pST短縮名", SqlDbType.VarChar, 20),
+					sqlcom.Parameters.Add("@pST得点",SqlDbType.Int),
+					sqlcom.Parameters.Add("@pST説明", SqlDbType.VarChar, 200),
+					sqlcom.Parameters.Add("@pST参考URL", SqlDbType.VarChar, 100),
+					sqlcom.Parameters.Add("@pST記号", SqlDbType.Int),
+					sqlcom.Parameters.Add("@pST方向", SqlDbType.Int),
+					sqlcom.Parameters.Add("@pST加算点有効", SqlDbType.Int),
+					sqlcom.Parameters.Add("@pST加算点", SqlDbType.Int),
+					sqlcom.Parameters.Add("@pST表示有", SqlDbType.Int),
+					sqlcom.Parameters.Add("@pST勝率", SqlDbType.Int),
+					sqlcom.Parameters.Add("@pST前方向", SqlDbType.Int)
+				};
+				param[0].Direction = ParameterDirection.ReturnValue;
+				param[1].Value = mST検索番号;
+				param[2].Value = mST処理有;
+				param[3].Value = mST買売区分;
+				param[4].Value = mST分足必要;
+				param[5].Value = mST買売値区分;
+				param[6].Value = mST売買選択区分;
+				param[7].Value = mST正式名;
+				param[8].Value = mST短縮名;
+				param[9].Value = mST得点;
+				param[10].Value = mST説明;
+				param[11].Value = mST参考URL;
+				param[12].Value = mST記号;
+				param[13].Value = mST方向;
+				param[14].Value = mST加算点有効;
+				param[15].Value = mST加算点;
+				param[16].Value = mST表示有;
+				param[17].Value = mST勝率;
+				param[18].Value = mST前方向;
+				sqlcom.CommandTimeout = 180;
+				sqlcom.ExecuteNonQuery();
+				if ((int)param[0].Value == 0)
+				{
+					bx = true;
+				}
+				else
+				{
+					bx = false;
+				}
+				sqlcon.Close();
+				sqlcon = null;
 			}
-			else
+			catch
 			{
-				bx = false;
+				sqlcon.Close();
+				throw;
 			}
-			sqlcon.Close();
-			sqlcon = null;
 			return bx;
 		}
 
@@ -315,28 +363,36 @@ namespace DataAccessLayer
 			bool bx;
 			SqlConnection sqlcon = DB_Connection.Connect();
 			sqlcon.Open();
-			SqlCommand sqlcom = new SqlCommand("[usp_S0_f_買売ST_登録_並順]", sqlcon);
-			sqlcom.CommandType = CommandType.StoredProcedure;
-			SqlParameter[] param = {
-				sqlcom.Parameters.Add("@Return",SqlDbType.Int),
-				sqlcom.Parameters.Add("@pST検索番号", SqlDbType.VarChar, 30),
-				sqlcom.Parameters.Add("@pST並順", SqlDbType.Int)
-			};
-			param[0].Direction = ParameterDirection.ReturnValue;
-			param[1].Value = mST検索番号;
-			param[2].Value = mST並順;
-			sqlcom.CommandTimeout = 180;
-			sqlcom.ExecuteNonQuery();
-			if ((int)param[0].Value == 0)
+			try
 			{
-				bx = true;
+				SqlCommand sqlcom = new SqlCommand("[usp_S0_f_買売ST_登録_並順]", sqlcon);
+				sqlcom.CommandType = CommandType.StoredProcedure;
+				SqlParameter[] param = {
+					sqlcom.Parameters.Add("@Return",SqlDbType.Int),
+					sqlcom.Parameters.Add("@pST検索番号", SqlDbType.VarChar, 30),
+					sqlcom.Parameters.Add("@pST並順", SqlDbType.Int)
+				};
+				param[0].Direction = ParameterDirection.ReturnValue;
+				param[1].Value = mST検索番号;
+				param[2].Value = mST並順;
+				sqlcom.CommandTimeout = 180;
+				sqlcom.ExecuteNonQuery();
+				if ((int)param[0].Value == 0)
+				{
+					bx = true;
+				}
+				else
+				{
+					bx = false;
+				}
+				sqlcon.Close();
+				sqlcon = null;
 			}
-			else
+			catch
 			{
-				bx = false;
+				sqlcon.Close();
+				throw;
 			}
-			sqlcon.Close();
-			sqlcon = null;
 			return bx;
 		}
 
@@ -350,45 +406,53 @@ namespace DataAccessLayer
 			bool bx;
 			SqlConnection sqlcon = DB_Connection.Connect();
 			sqlcon.Open();
-			SqlCommand sqlcom = new SqlCommand("[usp_S0_f_買売SG_登録]", sqlcon);
-			sqlcom.CommandType = CommandType.StoredProcedure;
-			SqlParameter[] param = {
-				sqlcom.Parameters.Add("@Return",SqlDbType.Int),
-				sqlcom.Parameters.Add("@pST検索番号", SqlDbType.VarChar, 30),
-				sqlcom.Parameters.Add("@pSG検索番号", SqlDbType.VarChar, 10),
-				sqlcom.Parameters.Add("@pSG作成番号", SqlDbType.VarChar, 20),
-				sqlcom.Parameters.Add("@pSG買処理有",SqlDbType.Int),
-				sqlcom.Parameters.Add("@pSG買マーク有",SqlDbType.Int),
-				sqlcom.Parameters.Add("@pSG判定値", SqlDbType.VarChar, 300),
-				sqlcom.Parameters.Add("@pSGメモ", SqlDbType.VarChar, 50),
-				sqlcom.Parameters.Add("@pSG並順",SqlDbType.Int),
-				sqlcom.Parameters.Add("@pSG判定以外",SqlDbType.Int),
-				sqlcom.Parameters.Add("@pSG加算点",SqlDbType.Int)
-			};
+			try
+			{
+				SqlCommand sqlcom = new SqlCommand("[usp_S0_f_買売SG_登録]", sqlcon);
+				sqlcom.CommandType = CommandType.StoredProcedure;
+				SqlParameter[] param = {
+					sqlcom.Parameters.Add("@Return",SqlDbType.Int),
+					sqlcom.Parameters.Add("@pST検索番号", SqlDbType.VarChar, 30),
+					sqlcom.Parameters.Add("@pSG検索番号", SqlDbType.VarChar, 10),
+					sqlcom.Parameters.Add("@pSG作成番号", SqlDbType.VarChar, 20),
+					sqlcom.Parameters.Add("@pSG買処理有",SqlDbType.Int),
+					sqlcom.Parameters.Add("@pSG買マーク有",SqlDbType.Int),
+					sqlcom.Parameters.Add("@pSG判定値", SqlDbType.VarChar, 300),
+					sqlcom.Parameters.Add("@pSGメモ", SqlDbType.VarChar, 50),
+					sqlcom.Parameters.Add("@pSG並順",SqlDbType.Int),
+					sqlcom.Parameters.Add("@pSG判定以外",SqlDbType.Int),
+					sqlcom.Parameters.Add("@pSG加算点",SqlDbType.Int)
+				};
 
-			param[0].Direction = ParameterDirection.ReturnValue;
-			param[1].Value = mST検索番号;
-			param[2].Value = mSG検索番号;
-			param[3].Value = mSG作成番号;
-			param[4].Value = mSG買処理有;
-			param[5].Value = mSG買マーク有;
-			param[6].Value = mSG判定値;
-			param[7].Value = mSGメモ;
-			param[8].Value = mSG並順;
-			param[9].Value = mSG判定以外;
-			param[10].Value = mSG加算点;
-			sqlcom.CommandTimeout = 180;
-			sqlcom.ExecuteNonQuery();
-			if ((int)param[0].Value == 0)
-			{
-				bx = true;
+				param[0].Direction = ParameterDirection.ReturnValue;
+				param[1].Value = mST検索番号;
+				param[2].Value = mSG検索番号;
+				param[3].Value = mSG作成番号;
+				param[4].Value = mSG買処理有;
+				param[5].Value = mSG買マーク有;
+				param[6].Value = mSG判定値;
+				param[7].Value = mSGメモ;
+				param[8].Value = mSG並順;
+				param[9].Value = mSG判定以外;
+				param[10].Value = mSG加算点;
+				sqlcom.CommandTimeout = 180;
+				sqlcom.ExecuteNonQuery();
+				if ((int)param[0].Value == 0)
+				{
+					bx = true;
+				}
+				else
+				{
+					bx = false;
+				}
+				sqlcon.Close();
+				sqlcon = null;
 			}
-			else
+			catch
 			{
-				bx = false;
+				sqlcon.Close();
+				throw;
 			}
-			sqlcon.Close();
-			sqlcon = null;
 			return bx;
 		}
 
@@ -401,29 +465,37 @@ namespace DataAccessLayer
 			bool bx;
 			SqlConnection sqlcon = DB_Connection.Connect();
 			sqlcon.Open();
-			SqlCommand sqlcom = new SqlCommand("[usp_S0_f_買売情報_クリア]", sqlcon);
-			sqlcom.CommandType = CommandType.StoredProcedure;
-
-			SqlParameter[] param = {
-				sqlcom.Parameters.Add("@Return",SqlDbType.Int),
-				sqlcom.Parameters.Add("@p削除区分", SqlDbType.Int),
-				sqlcom.Parameters.Add("@pST検索番号", SqlDbType.VarChar, 30)};
-
-			param[0].Direction = ParameterDirection.ReturnValue;
-			param[1].Value = m削除区分;
-			param[2].Value = mST検索番号;
-			sqlcom.CommandTimeout = 180;
-			sqlcom.ExecuteNonQuery();
-			if ((int)param[0].Value == 0)
+			try
 			{
-				bx = true;
+				SqlCommand sqlcom = new SqlCommand("[usp_S0_f_買売情報_クリア]", sqlcon);
+				sqlcom.CommandType = CommandType.StoredProcedure;
+
+				SqlParameter[] param = {
+					sqlcom.Parameters.Add("@Return",SqlDbType.Int),
+					sqlcom.Parameters.Add("@p削除区分", SqlDbType.Int),
+					sqlcom.Parameters.Add("@pST検索番号", SqlDbType.VarChar, 30)};
+
+				param[0].Direction = ParameterDirection.ReturnValue;
+				param[1].Value = m削除区分;
+				param[2].Value = mST検索番号;
+				sqlcom.CommandTimeout = 180;
+				sqlcom.ExecuteNonQuery();
+				if ((int)param[0].Value == 0)
+				{
+					bx = true;
+				}
+				else
+				{
+					bx = false;
+				}
+				sqlcon.Close();
+				sqlcon = null;
 			}
-			else
+			catch
 			{
-				bx = false;
+				sqlcon.Close();
+				throw;
 			}
-			sqlcon.Close();
-			sqlcon = null;
 			return bx;
 		}
 
@@ -433,24 +505,32 @@ namespace DataAccessLayer
 			bool bx;
 			SqlConnection sqlcon = DB_Connection.Connect();
 			sqlcon.Open();
-			SqlCommand sqlcom = new SqlCommand("[usp_S0_f_買売設定_全クリア]", sqlcon);
-			sqlcom.CommandType = CommandType.StoredProcedure;
-			SqlParameter[] param = {
-				sqlcom.Parameters.Add("@Return",SqlDbType.Int)
-			};
-			param[0].Direction = ParameterDirection.ReturnValue;
-			sqlcom.CommandTimeout = 180;
-			sqlcom.ExecuteNonQuery();
-			if ((int)param[0].Value == 0)
+			try
 			{
-				bx = true;
+				SqlCommand sqlcom = new SqlCommand("[usp_S0_f_買売設定_全クリア]", sqlcon);
+				sqlcom.CommandType = CommandType.StoredProcedure;
+				SqlParameter[] param = {
+					sqlcom.Parameters.Add("@Return",SqlDbType.Int)
+				};
+				param[0].Direction = ParameterDirection.ReturnValue;
+				sqlcom.CommandTimeout = 180;
+				sqlcom.ExecuteNonQuery();
+				if ((int)param[0].Value == 0)
+				{
+					bx = true;
+				}
+				else
+				{
+					bx = false;
+				}
+				sqlcon.Close();
+				sqlcon = null;
 			}
-			else
+			catch
 			{
-				bx = false;
+				sqlcon.Close();
+				throw;
 			}
-			sqlcon.Close();
-			sqlcon = null;
 			return bx;
 		}
 

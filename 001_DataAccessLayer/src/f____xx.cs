@@ -25,32 +25,40 @@ namespace DataAccessLayer
 			bool bx;
 			SqlConnection sqlcon = DB_Connection.Connect();
 			sqlcon.Open();
-			SqlCommand sqlcom = new SqlCommand("[usp_S0_f_買情報_登録]", sqlcon);
-			sqlcom.CommandType = CommandType.StoredProcedure;
-			SqlParameter[] param = {
-				sqlcom.Parameters.Add("@Return",SqlDbType.Int),
-				sqlcom.Parameters.Add("@p銘柄CD",SqlDbType.Int),
-				sqlcom.Parameters.Add("@p取引日",SqlDbType.DateTime),
-				sqlcom.Parameters.Add("@p買備考", SqlDbType.VarChar, 500),
-				sqlcom.Parameters.Add("@p売備考", SqlDbType.VarChar, 500)
-			};
-			param[0].Direction = ParameterDirection.ReturnValue;
-			param[1].Value = m銘柄CD;
-			param[2].Value = m取引日;
-			param[3].Value = m買備考;
-			param[4].Value = m売備考;
-			sqlcom.CommandTimeout = 180;
-			sqlcom.ExecuteNonQuery();
-			if ((int)param[0].Value == 0)
+			try
 			{
-				bx = true;
+				SqlCommand sqlcom = new SqlCommand("[usp_S0_f_買情報_登録]", sqlcon);
+				sqlcom.CommandType = CommandType.StoredProcedure;
+				SqlParameter[] param = {
+					sqlcom.Parameters.Add("@Return",SqlDbType.Int),
+					sqlcom.Parameters.Add("@p銘柄CD",SqlDbType.Int),
+					sqlcom.Parameters.Add("@p取引日",SqlDbType.DateTime),
+					sqlcom.Parameters.Add("@p買備考", SqlDbType.VarChar, 500),
+					sqlcom.Parameters.Add("@p売備考", SqlDbType.VarChar, 500)
+				};
+				param[0].Direction = ParameterDirection.ReturnValue;
+				param[1].Value = m銘柄CD;
+				param[2].Value = m取引日;
+				param[3].Value = m買備考;
+				param[4].Value = m売備考;
+				sqlcom.CommandTimeout = 180;
+				sqlcom.ExecuteNonQuery();
+				if ((int)param[0].Value == 0)
+				{
+					bx = true;
+				}
+				else
+				{
+					bx = false;
+				}
+				sqlcon.Close();
+				sqlcon = null;
 			}
-			else
+			catch
 			{
-				bx = false;
+				sqlcon.Close();
+				throw;
 			}
-			sqlcon.Close();
-			sqlcon = null;
 			return bx;
 		}
 
@@ -62,24 +70,32 @@ namespace DataAccessLayer
 			bool bx;
 			SqlConnection sqlcon = DB_Connection.Connect();
 			sqlcon.Open();
-			SqlCommand sqlcom = new SqlCommand("[usp_S0_f_買情報_クリア]", sqlcon);
-			sqlcom.CommandType = CommandType.StoredProcedure;
-			SqlParameter[] param = {
-				sqlcom.Parameters.Add("@Return",SqlDbType.Int)
-			};
-			param[0].Direction = ParameterDirection.ReturnValue;
-			sqlcom.CommandTimeout = 180;
-			sqlcom.ExecuteNonQuery();
-			if ((int)param[0].Value == 0)
+			try
 			{
-				bx = true;
+				SqlCommand sqlcom = new SqlCommand("[usp_S0_f_買情報_クリア]", sqlcon);
+				sqlcom.CommandType = CommandType.StoredProcedure;
+				SqlParameter[] param = {
+					sqlcom.Parameters.Add("@Return",SqlDbType.Int)
+				};
+				param[0].Direction = ParameterDirection.ReturnValue;
+				sqlcom.CommandTimeout = 180;
+				sqlcom.ExecuteNonQuery();
+				if ((int)param[0].Value == 0)
+				{
+					bx = true;
+				}
+				else
+				{
+					bx = false;
+				}
+				sqlcon.Close();
+				sqlcon = null;
 			}
-			else
+			catch
 			{
-				bx = false;
+				sqlcon.Close();
+				throw;
 			}
-			sqlcon.Close();
-			sqlcon = null;
 			return bx;
 		}
 

@@ -26,28 +26,33 @@ namespace DataAccessLayer {
 			SqlConnection connEON;
 			connEON = DB_Connection.Connect();
 			connEON.Open();
-			SqlCommand cmdEON = new SqlCommand( "usp_S0_f_為替_登録", connEON );
-			cmdEON.CommandType = CommandType.StoredProcedure;
-			SqlParameter[] parmEON = new SqlParameter[3];
-			parmEON[0] = cmdEON.Parameters.Add( "@Return", SqlDbType.Int );
-			parmEON[0].Direction = ParameterDirection.ReturnValue;
-			parmEON[1] = cmdEON.Parameters.Add( "@取引日時", SqlDbType.DateTime );
-			parmEON[1].Value = this.m取引日時;
-			// The double value is sent as a Decimal parameter, so it is converted on the way to
-			// the server.
-			parmEON[2] = cmdEON.Parameters.Add( "@為替値", SqlDbType.Decimal );
-			parmEON[2].Value = this.m為替値;
+			try {
+				SqlCommand cmdEON = new SqlCommand( "usp_S0_f_為替_登録", connEON );
+				cmdEON.CommandType = CommandType.StoredProcedure;
+				SqlParameter[] parmEON = new SqlParameter[3];
+				parmEON[0] = cmdEON.Parameters.Add( "@Return", SqlDbType.Int );
+				parmEON[0].Direction = ParameterDirection.ReturnValue;
+				parmEON[1] = cmdEON.Parameters.Add( "@取引日時", SqlDbType.DateTime );
+				parmEON[1].Value = this.m取引日時;
+				// The double value is sent as a Decimal parameter, so it is converted on the way to
+				// the server.
+				parmEON[2] = cmdEON.Parameters.Add( "@為替値", SqlDbType.Decimal );
+				parmEON[2].Value = this.m為替値;
 
-			cmdEON.CommandTimeout = 180;
-			// 指定されたプロシージャを実行
-			cmdEON.ExecuteNonQuery();
-			if( (int)parmEON[0].Value == 0 ) {
-				v_ret = true;
-			} else {
-				v_ret = false;
+				cmdEON.CommandTimeout = 180;
+				// 指定されたプロシージャを実行
+				cmdEON.ExecuteNonQuery();
+				if( (int)parmEON[0].Value == 0 ) {
+					v_ret = true;
+				} else {
+					v_ret = false;
+				}
+				connEON.Close();
+				connEON = null;
+			} catch {
+				connEON.Close();
+				throw;
 			}
-			connEON.Close();
-			connEON = null;
 			return v_ret;
 		}
 

@@ -26,30 +26,35 @@ namespace DataAccessLayer {
 			SqlConnection connEON;
 			connEON = DB_Connection.Connect();
 			connEON.Open();
-			SqlCommand cmdEON = new SqlCommand("[usp_S0_m_管理日付_読込]", connEON);
-			cmdEON.CommandType = CommandType.StoredProcedure;
-			SqlParameter[] parmEON = new SqlParameter[1];
-			parmEON[0] = cmdEON.Parameters.Add( "@管理日付", SqlDbType.DateTime);
-			parmEON[0].Value = this.管理日付;
-			cmdEON.CommandTimeout = 180;
-			// 指定されたプロシージャを実行
-			SqlDataReader dr = cmdEON.ExecuteReader();
+			try {
+				SqlCommand cmdEON = new SqlCommand("[usp_S0_m_管理日付_読込]", connEON);
+				cmdEON.CommandType = CommandType.StoredProcedure;
+				SqlParameter[] parmEON = new SqlParameter[1];
+				parmEON[0] = cmdEON.Parameters.Add( "@管理日付", SqlDbType.DateTime);
+				parmEON[0].Value = this.管理日付;
+				cmdEON.CommandTimeout = 180;
+				// 指定されたプロシージャを実行
+				SqlDataReader dr = cmdEON.ExecuteReader();
 			
-			// Only the first row is read, even if the procedure returns more than one.
-			if( dr.HasRows == true ) {
-				dr.Read();
-				// A DBNull value becomes an empty string here, and Convert.ToInt32 then throws a
-				// FormatException.
-				this.営業区分 = System.Convert.ToInt32( dr["営業区分"].ToString() );
-				v_ret = true;
-			} else {
-				v_ret = false;
-			}
+				// Only the first row is read, even if the procedure returns more than one.
+				if( dr.HasRows == true ) {
+					dr.Read();
+					// A DBNull value becomes an empty string here, and Convert.ToInt32 then throws a
+					// FormatException.
+					this.営業区分 = System.Convert.ToInt32( dr["営業区分"].ToString() );
+					v_ret = true;
+				} else {
+					v_ret = false;
+				}
 
-			dr.Close();
-			dr = null;
-			connEON.Close();
-			connEON = null;
+				dr.Close();
+				dr = null;
+				connEON.Close();
+				connEON = null;
+			} catch {
+				connEON.Close();
+				throw;
+			}
 			
 			return v_ret;
 		}
@@ -61,25 +66,30 @@ namespace DataAccessLayer {
 			SqlConnection connEON;
 			connEON = DB_Connection.Connect();
             connEON.Open();
-			SqlCommand cmdEON = new SqlCommand( "usp_S0_m_管理日付_登録", connEON );
-			cmdEON.CommandType = CommandType.StoredProcedure;
-			SqlParameter[] parmEON = new SqlParameter[3];
-			parmEON[0] = cmdEON.Parameters.Add( "@Return", SqlDbType.Int );
-			parmEON[0].Direction = ParameterDirection.ReturnValue;
-			parmEON[1] = cmdEON.Parameters.Add( "@管理日付", SqlDbType.DateTime );
-			parmEON[1].Value = this.管理日付;
-			parmEON[2] = cmdEON.Parameters.Add( "@営業区分", SqlDbType.Int );
-			parmEON[2].Value = this.営業区分;
-			cmdEON.CommandTimeout = 180;
-			// 指定されたプロシージャを実行
-			cmdEON.ExecuteNonQuery();
-			if( (int)parmEON[0].Value == 0 ) {
-				v_ret = true;
-			} else {
-				v_ret = false;
+			try {
+				SqlCommand cmdEON = new SqlCommand( "usp_S0_m_管理日付_登録", connEON );
+				cmdEON.CommandType = CommandType.StoredProcedure;
+				SqlParameter[] parmEON = new SqlParameter[3];
+				parmEON[0] = cmdEON.Parameters.Add( "@Return", SqlDbType.Int );
+				parmEON[0].Direction = ParameterDirection.ReturnValue;
+				parmEON[1] = cmdEON.Parameters.Add( "@管理日付", SqlDbType.DateTime );
+				parmEON[1].Value = this.管理日付;
+				parmEON[2] = cmdEON.Parameters.Add( "@営業区分", SqlDbType.Int );
+				parmEON[2].Value = this.営業区分;
+				cmdEON.CommandTimeout = 180;
+				// 指定されたプロシージャを実行
+				cmdEON.ExecuteNonQuery();
+				if( (int)parmEON[0].Value == 0 ) {
+					v_ret = true;
+				} else {
+					v_ret = false;
+				}
+				connEON.Close();
+				connEON = null;
+			} catch {
+				connEON.Close();
+				throw;
 			}
-			connEON.Close();
-			connEON = null;
 			return v_ret;
 		}
 
@@ -89,23 +99,28 @@ namespace DataAccessLayer {
 			SqlConnection connEON;
 			connEON = DB_Connection.Connect();
             connEON.Open();
-			SqlCommand cmdEON = new SqlCommand( "usp_S0_m_管理日付_前後日付セット", connEON );
-			cmdEON.CommandType = CommandType.StoredProcedure;
-			SqlParameter[] parmEON = new SqlParameter[2];
-			parmEON[0] = cmdEON.Parameters.Add( "@Return", SqlDbType.Int );
-			parmEON[0].Direction = ParameterDirection.ReturnValue;
-			parmEON[1] = cmdEON.Parameters.Add( "@処理区分", SqlDbType.Int );
-			parmEON[1].Value = 1;
-			cmdEON.CommandTimeout = 180;
-			// 指定されたプロシージャを実行
-			cmdEON.ExecuteNonQuery();
-			if( (int)parmEON[0].Value == 0 ) {
-				v_ret = true;
-			} else {
-				v_ret = false;
+			try {
+				SqlCommand cmdEON = new SqlCommand( "usp_S0_m_管理日付_前後日付セット", connEON );
+				cmdEON.CommandType = CommandType.StoredProcedure;
+				SqlParameter[] parmEON = new SqlParameter[2];
+				parmEON[0] = cmdEON.Parameters.Add( "@Return", SqlDbType.Int );
+				parmEON[0].Direction = ParameterDirection.ReturnValue;
+				parmEON[1] = cmdEON.Parameters.Add( "@処理区分", SqlDbType.Int );
+				parmEON[1].Value = 1;
+				cmdEON.CommandTimeout = 180;
+				// 指定されたプロシージャを実行
+				cmdEON.ExecuteNonQuery();
+				if( (int)parmEON[0].Value == 0 ) {
+					v_ret = true;
+				} else {
+					v_ret = false;
+				}
+				connEON.Close();
+				connEON = null;
+			} catch {
+				connEON.Close();
+				throw;
 			}
-			connEON.Close();
-			connEON = null;
 			return v_ret;
 		}
 
@@ -116,27 +131,32 @@ namespace DataAccessLayer {
 			SqlConnection connEON;
 			connEON = DB_Connection.Connect();
             connEON.Open();
-			SqlCommand cmdEON = new SqlCommand( "usp_S0_m_管理日付_登録_管理日汎用", connEON );
-			cmdEON.CommandType = CommandType.StoredProcedure;
-			SqlParameter[] parmEON = new SqlParameter[4];
-			parmEON[0] = cmdEON.Parameters.Add( "@Return", SqlDbType.Int );
-			parmEON[0].Direction = ParameterDirection.ReturnValue;
-			parmEON[1] = cmdEON.Parameters.Add( "@取引日S", SqlDbType.DateTime );
-			parmEON[1].Value = this.取引日S;
-			parmEON[2] = cmdEON.Parameters.Add( "@取引日E", SqlDbType.DateTime );
-			parmEON[2].Value = this.取引日E;
-			parmEON[3] = cmdEON.Parameters.Add( "@管理日汎用", SqlDbType.Int );
-			parmEON[3].Value = this.管理日汎用;
-			cmdEON.CommandTimeout = 180;
-			// 指定されたプロシージャを実行
-			cmdEON.ExecuteNonQuery();
-			if( (int)parmEON[0].Value == 0 ) {
-				v_ret = true;
-			} else {
-				v_ret = false;
+			try {
+				SqlCommand cmdEON = new SqlCommand( "usp_S0_m_管理日付_登録_管理日汎用", connEON );
+				cmdEON.CommandType = CommandType.StoredProcedure;
+				SqlParameter[] parmEON = new SqlParameter[4];
+				parmEON[0] = cmdEON.Parameters.Add( "@Return", SqlDbType.Int );
+				parmEON[0].Direction = ParameterDirection.ReturnValue;
+				parmEON[1] = cmdEON.Parameters.Add( "@取引日S", SqlDbType.DateTime );
+				parmEON[1].Value = this.取引日S;
+				parmEON[2] = cmdEON.Parameters.Add( "@取引日E", SqlDbType.DateTime );
+				parmEON[2].Value = this.取引日E;
+				parmEON[3] = cmdEON.Parameters.Add( "@管理日汎用", SqlDbType.Int );
+				parmEON[3].Value = this.管理日汎用;
+				cmdEON.CommandTimeout = 180;
+				// 指定されたプロシージャを実行
+				cmdEON.ExecuteNonQuery();
+				if( (int)parmEON[0].Value == 0 ) {
+					v_ret = true;
+				} else {
+					v_ret = false;
+				}
+				connEON.Close();
+				connEON = null;
+			} catch {
+				connEON.Close();
+				throw;
 			}
-			connEON.Close();
-			connEON = null;
 			return v_ret;
 		}
 
@@ -147,25 +167,30 @@ namespace DataAccessLayer {
 			SqlConnection connEON;
             connEON = DB_Connection.Connect();
             connEON.Open();
-			SqlCommand cmdEON = new SqlCommand( "usp_S0_m_管理日付_登録_管理日検索無", connEON );
-			cmdEON.CommandType = CommandType.StoredProcedure;
-			SqlParameter[] parmEON = new SqlParameter[3];
-			parmEON[0] = cmdEON.Parameters.Add( "@Return", SqlDbType.Int );
-			parmEON[0].Direction = ParameterDirection.ReturnValue;
-			parmEON[1] = cmdEON.Parameters.Add( "@取引日", SqlDbType.DateTime );
-			parmEON[1].Value = this.取引日;
-			parmEON[2] = cmdEON.Parameters.Add( "@管理日検索無", SqlDbType.Int );
-			parmEON[2].Value = this.管理日検索無;
-			cmdEON.CommandTimeout = 180;
-			// 指定されたプロシージャを実行
-			cmdEON.ExecuteNonQuery();
-			if( (int)parmEON[0].Value == 0 ) {
-				v_ret = true;
-			} else {
-				v_ret = false;
+			try {
+				SqlCommand cmdEON = new SqlCommand( "usp_S0_m_管理日付_登録_管理日検索無", connEON );
+				cmdEON.CommandType = CommandType.StoredProcedure;
+				SqlParameter[] parmEON = new SqlParameter[3];
+				parmEON[0] = cmdEON.Parameters.Add( "@Return", SqlDbType.Int );
+				parmEON[0].Direction = ParameterDirection.ReturnValue;
+				parmEON[1] = cmdEON.Parameters.Add( "@取引日", SqlDbType.DateTime );
+				parmEON[1].Value = this.取引日;
+				parmEON[2] = cmdEON.Parameters.Add( "@管理日検索無", SqlDbType.Int );
+				parmEON[2].Value = this.管理日検索無;
+				cmdEON.CommandTimeout = 180;
+				// 指定されたプロシージャを実行
+				cmdEON.ExecuteNonQuery();
+				if( (int)parmEON[0].Value == 0 ) {
+					v_ret = true;
+				} else {
+					v_ret = false;
+				}
+				connEON.Close();
+				connEON = null;
+			} catch {
+				connEON.Close();
+				throw;
 			}
-			connEON.Close();
-			connEON = null;
 			return v_ret;
 		}
 		
@@ -175,34 +200,39 @@ namespace DataAccessLayer {
 			SqlConnection connEON;
 			connEON = DB_Connection.Connect();
 			connEON.Open();
-			SqlCommand cmdEON = new SqlCommand("[usp_S0_m_管理日付_読込_営業最終日]", connEON);
-			cmdEON.CommandType = CommandType.StoredProcedure;
-			SqlParameter[] parmEON = new SqlParameter[4];
-			parmEON[0] = cmdEON.Parameters.Add( "@Return", SqlDbType.Int );
-			parmEON[0].Direction = ParameterDirection.ReturnValue;
-			parmEON[1] = cmdEON.Parameters.Add( "@p取引日", SqlDbType.DateTime);
-			parmEON[1].Value = this.取引日;
-			parmEON[2] = cmdEON.Parameters.Add( "@p戻日数", SqlDbType.Int);
-			parmEON[2].Value = this.戻日数;
-			parmEON[3] = cmdEON.Parameters.Add( "@p管理日付", SqlDbType.DateTime);
-			parmEON[3].Direction = ParameterDirection.Output;
-			cmdEON.CommandTimeout = 180;
-			// 指定されたプロシージャを実行
-			cmdEON.ExecuteNonQuery();
+			try {
+				SqlCommand cmdEON = new SqlCommand("[usp_S0_m_管理日付_読込_営業最終日]", connEON);
+				cmdEON.CommandType = CommandType.StoredProcedure;
+				SqlParameter[] parmEON = new SqlParameter[4];
+				parmEON[0] = cmdEON.Parameters.Add( "@Return", SqlDbType.Int );
+				parmEON[0].Direction = ParameterDirection.ReturnValue;
+				parmEON[1] = cmdEON.Parameters.Add( "@p取引日", SqlDbType.DateTime);
+				parmEON[1].Value = this.取引日;
+				parmEON[2] = cmdEON.Parameters.Add( "@p戻日数", SqlDbType.Int);
+				parmEON[2].Value = this.戻日数;
+				parmEON[3] = cmdEON.Parameters.Add( "@p管理日付", SqlDbType.DateTime);
+				parmEON[3].Direction = ParameterDirection.Output;
+				cmdEON.CommandTimeout = 180;
+				// 指定されたプロシージャを実行
+				cmdEON.ExecuteNonQuery();
 
-			if( (int)parmEON[0].Value == 0 ) {
-				// The output value goes through ToString and DateTime.Parse under the current
-				// culture, so the string must parse back in that culture.
-				this.管理日付 = DateTime.Parse( parmEON[3].Value.ToString());
-				v_ret = true;
-			} else {
-				// On a non-zero return, 管理日付 falls back to 取引日, so callers still get a usable date
-				// alongside false.
-				this.管理日付 = this.取引日;
-				v_ret = false;
+				if( (int)parmEON[0].Value == 0 ) {
+					// The output value goes through ToString and DateTime.Parse under the current
+					// culture, so the string must parse back in that culture.
+					this.管理日付 = DateTime.Parse( parmEON[3].Value.ToString());
+					v_ret = true;
+				} else {
+					// On a non-zero return, 管理日付 falls back to 取引日, so callers still get a usable date
+					// alongside false.
+					this.管理日付 = this.取引日;
+					v_ret = false;
+				}
+				connEON.Close();
+				connEON = null;
+			} catch {
+				connEON.Close();
+				throw;
 			}
-			connEON.Close();
-			connEON = null;
 			return v_ret;
 		}
 
