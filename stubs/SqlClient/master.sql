@@ -16,11 +16,7 @@ END $$;
 CREATE OR REPLACE VIEW sysdatabases AS
   SELECT datname::varchar AS name FROM pg_database WHERE datallowconn AND NOT datistemplate;
 
--- Deleting a row of sysdatabases detaches that database.
-CREATE OR REPLACE FUNCTION sysdatabases_delete() RETURNS trigger LANGUAGE plpgsql AS $$
-BEGIN
-  PERFORM sp_detach_db(OLD.name);
-  RETURN OLD;
-END $$;
-CREATE OR REPLACE TRIGGER sysdatabases_delete INSTEAD OF DELETE ON sysdatabases
-  FOR EACH ROW EXECUTE FUNCTION sysdatabases_delete();
+-- An attached database's id; NULL for one that is detached or missing.
+CREATE OR REPLACE FUNCTION DB_ID(dbname text) RETURNS int LANGUAGE sql AS $$
+  SELECT oid::int FROM pg_database WHERE datname = dbname AND datallowconn AND NOT datistemplate
+$$;

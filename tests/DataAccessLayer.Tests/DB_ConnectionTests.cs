@@ -31,12 +31,17 @@ namespace DataAccessLayer.Tests
                 Assert.Equal(Missing, DB_Connection.SqlServer_masterDB存在Chk(0));
         }
 
-        [Theory, InlineData(8), InlineData(9)]
-        public void 存在Chk_8_and_9_drop_the_database(int 区分)
+        [Fact]
+        public void 存在Chk_8_detaches_the_database_and_9_drops_it()
         {
             using (Db.Scratch("dal_scratch"))
             {
-                Assert.Equal("", DB_Connection.SqlServer_masterDB存在Chk(区分));
+                Assert.Equal("", DB_Connection.SqlServer_masterDB存在Chk(8));
+                Assert.Equal(Missing, DB_Connection.SqlServer_masterDB存在Chk(0));
+                Assert.Equal(1, Db.Master("SELECT COUNT(*) FROM pg_database WHERE datname = 'dal_scratch'"));
+
+                Assert.Equal("", DB_Connection.OpenSqlConnection(@"C:\Data"));
+                Assert.Equal("", DB_Connection.SqlServer_masterDB存在Chk(9));
                 Assert.Equal(Missing, DB_Connection.SqlServer_masterDB存在Chk(0));
                 Assert.Equal(0, Db.Master("SELECT COUNT(*) FROM pg_database WHERE datname = 'dal_scratch'"));
             }
