@@ -91,9 +91,12 @@ namespace DataAccessLayer.Tests
             Assert.True(m.読込());
             Assert.Equal(1, m.営業区分);
             Assert.False(new m_管理日付 { 管理日付 = new DateTime(2031, 1, 1) }.読込());
-            // An unset date lies before SQL Server's datetime range: the client refuses it, writing or reading.
+            // An unset date lies before SQL Server's datetime range: the client refuses it, writing or reading,
+            // and the refused call closes its connection, so no connection is left open.
+            int open = Db.Int("SELECT COUNT(*) FROM pg_stat_activity WHERE datname = current_database()");
             Assert.Throws<SqlTypeException>(() => new m_管理日付().登録());
             Assert.Throws<SqlTypeException>(() => new m_管理日付().読込());
+            Assert.Equal(open, Db.Int("SELECT COUNT(*) FROM pg_stat_activity WHERE datname = current_database()"));
             Assert.Equal(0, Db.Int("SELECT COUNT(*) FROM m_管理日付 WHERE 管理日付 < '1753-01-01'"));
         }
 
