@@ -99,8 +99,6 @@ namespace DataAccessLayer {
 
                         if (p_区分 == 9)
                         {
-                            cmd.CommandText = "SELECT COUNT(*) FROM sysdatabases WHERE name=@DB名";
-                            cmd.ExecuteScalar();
                             // Closing brackets in the name are doubled before being placed in the
                             // statement.
                             cmd.CommandText = "DROP DATABASE [" + (v_DB名Text ?? "").Replace("]", "]]") + "]";
