@@ -4,7 +4,7 @@ using Xunit;
 
 namespace DataAccessLayer.Tests
 {
-    // L1: DB_Connection's jobs against master and the databases of this machine's PostgreSQL.
+    // DB_Connection's jobs against master and the databases of this machine's PostgreSQL.
     public class DB_ConnectionTests
     {
         const string Missing = "データベースが存在しません。";

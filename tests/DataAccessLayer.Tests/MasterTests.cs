@@ -4,7 +4,7 @@ using Xunit;
 
 namespace DataAccessLayer.Tests
 {
-    // L2 m_銘柄 and L3 m_管理日付, as a caller sets their properties and calls them.
+    // m_銘柄 and m_管理日付, as a caller sets their properties and calls them.
     public class m_銘柄Tests
     {
         static int Col(string column, int cd) => Db.Int("SELECT " + column + " FROM m_銘柄 WHERE 銘柄CD = @p0", cd);

@@ -3,7 +3,7 @@ using Xunit;
 
 namespace DataAccessLayer.Tests
 {
-    // L6: f_選択銘柄, f_業種平均, f_買売情報, f_買情報xx, f_為替xxx.
+    // f_選択銘柄, f_業種平均, f_買売情報, f_買情報xx, f_為替xxx.
     public class SelectionAndSignalTests
     {
         static readonly DateTime D = new DateTime(2024, 4, 1);

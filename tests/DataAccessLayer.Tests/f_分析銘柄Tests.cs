@@ -3,7 +3,7 @@ using Xunit;
 
 namespace DataAccessLayer.Tests
 {
-    // L5 f_分析銘柄: a stock's analysis row of one day.
+    // f_分析銘柄: a stock's analysis row of one day.
     public class f_分析銘柄Tests
     {
         static readonly DateTime D = new DateTime(2024, 4, 1, 15, 0, 0);

@@ -3,7 +3,7 @@ using Xunit;
 
 namespace DataAccessLayer.Tests
 {
-    // L4 f_日時: a stock's ticks.
+    // f_日時: a stock's ticks.
     public class f_日時Tests
     {
         static readonly DateTime D = new DateTime(2024, 4, 1, 9, 0, 0);

@@ -2,7 +2,7 @@ Imports FarPoint.Win.Spread
 Imports FarPoint.Win.Spread.Design
 Imports Xunit
 
-''' <summary>D7, D9-D13: DesignerMain's edit, cell, format, row/column and header jobs.</summary>
+''' <summary>DesignerMain's edit, cell, format, row/column and header jobs.</summary>
 Public Class DesignerMainCellTests
     Private Shared Function Sides(ByVal c As Cell) As String
         Dim b = TryCast(c.Border, FarPoint.Win.ComplexBorder)
@@ -15,7 +15,7 @@ Public Class DesignerMainCellTests
         Return {r.Row, r.Column, r.RowCount, r.ColumnCount}
     End Function
 
-    <Fact> Public Sub D7_CopyPasteCutAndClear()
+    <Fact> Public Sub CopyPasteCutAndClear()
         Using w As DesignerMain = Open(New DesignerMain())
             Dim s As SheetView = w.SpreadWrapper1.ActiveSheet
             s.Cells(0, 0).Value = "a" : s.Cells(1, 0).Value = "b"
@@ -40,7 +40,7 @@ Public Class DesignerMainCellTests
         End Using
     End Sub
 
-    <Fact> Public Sub D7_SelectAllCellsAsksFirstDataTakesTheDataCellsSheetTheSheet()
+    <Fact> Public Sub SelectAllCellsAsksFirstDataTakesTheDataCellsSheetTheSheet()
         Using w As DesignerMain = Open(New DesignerMain())
             Dim s As SheetView = w.SpreadWrapper1.ActiveSheet
             s.Cells(0, 0).Value = "a" : s.Cells(3, 2).Value = 0
@@ -63,7 +63,7 @@ Public Class DesignerMainCellTests
         End Using
     End Sub
 
-    <Fact> Public Sub D7_CutAndCopyWarnWhenMoreThanOneRangeIsSelected()
+    <Fact> Public Sub CutAndCopyWarnWhenMoreThanOneRangeIsSelected()
         Using w As DesignerMain = Open(New DesignerMain())
             Dim s As SheetView = w.SpreadWrapper1.ActiveSheet
             s.Cells(0, 0).Value = "a" : s.Cells(3, 2).Value = "b"
@@ -80,7 +80,7 @@ Public Class DesignerMainCellTests
         End Using
     End Sub
 
-    <Fact> Public Sub D9_CurrencyOnAColumnThroughTheDialogThenClear()
+    <Fact> Public Sub CurrencyOnAColumnThroughTheDialogThenClear()
         Using w As DesignerMain = Open(New DesignerMain())
             For Each b As ToolBarButton In w.tbCellType.Buttons
                 If b.Style <> ToolBarButtonStyle.Separator Then Assert.Equal(255, CType(w.tbCellType.ImageList.Images(b.ImageIndex), Bitmap).GetPixel(8, 8).A)
@@ -98,7 +98,7 @@ Public Class DesignerMainCellTests
         End Using
     End Sub
 
-    <Fact> Public Sub D9_TheDialogWritesRowsAndCellsWithTheirData()
+    <Fact> Public Sub TheDialogWritesRowsAndCellsWithTheirData()
         Using w As DesignerMain = Open(New DesignerMain())
             Dim s As SheetView = w.SpreadWrapper1.ActiveSheet
             Mouse(w.SpreadWrapper1, 2, -1)
@@ -118,7 +118,7 @@ Public Class DesignerMainCellTests
         End Using
     End Sub
 
-    <Fact> Public Sub D10_BordersOutlineInsideAndNone()
+    <Fact> Public Sub BordersOutlineInsideAndNone()
         Using w As DesignerMain = Open(New DesignerMain())
             Dim s As SheetView = w.SpreadWrapper1.ActiveSheet
             Mouse(w.SpreadWrapper1, 1, 1, 2, 2)
@@ -141,7 +141,7 @@ Public Class DesignerMainCellTests
         End Using
     End Sub
 
-    <Fact> Public Sub D10_SpanAndLockTheSelection()
+    <Fact> Public Sub SpanAndLockTheSelection()
         Using w As DesignerMain = Open(New DesignerMain())
             Dim s As SheetView = w.SpreadWrapper1.ActiveSheet
             Mouse(w.SpreadWrapper1, 1, 1)
@@ -160,7 +160,7 @@ Public Class DesignerMainCellTests
         End Using
     End Sub
 
-    <Fact> Public Sub D10_SpanAndLockRefuseSeveralRangesAndLeaveTheirButtonsUp()
+    <Fact> Public Sub SpanAndLockRefuseSeveralRangesAndLeaveTheirButtonsUp()
         Using w As DesignerMain = Open(New DesignerMain())
             Dim s As SheetView = w.SpreadWrapper1.ActiveSheet
             Mouse(w.SpreadWrapper1, 0, 0, 1, 1)
@@ -175,7 +175,7 @@ Public Class DesignerMainCellTests
         End Using
     End Sub
 
-    <Fact> Public Sub D11_FontColoursStyleAndAlignment()
+    <Fact> Public Sub FontColoursStyleAndAlignment()
         Using w As DesignerMain = Open(New DesignerMain())
             Dim s As SheetView = w.SpreadWrapper1.ActiveSheet
             Mouse(w.SpreadWrapper1, 0, 0, 1, 1)
@@ -204,7 +204,7 @@ Public Class DesignerMainCellTests
         End Using
     End Sub
 
-    <Fact> Public Sub D12_RowsInsertDeleteHeightAndHide()
+    <Fact> Public Sub RowsInsertDeleteHeightAndHide()
         Using w As DesignerMain = Open(New DesignerMain())
             Dim s As SheetView = w.SpreadWrapper1.ActiveSheet
             s.Cells(2, 0).Value = "x"
@@ -226,7 +226,7 @@ Public Class DesignerMainCellTests
         End Using
     End Sub
 
-    <Fact> Public Sub D12_ColumnsInsertDeleteWidthAndAutoFit()
+    <Fact> Public Sub ColumnsInsertDeleteWidthAndAutoFit()
         Using w As DesignerMain = Open(New DesignerMain())
             Dim s As SheetView = w.SpreadWrapper1.ActiveSheet
             s.Cells(0, 3).Value = "x"
@@ -251,7 +251,7 @@ Public Class DesignerMainCellTests
         End Using
     End Sub
 
-    <Fact> Public Sub D12_HiddenRowsAndColumnsAreUnhiddenOnlyWhereAsked()
+    <Fact> Public Sub HiddenRowsAndColumnsAreUnhiddenOnlyWhereAsked()
         Using w As DesignerMain = Open(New DesignerMain())
             Dim s As SheetView = w.SpreadWrapper1.ActiveSheet
             Dim changes As Integer = 0
@@ -285,7 +285,7 @@ Public Class DesignerMainCellTests
         End Using
     End Sub
 
-    <Fact> Public Sub D13_HeadersThroughTheHeaderEditor()
+    <Fact> Public Sub HeadersThroughTheHeaderEditor()
         Using w As DesignerMain = Open(New DesignerMain())
             Dim s As SheetView = w.SpreadWrapper1.ActiveSheet
             Mouse(w.SpreadWrapper1, -1, 2)
@@ -306,7 +306,7 @@ Public Class DesignerMainCellTests
     End Sub
 
 
-    <Fact> Public Sub D13_AHeaderEditIsKeptWhenTheSpinnerMovesToTheNextHeader()
+    <Fact> Public Sub AHeaderEditIsKeptWhenTheSpinnerMovesToTheNextHeader()
         Using w As DesignerMain = Open(New DesignerMain())
             Dim s As SheetView = w.SpreadWrapper1.ActiveSheet
             Mouse(w.SpreadWrapper1, -1, 1, -1, 2)

@@ -3,7 +3,7 @@ Imports FarPoint.Win.Spread
 Imports FarPoint.Win.Spread.Design
 Imports Xunit
 
-''' <summary>D1-D6, D8: DesignerMain's File and View menus.</summary>
+''' <summary>DesignerMain's File and View menus.</summary>
 Public Class DesignerMainFileTests
     Private ReadOnly folder As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())).FullName
 

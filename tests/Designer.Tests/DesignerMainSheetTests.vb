@@ -3,7 +3,7 @@ Imports FarPoint.Win.Spread
 Imports FarPoint.Win.Spread.Design
 Imports Xunit
 
-''' <summary>D14-D21: sheets, spread settings, freeze, sort, formula bar, property grid, help, status bar.</summary>
+''' <summary>DesignerMain's sheets, spread settings, freeze, sort, formula bar, property grid, help, status bar.</summary>
 Public Class DesignerMainSheetTests
     Private Shared Sub MouseAt(ByVal spread As FpSpread, ByVal p As Point, Optional ByVal clicks As Integer = 1)
         Dim e As New MouseEventArgs(MouseButtons.Left, clicks, p.X, p.Y, 0)

@@ -3,11 +3,11 @@ Imports FarPoint.Win.Spread
 Imports FarPoint.Win.Spread.Design
 Imports Xunit
 
-''' <summary>M1-M8: MainForm's jobs from its menus, toolbar and dialogs.</summary>
+''' <summary>MainForm's jobs from its menus, toolbar and dialogs.</summary>
 Public Class MainFormTests
     Private ReadOnly dir As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "mf" & Guid.NewGuid().ToString("N"))).FullName
 
-    <Fact> Public Sub M1_SaveResetOpenRoundTripsTheLayout()
+    <Fact> Public Sub SaveResetOpenRoundTripsTheLayout()
         Dim file = Path.Combine(dir, "a.xml")
         Using w As MainForm = Open(New MainForm())
             w.SpreadWrapper1.ActiveSheet.Cells(2, 1).Value = "kept"
@@ -34,7 +34,7 @@ Public Class MainFormTests
         End Using
     End Sub
 
-    <Fact> Public Sub M1_OpenTextThroughItsOptionsAndRefuseAFileThatIsNoLayout()
+    <Fact> Public Sub OpenTextThroughItsOptionsAndRefuseAFileThatIsNoLayout()
         Dim csv = Path.Combine(dir, "b.csv"), bad = Path.Combine(dir, "c.ss6")
         File.WriteAllText(csv, "1,x" & vbCr & "2,y")
         File.WriteAllText(bad, "not a layout")
@@ -52,7 +52,7 @@ Public Class MainFormTests
         End Using
     End Sub
 
-    <Fact> Public Sub M2_HostedApplyAllDataOnlyRevertAndApplyAndExit()
+    <Fact> Public Sub HostedApplyAllDataOnlyRevertAndApplyAndExit()
         Using host As HostExample.HostForm = Open(New HostExample.HostForm())
             Using w As MainForm = Open(New MainForm(host.Spread))
                 Dim sheet = w.SpreadWrapper1.ActiveSheet
@@ -83,7 +83,7 @@ Public Class MainFormTests
         End Using
     End Sub
 
-    <Fact> Public Sub M3_PreviewShowsACopyAndSplitBarsReachTheHostOnlyWhenChosen()
+    <Fact> Public Sub PreviewShowsACopyAndSplitBarsReachTheHostOnlyWhenChosen()
         Using host As HostExample.HostForm = Open(New HostExample.HostForm())
             Using w As MainForm = Open(New MainForm(host.Spread))
                 w.SpreadWrapper1.ActiveSheet.Cells(1, 1).Value = "seen"
@@ -111,7 +111,7 @@ Public Class MainFormTests
         End Using
     End Sub
 
-    <Fact> Public Sub M3_ExitPromptsToSaveStandAloneAndToApplyHosted()
+    <Fact> Public Sub ExitPromptsToSaveStandAloneAndToApplyHosted()
         Dim saved = Path.Combine(dir, "exit.xml"), seen As New List(Of String)
         Using w As MainForm = Open(New MainForm())
             w.SpreadWrapper1.ActiveSheet.Cells(0, 0).Value = "unsaved"
@@ -136,7 +136,7 @@ Public Class MainFormTests
         Assert.Equal({"Would you like to save your modifications?", "Would you like to apply changes to the fpSpread control?"}, seen.ToArray())
     End Sub
 
-    <Fact> Public Sub M4_CutCopyPasteEachKindClearAndSelectAll()
+    <Fact> Public Sub CutCopyPasteEachKindClearAndSelectAll()
         Using w As MainForm = Open(New MainForm())
             Dim sheet = w.SpreadWrapper1.ActiveSheet
             sheet.Cells(0, 0).Value = 5
@@ -184,7 +184,7 @@ Public Class MainFormTests
         End Using
     End Sub
 
-    <Fact> Public Sub M5_SpreadOptionsAndSheetsAddActivateRenamePrintOptionsSkinDelete()
+    <Fact> Public Sub SpreadOptionsAndSheetsAddActivateRenamePrintOptionsSkinDelete()
         Using w As MainForm = Open(New MainForm())
             Using Answer("SpreadOptionsDlg", Sub(f) Find(Of CheckBox)(f, "spOpt_Gen_AllowDragDrop").Checked = True, "spOpt_OK")
                 Pick(w.MenuFormatSpreadOptions)
@@ -220,7 +220,7 @@ Public Class MainFormTests
         End Using
     End Sub
 
-    <Fact> Public Sub M6_RowsAndColumnsInsertDeleteSizeAutoFitAndHeaders()
+    <Fact> Public Sub RowsAndColumnsInsertDeleteSizeAutoFitAndHeaders()
         Using w As MainForm = Open(New MainForm())
             Dim sheet = w.SpreadWrapper1.ActiveSheet
             sheet.Cells(1, 0).Value = "r1"
@@ -273,7 +273,7 @@ Public Class MainFormTests
         End Using
     End Sub
 
-    <Fact> Public Sub M6_HiddenRowsAndColumnsAreUnhiddenOnlyWhereAsked()
+    <Fact> Public Sub HiddenRowsAndColumnsAreUnhiddenOnlyWhereAsked()
         Using w As MainForm = Open(New MainForm())
             Dim sheet = w.SpreadWrapper1.ActiveSheet
             Dim shown = Function() Enumerable.Range(0, 6).Select(Function(i) sheet.Rows(i).Visible).ToArray()
@@ -303,7 +303,7 @@ Public Class MainFormTests
         End Using
     End Sub
 
-    <Fact> Public Sub M6_ContextMenuActsOnTheRightClickedRowOrColumn()
+    <Fact> Public Sub ContextMenuActsOnTheRightClickedRowOrColumn()
         Using w As MainForm = Open(New MainForm())
             Dim sheet = w.SpreadWrapper1.ActiveSheet
             sheet.Cells(1, 1).Value = "b2"
@@ -325,7 +325,7 @@ Public Class MainFormTests
         End Using
     End Sub
 
-    <Fact> Public Sub M7_SortFontColoursAlignmentAndSpan()
+    <Fact> Public Sub SortFontColoursAlignmentAndSpan()
         Using w As MainForm = Open(New MainForm())
             Dim sheet = w.SpreadWrapper1.ActiveSheet
             Dim col = Function() Enumerable.Range(0, 3).Select(Function(r) CInt(sheet.Cells(r, 0).Value)).ToArray()
@@ -363,7 +363,7 @@ Public Class MainFormTests
         End Using
     End Sub
 
-    <Fact> Public Sub M8_AboutPropertyGridSelectorEditResetAndHelpTopics()
+    <Fact> Public Sub AboutPropertyGridSelectorEditResetAndHelpTopics()
         Using w As MainForm = Open(New MainForm())
             Dim about As String = Nothing
             Using WhenOpen("AboutDialog", Sub(f)

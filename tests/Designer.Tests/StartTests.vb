@@ -2,7 +2,7 @@ Imports FarPoint.Win.Spread
 Imports FarPoint.Win.Spread.Design
 Imports Xunit
 
-''' <summary>S1-S3: the designer's start and the host example's path.</summary>
+''' <summary>The designer's start and the host example's path.</summary>
 Public Class StartTests
     ''' <summary>Runs the designer's start (Sub Main) with the arguments; once its window has loaded and the loop is idle, read sees it and it is closed.</summary>
     Private Shared Sub Start(ByVal args As String(), ByVal read As Action(Of Form))

@@ -4,9 +4,9 @@ Imports FarPoint.Win.Spread
 Imports FarPoint.Win.Spread.Design
 Imports Xunit
 
-''' <summary>W1-W3: the control library (002) as MainForm joins it.</summary>
+''' <summary>The control library (002) as MainForm joins it.</summary>
 Public Class WrapperTests
-    <Fact> Public Sub W1_BehaviourSettingsStayApartUntilApplied()
+    <Fact> Public Sub BehaviourSettingsStayApartUntilApplied()
         Using host As HostExample.HostForm = Open(New HostExample.HostForm())
             host.Spread.AllowDragDrop = True
             host.Spread.TabStripPolicy = TabStripPolicy.Never
@@ -23,7 +23,7 @@ Public Class WrapperTests
         End Using
     End Sub
 
-    <Fact> Public Sub W1_RaisesSheetChangedAndActiveCellChanged()
+    <Fact> Public Sub RaisesSheetChangedAndActiveCellChanged()
         Using w As MainForm = Open(New MainForm())
             Dim seen As New List(Of String)
             AddHandler w.SpreadWrapper1.SheetChanged, Sub() seen.Add("sheet")
@@ -34,7 +34,7 @@ Public Class WrapperTests
         End Using
     End Sub
 
-    <Fact> Public Sub W2_TheHostsSheetIsCopiedWithItsOwnHeaderAndSelectionSettings()
+    <Fact> Public Sub TheHostsSheetIsCopiedWithItsOwnHeaderAndSelectionSettings()
         Using host As HostExample.HostForm = Open(New HostExample.HostForm())
             Dim hs = host.Spread.ActiveSheet
             hs.Cells(1, 1).Value = "copied"
@@ -53,7 +53,7 @@ Public Class WrapperTests
         End Using
     End Sub
 
-    <Fact> Public Sub W2_NamedStyleChangesAreRaised()
+    <Fact> Public Sub NamedStyleChangesAreRaised()
         Using w As MainForm = Open(New MainForm())
             Dim sheet = CType(w.SpreadWrapper1.ActiveSheet, SheetViewWrapper), seen As New List(Of String)
             AddHandler sheet.NamedStylesChanged, Sub() seen.Add("styles")
@@ -63,7 +63,7 @@ Public Class WrapperTests
         End Using
     End Sub
 
-    <Fact> Public Sub W3_TheDesignersFileAndStreamLoadIntoAPlainControl()
+    <Fact> Public Sub TheDesignersFileAndStreamLoadIntoAPlainControl()
         Dim file = Path.Combine(Path.GetTempPath(), "w3" & Guid.NewGuid().ToString("N") & ".xml")
         Using w As MainForm = Open(New MainForm())
             w.SpreadWrapper1.ActiveSheet.Cells(0, 0).Value = "plain"
