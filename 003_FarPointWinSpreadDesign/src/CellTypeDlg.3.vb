@@ -497,7 +497,7 @@ Partial Public Class CellTypeDlg
     ''' <summary>
     ''' Like initialCellType, this starts as Nothing, and the constructor does not set it.
     ''' </summary>
-    Private initialData As SheetDataModelText = Nothing
+    Private initialData As Object = Nothing
 
 #End Region
 
