@@ -108,8 +108,8 @@ Partial Public Class CellTypeDlg
             Return False
         End Try
         ApplyCellType(ct, TypeOf ct Is TextCellType AndAlso CType(ct, TextCellType).ReadOnly)
-        If TypeOf CType(theControl, Control).TopLevelControl Is IApplyEvents Then
-            CType(CType(theControl, Control).TopLevelControl, IApplyEvents).SetDirty(True)
+        If TypeOf theControl.TopLevelControl Is IApplyEvents Then
+            CType(theControl.TopLevelControl, IApplyEvents).SetDirty(True)
         End If
         Select Case cboCellType.SelectedIndex
             Case 8

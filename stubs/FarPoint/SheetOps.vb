@@ -8,8 +8,7 @@ Imports FarPoint.Win
 Namespace FarPoint.Win.Spread
     Partial Public Class SheetView
         Private Sub HookAreas()
-            For Each a As CellArea In {DataArea, ColumnHeaderArea, RowHeaderArea}
-                Dim area As CellArea = a
+            For Each area As CellArea In {DataArea, ColumnHeaderArea, RowHeaderArea}
                 area.DefaultStyle.Notify = Sub() area.Style.Raise(SheetStyleModelEventType.ChangeAll)
             Next
         End Sub
@@ -154,15 +153,15 @@ Namespace FarPoint.Win.Spread
 
         ''' <summary>
         ''' Sorts the rows (byRows) or the columns of a range by the keys in turn: each key names the
-        ''' column (row) compared, its order and an optional comparer. Whole cells move with their values.
+        ''' column (row) compared and its order. Whole cells move with their values.
         ''' </summary>
         Public Sub SortRange(ByVal row As Integer, ByVal column As Integer, ByVal rowCount As Integer, ByVal columnCount As Integer, ByVal byRows As Boolean, ByVal keys As SortInfo())
             If row < 0 Then row = 0 : rowCount = Me.RowCount
             If column < 0 Then column = 0 : columnCount = Me.ColumnCount
             Dim first As Integer = If(byRows, row, column), count As Integer = If(byRows, rowCount, columnCount)
-            Dim lines As New List(Of Integer)
+            Dim sorted As New List(Of Integer)
             For i As Integer = first To first + count - 1
-                lines.Add(i)
+                sorted.Add(i)
             Next
             Dim valueAt = Function(line As Integer, key As Integer) As Object
                               Dim d As CellData = If(byRows, DataArea.GetCell(line, key, False), DataArea.GetCell(key, line, False))
@@ -185,7 +184,6 @@ Namespace FarPoint.Win.Spread
                     Next
                     Return a.CompareTo(b)
                 End Function
-            Dim sorted As New List(Of Integer)(lines)
             sorted.Sort(compare)
             Dim moved As New Dictionary(Of Point, CellData)
             For Each kv As KeyValuePair(Of Point, CellData) In DataArea.Cells

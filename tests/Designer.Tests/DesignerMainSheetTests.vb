@@ -109,7 +109,7 @@ Public Class DesignerMainSheetTests
             End Using
             Using WhenOpen("SheetSkinsForm", Sub(f)
                                                  f.Controls.OfType(Of ListBox)().First().SelectedItem = "Ocean"
-                                                 CType(f.AcceptButton, Button).PerformClick()
+                                                 f.AcceptButton.PerformClick()
                                              End Sub)
                 Pick(w.menuFormat_SheetSkinDesigner)
             End Using
@@ -202,7 +202,7 @@ Public Class DesignerMainSheetTests
             Assert.Equal("SUM(A1:A2)", s.Cells(1, 1).Formula)
             Using WhenOpen("FormulaEditorUI", Sub(f)
                                                   f.Controls.OfType(Of TextBox)().First().Text = "A1*2"
-                                                  CType(f.AcceptButton, Button).PerformClick()
+                                                  f.AcceptButton.PerformClick()
                                               End Sub)
                 Press(w.tbnEdit)
             End Using
