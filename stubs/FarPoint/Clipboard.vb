@@ -104,9 +104,9 @@ Namespace FarPoint.Win.Spread
             If info Is Nothing OrElse options = ClipboardPasteOptions.AsString Then
                 Dim text As String = TryCast(data.GetData(DataFormats.UnicodeText), String)
                 If text Is Nothing Then Return
-                Dim lines As String() = text.Replace(vbCrLf, vbLf).TrimEnd(ChrW(10)).Split(ChrW(10))
+                Dim lines As String() = text.Replace(vbCrLf, vbLf).TrimEnd(ControlChars.Lf).Split(ControlChars.Lf)
                 For r As Integer = 0 To Math.Min(lines.Length, RowCount - row0) - 1
-                    Dim fields As String() = lines(r).Split(ChrW(9))
+                    Dim fields As String() = lines(r).Split(ControlChars.Tab)
                     For c As Integer = 0 To Math.Min(fields.Length, ColumnCount - col0) - 1
                         Dim d As CellData = DataArea.GetCell(row0 + r, col0 + c, True)
                         d.Value = If(fields(c) = "", Nothing, fields(c)) : d.Formula = Nothing

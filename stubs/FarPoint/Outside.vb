@@ -19,7 +19,7 @@ Namespace FarPoint.Win.Spread.Design.Formula
         End Sub
     End Class
 
-    ''' <summary>A window to edit the active cell's formula as text; Apply raises the apply events, OK closes with it.</summary>
+    ''' <summary>A window to edit the active cell's formula as text; each edit raises ApplyChanged, Apply raises ApplyButtonClicked, OK closes with it.</summary>
     Public Class FormulaEditorUI
         Inherits Form
         Public Event ApplyChanged(ByVal sender As Object, ByVal e As ApplyEventArgs)

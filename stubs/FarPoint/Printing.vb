@@ -184,8 +184,8 @@ Namespace FarPoint.Win.Spread
             Dim sheet As SheetView = p.Sheet, info As PrintInfo = sheet.PrintInfo, m As PrintMargin = info.Margin
             Dim number As Integer = pages.IndexOf(p) + info.FirstPageNumber
             Dim width As Single = pageSize.Width - m.Left - m.Right
-            DrawNotes(g, info.Header, number, New RectangleF(m.Left, m.Header, width, 0), False)
-            DrawNotes(g, info.Footer, number, New RectangleF(m.Left, pageSize.Height - m.Footer, width, 0), True)
+            DrawHeaderFooter(g, info.Header, number, New RectangleF(m.Left, m.Header, width, 0), False)
+            DrawHeaderFooter(g, info.Footer, number, New RectangleF(m.Left, pageSize.Height - m.Footer, width, 0), True)
             Dim state As Drawing2D.GraphicsState = g.Save()
             g.TranslateTransform(m.Left, m.Top) : g.ScaleTransform(Scale(info), Scale(info))
             Dim headRows As List(Of Integer) = HeaderItems(sheet, True), headCols As List(Of Integer) = HeaderItems(sheet, False)
@@ -207,7 +207,7 @@ Namespace FarPoint.Win.Spread
                 For j As Integer = 0 To p.Columns.Count - 1
                     DrawCell(g, New RectangleF(xs(j), hy, xs(j + 1) - xs(j), h), sheet.GetColumnLabel(hr, p.Columns(j)), spread.Font, headBack, Color.Black, StringAlignment.Center, StringAlignment.Center, frame)
                 Next
-                If headCols.Count > 0 Then DrawCell(g, New RectangleF(0, hy, x0, h), "", spread.Font, headBack, Color.Black, 0, 0, frame)
+                If headCols.Count > 0 Then DrawCell(g, New RectangleF(0, hy, x0, h), "", spread.Font, headBack, Color.Black, StringAlignment.Near, StringAlignment.Near, frame)
                 hy += h
             Next
             Dim hx As Single = 0
@@ -275,7 +275,7 @@ Namespace FarPoint.Win.Spread
         ''' /p and /pc give the page number and count, // a slash; font codes are left out.
         ''' A footer's last line ends at the rectangle's top, a header's first line starts there.
         ''' </summary>
-        Private Sub DrawNotes(ByVal g As Graphics, ByVal text As String, ByVal number As Integer, ByVal at As RectangleF, ByVal upward As Boolean)
+        Private Sub DrawHeaderFooter(ByVal g As Graphics, ByVal text As String, ByVal number As Integer, ByVal at As RectangleF, ByVal upward As Boolean)
             If String.IsNullOrEmpty(text) Then Return
             Dim lines As String() = Regex.Replace(text, "/f[nz]""[^""]*""|/f[biuk][01]", "").Split(New String() {"/n"}, StringSplitOptions.None)
             Dim lineHeight As Single = spread.Font.GetHeight(g)

@@ -7,7 +7,7 @@ Imports Xunit
 Public Class DesignerMainFileTests
     Private ReadOnly folder As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())).FullName
 
-    ''' <summary>Runs a menu item with a file chosen in its file dialog, answering Yes to its prompts; the prompts' texts.</summary>
+    ''' <summary>Runs a menu item with a file chosen in its file dialog, answering its prompts with answer (Yes unless given); the prompts' texts.</summary>
     Private Shared Function WithFile(ByVal item As MenuItem, ByVal fileName As String, Optional ByVal answer As DialogResult = DialogResult.Yes) As List(Of String)
         Dim seen As New List(Of String)
         Using c As IDisposable = AnswerFile(fileName), m As IDisposable = Boxes(seen, answer)
@@ -83,7 +83,7 @@ Public Class DesignerMainFileTests
         Using w As DesignerMain = Open(New DesignerMain())
             Pick(w.menuFormat_SheetAdd)
             Dim active As Integer = w.SpreadWrapper1.ActiveSheetIndex
-            Using WhenOpen("TextOptionsDlg", Sub(f) CType(f, TextOptionsDlg).AcceptButton.PerformClick())
+            Using WhenOpen("TextOptionsDlg", Sub(f) f.AcceptButton.PerformClick())
                 WithFile(w.menuFile_Open, file)
             End Using
             Dim s As SheetView = w.SpreadWrapper1.Sheets(active)

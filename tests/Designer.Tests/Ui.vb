@@ -137,9 +137,9 @@ Public Module Ui
                  End Function
         Dim p As Point = at(row, column)
         Dim q As Point = If(toRow = -2, p, at(toRow, toColumn))
-        Dim f = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static Or Reflection.BindingFlags.Instance
-        Dim kb As Object = GetType(Form).Assembly.GetType("System.Windows.Forms.XplatUIX11").GetField("Keyboard", f).GetValue(Nothing)
-        Dim held As Byte() = CType(kb.GetType().GetField("key_state_table", f).GetValue(kb), Byte())
+        Dim flags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static Or Reflection.BindingFlags.Instance
+        Dim kb As Object = GetType(Form).Assembly.GetType("System.Windows.Forms.XplatUIX11").GetField("Keyboard", flags).GetValue(Nothing)
+        Dim held As Byte() = CType(kb.GetType().GetField("key_state_table", flags).GetValue(kb), Byte())
         held(Keys.ControlKey) = If(ctrl, CByte(&H80), CByte(0))
         Try
             Raise(spread, "OnMouseDown", New MouseEventArgs(button, 1, p.X, p.Y, 0))

@@ -64,7 +64,7 @@ Public Class WrapperTests
     End Sub
 
     <Fact> Public Sub TheDesignersFileAndStreamLoadIntoAPlainControl()
-        Dim file = Path.Combine(Path.GetTempPath(), "w3" & Guid.NewGuid().ToString("N") & ".xml")
+        Dim file = Path.Combine(Path.GetTempPath(), "wrapper" & Guid.NewGuid().ToString("N") & ".xml")
         Using w As MainForm = Open(New MainForm())
             w.SpreadWrapper1.ActiveSheet.Cells(0, 0).Value = "plain"
             Using AnswerFile(file)
