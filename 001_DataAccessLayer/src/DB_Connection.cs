@@ -109,8 +109,6 @@ namespace DataAccessLayer {
                         {
                             cmd.CommandText = "EXEC sp_detach_db @DB名";
                             cmd.ExecuteScalar();
-                            cmd.CommandText = "IF DB_ID(@DB名) IS NOT NULL DROP DATABASE [" + (v_DB名Text ?? "").Replace("]", "]]") + "]";
-                            cmd.ExecuteScalar();
                             return "";
                         }
                         if (p_区分 == 0)

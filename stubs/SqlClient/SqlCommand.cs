@@ -3,8 +3,8 @@
 // (brackets and "dbo." dropped) with each input parameter bound by its name without "@"; its rows are the
 // reader's. Output parameters take the first row's columns of their names, ReturnValue the first column
 // that no Output parameter takes. Text commands get the few T-SQL forms that master's callers use:
-// "EXEC proc @a = x" (a function call), "DROP DATABASE [name]", "IF condition DROP ..." in ExecuteScalar (the
-// condition is asked first) and COUNT(*) coming back as int; "@name" parameters are bound in place.
+// "EXEC proc @a = x" (a function call), "DROP DATABASE [name]" and COUNT(*) coming back as int; "@name"
+// parameters are bound in place.
 using System.Collections.Generic;
 using System.Linq;
 using System.Text.RegularExpressions;
@@ -34,19 +34,6 @@ namespace System.Data.SqlClient
 
         public object ExecuteScalar()
         {
-            var when = Regex.Match(CommandText ?? "", @"^\s*IF\s+(.+?)\s+(DROP\s.*)$", RegexOptions.IgnoreCase | RegexOptions.Singleline);
-            if (when.Success)
-            {
-                string text = CommandText;
-                try
-                {
-                    CommandText = "SELECT CASE WHEN " + when.Groups[1].Value + " THEN 1 ELSE 0 END";
-                    if (Equals(ExecuteScalar(), 0)) return null;
-                    CommandText = when.Groups[2].Value;
-                    return ExecuteScalar();
-                }
-                finally { CommandText = text; }
-            }
             using (var cmd = Prepare())
             {
                 if (CommandType != CommandType.StoredProcedure) return Run(() => cmd.ExecuteScalar());

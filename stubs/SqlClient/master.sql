@@ -15,8 +15,3 @@ END $$;
 
 CREATE OR REPLACE VIEW sysdatabases AS
   SELECT datname::varchar AS name FROM pg_database WHERE datallowconn AND NOT datistemplate;
-
--- An attached database's id; NULL for one that is detached or missing.
-CREATE OR REPLACE FUNCTION DB_ID(dbname text) RETURNS int LANGUAGE sql AS $$
-  SELECT oid::int FROM pg_database WHERE datname = dbname AND datallowconn AND NOT datistemplate
-$$;
