@@ -23,12 +23,17 @@ Public Class SheetViewWrapper
         MyBase.New()
         CopyFrom(sheetView)
 
-        ' When copying another wrapper, this wrapper's own selection and mode fields are set to
-        ' these defaults and do not take the source wrapper's values.
+        ' When copying another wrapper, this wrapper's own selection, mode, header and restrict
+        ' fields take the source wrapper's values.
         If TypeOf sheetView Is SheetViewWrapper Then
-            selPolicy = FarPoint.Win.Spread.Model.SelectionPolicy.Range
-            selUnit = FarPoint.Win.Spread.Model.SelectionUnit.Cell
-            opMode = FarPoint.Win.Spread.OperationMode.Normal
+            Dim src As SheetViewWrapper = DirectCast(sheetView, SheetViewWrapper)
+            selPolicy = src.selPolicy
+            selUnit = src.selUnit
+            opMode = src.opMode
+            columnHdrVisible = src.columnHdrVisible
+            rowHdrVisible = src.rowHdrVisible
+            _restrictCols = src._restrictCols
+            _restrictRows = src._restrictRows
         End If
         ' The handler goes on the shared collection from CopyFrom, so style changes made through
         ' the source sheet also raise NamedStylesChanged here.
@@ -177,8 +182,8 @@ Public Class SheetViewWrapper
                     selPolicy = FarPoint.Win.Spread.Model.SelectionPolicy.Range
                     selUnit = FarPoint.Win.Spread.Model.SelectionUnit.Cell
                 Case FarPoint.Win.Spread.OperationMode.SingleSelect
-                    selPolicy = FarPoint.Win.Spread.Model.SelectionPolicy.Range
-                    selUnit = FarPoint.Win.Spread.Model.SelectionUnit.Cell
+                    selPolicy = FarPoint.Win.Spread.Model.SelectionPolicy.[Single]
+                    selUnit = FarPoint.Win.Spread.Model.SelectionUnit.Row
                 Case FarPoint.Win.Spread.OperationMode.RowMode
                     selPolicy = FarPoint.Win.Spread.Model.SelectionPolicy.[Single]
                     selUnit = FarPoint.Win.Spread.Model.SelectionUnit.Row
