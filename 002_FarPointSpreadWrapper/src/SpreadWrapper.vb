@@ -518,12 +518,14 @@ Public Class SpreadWrapper
             Return ignoreSheetChanged
         End Get
         Set(ByVal value As Boolean)
-            ' SetRowColumnResize reads the field before it is assigned below. It therefore acts
-            ' only when notifications were already enabled before this call.
+            ' SetRowColumnResize reads the field. Switching notifications off first writes the
+            ' saved header resize flags back; switching them on assigns the field first, so the
+            ' flags of the sheet now shown are saved and forced. The calls thus keep alternating.
+            If value And Not ignoreSheetChanged Then SetRowColumnResize(False)
+            ignoreSheetChanged = value
             If Not value Then
                 SetRowColumnResize(True)
             End If
-            ignoreSheetChanged = value
         End Set
     End Property
 
@@ -887,6 +889,7 @@ Public Class SpreadWrapper
             'Events in SheetViewWrapper
             If TypeOf sheet Is SheetViewWrapper Then
                 RemoveHandler DirectCast(sheet, SheetViewWrapper).ActiveCellChanged, AddressOf ActiveCellHasChanged
+                RemoveHandler DirectCast(sheet, SheetViewWrapper).NamedStylesChanged, AddressOf SheetNamedStylesChanged
             End If
 
         End If

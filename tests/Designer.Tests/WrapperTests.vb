@@ -41,15 +41,24 @@ Public Class WrapperTests
             hs.Columns(1).Width = 99
             hs.ColumnHeaderVisible = False
             hs.OperationMode = OperationMode.RowMode
+            hs.RowHeader.Columns(-1).Resizable = False
+            Dim bad = Path.Combine(Path.GetTempPath(), "wrapper" & Guid.NewGuid().ToString("N") & ".ss6")
+            File.WriteAllText(bad, "not a layout")
             Using w As MainForm = Open(New MainForm(host.Spread))
                 Dim sheet = Assert.IsType(Of SheetViewWrapper)(w.SpreadWrapper1.ActiveSheet)
                 Assert.Equal({"copied", 99.0F}, {sheet.Cells(1, 1).Value, sheet.Columns(1).Width})
                 Assert.Equal({False, True}, {sheet.ColumnHeaderVisible, CType(sheet, SheetView).ColumnHeaderVisible})
                 Assert.Equal({OperationMode.RowMode, OperationMode.Normal}, {sheet.OperationMode, CType(sheet, SheetView).OperationMode})
+                ' The designer's headers are resizable; a refused open keeps the host's own flags.
+                Assert.True(sheet.RowHeader.Columns(-1).Resizable)
+                Using a = Boxes(New List(Of String)), b = AnswerFile(bad)
+                    Pick(w.MenuFileOpen)
+                End Using
                 Pick(w.MenuFileApplyAll)
             End Using
             Assert.False(host.Spread.ActiveSheet.ColumnHeaderVisible)
             Assert.Equal(OperationMode.RowMode, host.Spread.ActiveSheet.OperationMode)
+            Assert.Equal({False, True}, {host.Spread.ActiveSheet.RowHeader.Columns(-1).Resizable, host.Spread.ActiveSheet.ColumnHeader.Rows(-1).Resizable})
         End Using
     End Sub
 
