@@ -235,9 +235,9 @@ End Enum
     End Property
     Protected Overrides Sub OnPaint(ByVal e As System.Windows.Forms.PaintEventArgs)
         Dim g As Graphics = e.Graphics
-        ' Layout is taken from e.ClipRectangle, the area being repainted, not from the whole
-        ' client area.
-        Dim rectangle As Rectangle = e.ClipRectangle
+        ' Layout is taken from the whole client area, not from e.ClipRectangle, the area
+        ' being repainted.
+        Dim rectangle As Rectangle = Me.ClientRectangle
         Dim ySize As SizeF = g.MeasureString("Text", [Font])
         Dim height As Integer
         Dim width As Integer
@@ -248,7 +248,9 @@ End Enum
 
         ' A 4-pixel pen is centred on the rectangle's edge, so half of its width falls outside
         ' the rectangle.
-        g.DrawRectangle(New Pen(SystemColors.ControlDark, 4), rectangle)
+        Using framePen As New Pen(SystemColors.ControlDark, 4)
+            g.DrawRectangle(framePen, rectangle)
+        End Using
 
         ' The white sample area is inset 10 pixels on each side. For example, a 100x80 area
         ' gives an 80x60 fill starting at (10,10).
