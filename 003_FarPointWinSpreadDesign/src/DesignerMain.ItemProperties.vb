@@ -43,7 +43,7 @@ Partial Public Class DesignerMain
                             ' with the style flags combined. For example, Italic (2) Or Bold (1)
                             ' gives 3, which keeps italic and adds bold.
                             CType(element, Cell).Font = New System.Drawing.Font(isFont, isFont.Style Or FontStyle.Bold)
-                        Else : CType(element, Cell).Font = New System.Drawing.Font(isFont, isFont.Style Xor FontStyle.Bold)
+                        Else : CType(element, Cell).Font = New System.Drawing.Font(isFont, isFont.Style And Not FontStyle.Bold)
                         End If
                     Else
                         ' Reached only when the element has no font of its own.
@@ -51,7 +51,7 @@ Partial Public Class DesignerMain
                         If Not isFont Is Nothing Then
                             If CBool(value) = bolding Then
                                 CType(element, Cell).Font = New System.Drawing.Font(isFont, isFont.Style Or FontStyle.Bold)
-                            Else : CType(element, Cell).Font = New System.Drawing.Font(isFont, isFont.Style Xor FontStyle.Bold)
+                            Else : CType(element, Cell).Font = New System.Drawing.Font(isFont, isFont.Style And Not FontStyle.Bold)
                             End If
                         Else
                             ' Last fallback. The sheet default font was Nothing, so the control's
@@ -59,7 +59,7 @@ Partial Public Class DesignerMain
                             isFont = SpreadWrapper1.Font
                             If CBool(value) = bolding Then
                                 CType(element, Cell).Font = New System.Drawing.Font(isFont, isFont.Style Or FontStyle.Bold)
-                            Else : CType(element, Cell).Font = New System.Drawing.Font(isFont, isFont.Style Xor FontStyle.Bold)
+                            Else : CType(element, Cell).Font = New System.Drawing.Font(isFont, isFont.Style And Not FontStyle.Bold)
                             End If
                         End If
                     End If
@@ -69,20 +69,20 @@ Partial Public Class DesignerMain
                     If Not isFont Is Nothing Then
                         If CBool(value) = bolding Then
                             CType(element, Cell).Font = New System.Drawing.Font(isFont, isFont.Style Or FontStyle.Italic)
-                        Else : CType(element, Cell).Font = New System.Drawing.Font(isFont, isFont.Style Xor FontStyle.Italic)
+                        Else : CType(element, Cell).Font = New System.Drawing.Font(isFont, isFont.Style And Not FontStyle.Italic)
                         End If
                     Else
                         isFont = SpreadWrapper1.ActiveSheet.DefaultStyle.Font
                         If Not isFont Is Nothing Then
                             If CBool(value) = bolding Then
                                 CType(element, Cell).Font = New System.Drawing.Font(isFont, isFont.Style Or FontStyle.Italic)
-                            Else : CType(element, Cell).Font = New System.Drawing.Font(isFont, isFont.Style Xor FontStyle.Italic)
+                            Else : CType(element, Cell).Font = New System.Drawing.Font(isFont, isFont.Style And Not FontStyle.Italic)
                             End If
                         Else
                             isFont = SpreadWrapper1.Font
                             If CBool(value) = bolding Then
                                 CType(element, Cell).Font = New System.Drawing.Font(isFont, isFont.Style Or FontStyle.Italic)
-                            Else : CType(element, Cell).Font = New System.Drawing.Font(isFont, isFont.Style Xor FontStyle.Italic)
+                            Else : CType(element, Cell).Font = New System.Drawing.Font(isFont, isFont.Style And Not FontStyle.Italic)
                             End If
                         End If
                     End If
@@ -92,20 +92,20 @@ Partial Public Class DesignerMain
                     If Not isFont Is Nothing Then
                         If CBool(value) = bolding Then
                             CType(element, Cell).Font = New System.Drawing.Font(isFont, isFont.Style Or FontStyle.Underline)
-                        Else : CType(element, Cell).Font = New System.Drawing.Font(isFont, isFont.Style Xor FontStyle.Underline)
+                        Else : CType(element, Cell).Font = New System.Drawing.Font(isFont, isFont.Style And Not FontStyle.Underline)
                         End If
                     Else
                         isFont = SpreadWrapper1.ActiveSheet.DefaultStyle.Font
                         If Not isFont Is Nothing Then
                             If CBool(value) = bolding Then
                                 CType(element, Cell).Font = New System.Drawing.Font(isFont, isFont.Style Or FontStyle.Underline)
-                            Else : CType(element, Cell).Font = New System.Drawing.Font(isFont, isFont.Style Xor FontStyle.Underline)
+                            Else : CType(element, Cell).Font = New System.Drawing.Font(isFont, isFont.Style And Not FontStyle.Underline)
                             End If
                         Else
                             isFont = SpreadWrapper1.Font
                             If CBool(value) = bolding Then
                                 CType(element, Cell).Font = New System.Drawing.Font(isFont, isFont.Style Or FontStyle.Underline)
-                            Else : CType(element, Cell).Font = New System.Drawing.Font(isFont, isFont.Style Xor FontStyle.Underline)
+                            Else : CType(element, Cell).Font = New System.Drawing.Font(isFont, isFont.Style And Not FontStyle.Underline)
                             End If
                         End If
                     End If
@@ -144,20 +144,20 @@ Partial Public Class DesignerMain
                     If Not isFont Is Nothing Then
                         If CBool(value) = bolding Then
                             CType(element, Column).Font = New System.Drawing.Font(isFont, isFont.Style Or FontStyle.Bold)
-                        Else : CType(element, Column).Font = New System.Drawing.Font(isFont, isFont.Style Xor FontStyle.Bold)
+                        Else : CType(element, Column).Font = New System.Drawing.Font(isFont, isFont.Style And Not FontStyle.Bold)
                         End If
                     Else
                         isFont = SpreadWrapper1.ActiveSheet.DefaultStyle.Font
                         If Not isFont Is Nothing Then
                             If CBool(value) = bolding Then
                                 CType(element, Column).Font = New System.Drawing.Font(isFont, isFont.Style Or FontStyle.Bold)
-                            Else : CType(element, Column).Font = New System.Drawing.Font(isFont, isFont.Style Xor FontStyle.Bold)
+                            Else : CType(element, Column).Font = New System.Drawing.Font(isFont, isFont.Style And Not FontStyle.Bold)
                             End If
                         Else
                             isFont = SpreadWrapper1.Font
                             If CBool(value) = bolding Then
                                 CType(element, Column).Font = New System.Drawing.Font(isFont, isFont.Style Or FontStyle.Bold)
-                            Else : CType(element, Column).Font = New System.Drawing.Font(isFont, isFont.Style Xor FontStyle.Bold)
+                            Else : CType(element, Column).Font = New System.Drawing.Font(isFont, isFont.Style And Not FontStyle.Bold)
                             End If
                         End If
                     End If
@@ -167,20 +167,20 @@ Partial Public Class DesignerMain
                     If Not isFont Is Nothing Then
                         If CBool(value) = bolding Then
                             CType(element, Column).Font = New System.Drawing.Font(isFont, isFont.Style Or FontStyle.Italic)
-                        Else : CType(element, Column).Font = New System.Drawing.Font(isFont, isFont.Style Xor FontStyle.Italic)
+                        Else : CType(element, Column).Font = New System.Drawing.Font(isFont, isFont.Style And Not FontStyle.Italic)
                         End If
                     Else
                         isFont = SpreadWrapper1.ActiveSheet.DefaultStyle.Font
                         If Not isFont Is Nothing Then
                             If CBool(value) = bolding Then
                                 CType(element, Column).Font = New System.Drawing.Font(isFont, isFont.Style Or FontStyle.Italic)
-                            Else : CType(element, Column).Font = New System.Drawing.Font(isFont, isFont.Style Xor FontStyle.Italic)
+                            Else : CType(element, Column).Font = New System.Drawing.Font(isFont, isFont.Style And Not FontStyle.Italic)
                             End If
                         Else
                             isFont = SpreadWrapper1.Font
                             If CBool(value) = bolding Then
                                 CType(element, Column).Font = New System.Drawing.Font(isFont, isFont.Style Or FontStyle.Italic)
-                            Else : CType(element, Column).Font = New System.Drawing.Font(isFont, isFont.Style Xor FontStyle.Italic)
+                            Else : CType(element, Column).Font = New System.Drawing.Font(isFont, isFont.Style And Not FontStyle.Italic)
                             End If
                         End If
                     End If
@@ -190,20 +190,20 @@ Partial Public Class DesignerMain
                     If Not isFont Is Nothing Then
                         If CBool(value) = bolding Then
                             CType(element, Column).Font = New System.Drawing.Font(isFont, isFont.Style Or FontStyle.Underline)
-                        Else : CType(element, Column).Font = New System.Drawing.Font(isFont, isFont.Style Xor FontStyle.Underline)
+                        Else : CType(element, Column).Font = New System.Drawing.Font(isFont, isFont.Style And Not FontStyle.Underline)
                         End If
                     Else
                         isFont = SpreadWrapper1.ActiveSheet.DefaultStyle.Font
                         If Not isFont Is Nothing Then
                             If CBool(value) = bolding Then
                                 CType(element, Column).Font = New System.Drawing.Font(isFont, isFont.Style Or FontStyle.Underline)
-                            Else : CType(element, Column).Font = New System.Drawing.Font(isFont, isFont.Style Xor FontStyle.Underline)
+                            Else : CType(element, Column).Font = New System.Drawing.Font(isFont, isFont.Style And Not FontStyle.Underline)
                             End If
                         Else
                             isFont = SpreadWrapper1.Font
                             If CBool(value) = bolding Then
                                 CType(element, Column).Font = New System.Drawing.Font(isFont, isFont.Style Or FontStyle.Underline)
-                            Else : CType(element, Column).Font = New System.Drawing.Font(isFont, isFont.Style Xor FontStyle.Underline)
+                            Else : CType(element, Column).Font = New System.Drawing.Font(isFont, isFont.Style And Not FontStyle.Underline)
                             End If
                         End If
                     End If
@@ -237,20 +237,20 @@ Partial Public Class DesignerMain
                     If Not isFont Is Nothing Then
                         If CBool(value) = bolding Then
                             CType(element, Row).Font = New System.Drawing.Font(isFont, isFont.Style Or FontStyle.Bold)
-                        Else : CType(element, Row).Font = New System.Drawing.Font(isFont, isFont.Style Xor FontStyle.Bold)
+                        Else : CType(element, Row).Font = New System.Drawing.Font(isFont, isFont.Style And Not FontStyle.Bold)
                         End If
                     Else
                         isFont = SpreadWrapper1.ActiveSheet.DefaultStyle.Font
                         If Not isFont Is Nothing Then
                             If CBool(value) = bolding Then
                                 CType(element, Row).Font = New System.Drawing.Font(isFont, isFont.Style Or FontStyle.Bold)
-                            Else : CType(element, Row).Font = New System.Drawing.Font(isFont, isFont.Style Xor FontStyle.Bold)
+                            Else : CType(element, Row).Font = New System.Drawing.Font(isFont, isFont.Style And Not FontStyle.Bold)
                             End If
                         Else
                             isFont = SpreadWrapper1.Font
                             If CBool(value) = bolding Then
                                 CType(element, Row).Font = New System.Drawing.Font(isFont, isFont.Style Or FontStyle.Bold)
-                            Else : CType(element, Row).Font = New System.Drawing.Font(isFont, isFont.Style Xor FontStyle.Bold)
+                            Else : CType(element, Row).Font = New System.Drawing.Font(isFont, isFont.Style And Not FontStyle.Bold)
                             End If
                         End If
                     End If
@@ -260,20 +260,20 @@ Partial Public Class DesignerMain
                     If Not isFont Is Nothing Then
                         If CBool(value) = bolding Then
                             CType(element, Row).Font = New System.Drawing.Font(isFont, isFont.Style Or FontStyle.Italic)
-                        Else : CType(element, Row).Font = New System.Drawing.Font(isFont, isFont.Style Xor FontStyle.Italic)
+                        Else : CType(element, Row).Font = New System.Drawing.Font(isFont, isFont.Style And Not FontStyle.Italic)
                         End If
                     Else
                         isFont = SpreadWrapper1.ActiveSheet.DefaultStyle.Font
                         If Not isFont Is Nothing Then
                             If CBool(value) = bolding Then
                                 CType(element, Row).Font = New System.Drawing.Font(isFont, isFont.Style Or FontStyle.Italic)
-                            Else : CType(element, Row).Font = New System.Drawing.Font(isFont, isFont.Style Xor FontStyle.Italic)
+                            Else : CType(element, Row).Font = New System.Drawing.Font(isFont, isFont.Style And Not FontStyle.Italic)
                             End If
                         Else
                             isFont = SpreadWrapper1.Font
                             If CBool(value) = bolding Then
                                 CType(element, Row).Font = New System.Drawing.Font(isFont, isFont.Style Or FontStyle.Italic)
-                            Else : CType(element, Row).Font = New System.Drawing.Font(isFont, isFont.Style Xor FontStyle.Italic)
+                            Else : CType(element, Row).Font = New System.Drawing.Font(isFont, isFont.Style And Not FontStyle.Italic)
                             End If
                         End If
                     End If
@@ -283,20 +283,20 @@ Partial Public Class DesignerMain
                     If Not isFont Is Nothing Then
                         If CBool(value) = bolding Then
                             CType(element, Row).Font = New System.Drawing.Font(isFont, isFont.Style Or FontStyle.Underline)
-                        Else : CType(element, Row).Font = New System.Drawing.Font(isFont, isFont.Style Xor FontStyle.Underline)
+                        Else : CType(element, Row).Font = New System.Drawing.Font(isFont, isFont.Style And Not FontStyle.Underline)
                         End If
                     Else
                         isFont = SpreadWrapper1.ActiveSheet.DefaultStyle.Font
                         If Not isFont Is Nothing Then
                             If CBool(value) = bolding Then
                                 CType(element, Row).Font = New System.Drawing.Font(isFont, isFont.Style Or FontStyle.Underline)
-                            Else : CType(element, Row).Font = New System.Drawing.Font(isFont, isFont.Style Xor FontStyle.Underline)
+                            Else : CType(element, Row).Font = New System.Drawing.Font(isFont, isFont.Style And Not FontStyle.Underline)
                             End If
                         Else
                             isFont = SpreadWrapper1.Font
                             If CBool(value) = bolding Then
                                 CType(element, Row).Font = New System.Drawing.Font(isFont, isFont.Style Or FontStyle.Underline)
-                            Else : CType(element, Row).Font = New System.Drawing.Font(isFont, isFont.Style Xor FontStyle.Underline)
+                            Else : CType(element, Row).Font = New System.Drawing.Font(isFont, isFont.Style And Not FontStyle.Underline)
                             End If
                         End If
                     End If
@@ -330,20 +330,20 @@ Partial Public Class DesignerMain
                     If Not isFont Is Nothing Then
                         If CBool(value) = bolding Then
                             CType(element, StyleInfo).Font = New System.Drawing.Font(isFont, isFont.Style Or FontStyle.Bold)
-                        Else : CType(element, StyleInfo).Font = New System.Drawing.Font(isFont, isFont.Style Xor FontStyle.Bold)
+                        Else : CType(element, StyleInfo).Font = New System.Drawing.Font(isFont, isFont.Style And Not FontStyle.Bold)
                         End If
                     Else
                         isFont = SpreadWrapper1.ActiveSheet.DefaultStyle.Font
                         If Not isFont Is Nothing Then
                             If CBool(value) = bolding Then
                                 CType(element, StyleInfo).Font = New System.Drawing.Font(isFont, isFont.Style Or FontStyle.Bold)
-                            Else : CType(element, StyleInfo).Font = New System.Drawing.Font(isFont, isFont.Style Xor FontStyle.Bold)
+                            Else : CType(element, StyleInfo).Font = New System.Drawing.Font(isFont, isFont.Style And Not FontStyle.Bold)
                             End If
                         Else
                             isFont = SpreadWrapper1.Font
                             If CBool(value) = bolding Then
                                 CType(element, StyleInfo).Font = New System.Drawing.Font(isFont, isFont.Style Or FontStyle.Bold)
-                            Else : CType(element, StyleInfo).Font = New System.Drawing.Font(isFont, isFont.Style Xor FontStyle.Bold)
+                            Else : CType(element, StyleInfo).Font = New System.Drawing.Font(isFont, isFont.Style And Not FontStyle.Bold)
                             End If
                         End If
                     End If
@@ -353,20 +353,20 @@ Partial Public Class DesignerMain
                     If Not isFont Is Nothing Then
                         If CBool(value) = bolding Then
                             CType(element, StyleInfo).Font = New System.Drawing.Font(isFont, isFont.Style Or FontStyle.Italic)
-                        Else : CType(element, StyleInfo).Font = New System.Drawing.Font(isFont, isFont.Style Xor FontStyle.Italic)
+                        Else : CType(element, StyleInfo).Font = New System.Drawing.Font(isFont, isFont.Style And Not FontStyle.Italic)
                         End If
                     Else
                         isFont = SpreadWrapper1.ActiveSheet.DefaultStyle.Font
                         If Not isFont Is Nothing Then
                             If CBool(value) = bolding Then
                                 CType(element, StyleInfo).Font = New System.Drawing.Font(isFont, isFont.Style Or FontStyle.Italic)
-                            Else : CType(element, StyleInfo).Font = New System.Drawing.Font(isFont, isFont.Style Xor FontStyle.Italic)
+                            Else : CType(element, StyleInfo).Font = New System.Drawing.Font(isFont, isFont.Style And Not FontStyle.Italic)
                             End If
                         Else
                             isFont = SpreadWrapper1.Font
                             If CBool(value) = bolding Then
                                 CType(element, StyleInfo).Font = New System.Drawing.Font(isFont, isFont.Style Or FontStyle.Italic)
-                            Else : CType(element, StyleInfo).Font = New System.Drawing.Font(isFont, isFont.Style Xor FontStyle.Italic)
+                            Else : CType(element, StyleInfo).Font = New System.Drawing.Font(isFont, isFont.Style And Not FontStyle.Italic)
                             End If
                         End If
                     End If
@@ -376,20 +376,20 @@ Partial Public Class DesignerMain
                     If Not isFont Is Nothing Then
                         If CBool(value) = bolding Then
                             CType(element, StyleInfo).Font = New System.Drawing.Font(isFont, isFont.Style Or FontStyle.Underline)
-                        Else : CType(element, StyleInfo).Font = New System.Drawing.Font(isFont, isFont.Style Xor FontStyle.Underline)
+                        Else : CType(element, StyleInfo).Font = New System.Drawing.Font(isFont, isFont.Style And Not FontStyle.Underline)
                         End If
                     Else
                         isFont = SpreadWrapper1.ActiveSheet.DefaultStyle.Font
                         If Not isFont Is Nothing Then
                             If CBool(value) = bolding Then
                                 CType(element, StyleInfo).Font = New System.Drawing.Font(isFont, isFont.Style Or FontStyle.Underline)
-                            Else : CType(element, StyleInfo).Font = New System.Drawing.Font(isFont, isFont.Style Xor FontStyle.Underline)
+                            Else : CType(element, StyleInfo).Font = New System.Drawing.Font(isFont, isFont.Style And Not FontStyle.Underline)
                             End If
                         Else
                             isFont = SpreadWrapper1.Font
                             If CBool(value) = bolding Then
                                 CType(element, StyleInfo).Font = New System.Drawing.Font(isFont, isFont.Style Or FontStyle.Underline)
-                            Else : CType(element, StyleInfo).Font = New System.Drawing.Font(isFont, isFont.Style Xor FontStyle.Underline)
+                            Else : CType(element, StyleInfo).Font = New System.Drawing.Font(isFont, isFont.Style And Not FontStyle.Underline)
                             End If
                         End If
                     End If
@@ -504,9 +504,9 @@ Partial Public Class DesignerMain
                     ' Cell types are compared by reference. Two separate instances with identical
                     ' settings therefore count as different types.
                     If CType(oneCellItem, Cell).CellType IsNot goodCellType Then
-                        ' The first non-Nothing cell type becomes the reference that the remaining
+                        ' The first cell's type becomes the reference that the remaining
                         ' cells are compared against.
-                        If goodCellType Is Nothing Then
+                        If oneCellItem Is propGrid.SelectedObjects(0) Then
                             goodCellType = CType(oneCellItem, Cell).CellType
                         Else
                             homogeneous = False
@@ -604,6 +604,7 @@ Partial Public Class DesignerMain
         dlgPreview.FpSpread1.Visible = True
         ' This blocks until the preview is closed. All restoration below happens after that.
         dlgPreview.ShowDialog(Me)
+        dlgPreview.Dispose()
 
         ' The wait cursor stays set for the whole time the preview is open.
         Cursor.Current = Cursors.Default

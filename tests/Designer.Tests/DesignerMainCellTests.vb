@@ -192,6 +192,10 @@ Public Class DesignerMainCellTests
             Dim f As Font = s.Cells(1, 1).Font
             Assert.Equal({14.0F, 1, 0, 1}, {f.Size, CInt(f.Bold), CInt(f.Italic), CInt(f.Underline)}.Select(Function(v) CSng(Math.Abs(v))).ToArray())
             Assert.Equal({Color.Red.ToArgb(), Color.Blue.ToArgb()}, {s.Cells(1, 1).BackColor.ToArgb(), s.Cells(1, 1).ForeColor.ToArgb()})
+            ' Releasing bold clears it from every selected cell, also from one that lacks it.
+            s.Cells(1, 1).Font = New Font(f, FontStyle.Regular)
+            Press(w.tbnBold)
+            Assert.Equal({False, False}, {s.Cells(0, 0).Font.Bold, s.Cells(1, 1).Font.Bold})
             Press(w.tbnLeft)
             Press(w.tbnRight)
             Assert.Equal(CellHorizontalAlignment.Right, s.Cells(1, 1).HorizontalAlignment)
