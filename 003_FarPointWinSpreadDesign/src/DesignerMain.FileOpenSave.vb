@@ -64,39 +64,48 @@ Partial Public Class DesignerMain
             If doSafetyLoad = True Then
                 If fileDlg.FileName <> Nothing And fileDlg.FileName.Length > 0 Then
                     Dim spreadClean As New FarPoint.SpreadWrapper.SpreadWrapper
-                    If spreadClean.IsExcelFile(fileDlg.FileName) = True Then
-                        If spreadClean.OpenExcel(fileDlg.FileName) = False Then
-                            errorFlag = True
-                        Else
-                            spreadClean.Dispose()
-                            ' put data into the control
-                            SpreadWrapper1.OpenExcel(fileDlg.FileName)
-                        End If
-                    ElseIf spreadClean.IsSpreadSSFile(fileDlg.FileName) = True Or spreadClean.IsSpreadXmlFile(fileDlg.FileName) Then
-                        If spreadClean.Open(fileDlg.FileName) = False Then
-                            errorFlag = True
-                        Else
-                            spreadClean.Dispose()
-                            ' put data into the control
-                            SpreadWrapper1.Open(fileDlg.FileName)
-                            If SpreadWrapper1.IsSpreadSSFile(fileDlg.FileName) = True Then
-                                newFile = True
+                    glbFileName = Nothing 'clear out filename to prevent Save button from overwriting
+                    Try
+                        If spreadClean.IsExcelFile(fileDlg.FileName) = True Then
+                            If spreadClean.OpenExcel(fileDlg.FileName) = False Then
+                                errorFlag = True
+                            Else
+                                spreadClean.Dispose()
+                                ' put data into the control
+                                SpreadWrapper1.OpenExcel(fileDlg.FileName)
                             End If
-                        End If
-                    Else
-                        Try
+                        ElseIf spreadClean.IsSpreadSSFile(fileDlg.FileName) = True Or spreadClean.IsSpreadXmlFile(fileDlg.FileName) Then
                             If spreadClean.Open(fileDlg.FileName) = False Then
                                 errorFlag = True
                             Else
                                 spreadClean.Dispose()
                                 ' put data into the control
                                 SpreadWrapper1.Open(fileDlg.FileName)
-                                If SpreadWrapper1.IsSpreadSSFile(fileDlg.FileName) = True Then newFile = True
+                                If SpreadWrapper1.IsSpreadSSFile(fileDlg.FileName) = True Then
+                                    newFile = True
+                                Else
+                                    glbFileName = fileDlg.FileName 'load open succeeded, record file name for later saves
+                                End If
                             End If
-                        Catch
-                            errorFlag = True
-                        End Try
-                    End If
+                        Else
+                            Try
+                                If spreadClean.Open(fileDlg.FileName) = False Then
+                                    errorFlag = True
+                                Else
+                                    spreadClean.Dispose()
+                                    ' put data into the control
+                                    SpreadWrapper1.Open(fileDlg.FileName)
+                                    If SpreadWrapper1.IsSpreadSSFile(fileDlg.FileName) = True Then newFile = True
+                                End If
+                            Catch
+                                errorFlag = True
+                            End Try
+                        End If
+                    Catch
+                        errorFlag = True
+                    Finally
+                        spreadClean.Dispose()
+                    End Try
                 End If
             Else
                 Try
