@@ -28,11 +28,11 @@ Partial Public Class DesignerMain
             MessageBox.Show("Unable to load resources.", "Resource load failure")
             Return
         End If
-        ' Strings are taken from the invariant-culture resource set (CultureInfo("")), with
-        ' parent cultures not searched. Every GetString in this form reads from this one set,
-        ' and so do the selection prompts and error messages in the other handlers. A key
-        ' missing from the set yields Nothing.
-        common.rm = rm.GetResourceSet(New System.Globalization.CultureInfo(""), True, False)
+        ' Strings are taken from the resource set for the current UI culture, falling back
+        ' through parent cultures to the invariant set. Every GetString in this form reads from
+        ' this one set, and so do the selection prompts and error messages in the other
+        ' handlers. A key missing from the set yields Nothing.
+        common.rm = rm.GetResourceSet(New System.Globalization.CultureInfo(uiculture), True, True)
         Me.Text = common.rm.GetString("DesignerMain")
 
         tbnBackColor.ToolTipText = common.rm.GetString("tbnBackColor")
@@ -381,6 +381,7 @@ Partial Public Class DesignerMain
         Dim data As System.Windows.Forms.IDataObject = Clipboard.GetDataObject()
         ' Default value to false
         tbnPaste.Enabled = False
+        Me.menuEdit_Paste.Enabled = False
         If Not (data Is Nothing) Then
             ' Iterate through all the formats
             Dim format As String
