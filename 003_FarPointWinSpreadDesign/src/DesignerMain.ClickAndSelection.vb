@@ -30,7 +30,7 @@ Partial Public Class DesignerMain
                 font = fpView.Columns.Default.Font
             ElseIf TypeOf propGrid.SelectedObject Is Row Then
                 fpView = CType(SpreadWrapper1, FpSpread).ActiveSheet
-                font = fpView.Columns.Default.Font
+                font = fpView.Rows.Default.Font
             ElseIf TypeOf propGrid.SelectedObject Is Cell Then
                 fpView = CType(SpreadWrapper1, FpSpread).ActiveSheet
                 font = fpView.DefaultStyle.Font
@@ -473,6 +473,7 @@ Partial Public Class DesignerMain
             If cellTypeDialog.ShowDialog(Me) = DialogResult.OK Then
                 Me.propGrid.Refresh()
             End If
+            cellTypeDialog.Dispose()
         Else
             ' With no active sheet or no active cell there is nothing to give the dialog, so a
             ' warning is shown instead.
@@ -571,6 +572,7 @@ Partial Public Class DesignerMain
             ' These handlers are attached only while this one dialog is shown.
             RemoveHandler ui.ApplyChanged, AddressOf FormulaEditor_ApplyChanged
             RemoveHandler ui.ApplyButtonClicked, AddressOf FormulaEditor_ApplyButtonClicked
+            ui.Dispose()
 
             ' If the bar is empty after the editor closes, the caption and the Set and Cancel
             ' buttons keep their current state.
