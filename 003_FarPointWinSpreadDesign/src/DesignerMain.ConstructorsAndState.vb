@@ -22,7 +22,7 @@ Partial Public Class DesignerMain
 		Me.control = control
 		' This compares exact types, so a designer that only derives from this type leaves
 		' iswebcontrol False.
-		If designer.GetType() Is Type.GetType("System.Web.UI.Design.ControlDesigner") Then
+		If designer.GetType().FullName = "System.Web.UI.Design.ControlDesigner" Then
 			iswebcontrol = True
 		End If
 		'This call is required by the Win Form Designer.
@@ -42,8 +42,7 @@ Partial Public Class DesignerMain
 		LoadImages()
 		Me.designer = Nothing
 		Me.control = control
-		' This compares exact types, so a class derived from Control does not match.
-		If Me.control.GetType Is Type.GetType("System.Windows.Forms.Control") Then
+		If TypeOf Me.control Is System.Windows.Forms.Control Then
 			iswebcontrol = False
 		End If
 		'This call is required by the Win Form Designer.
