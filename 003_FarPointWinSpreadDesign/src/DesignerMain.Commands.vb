@@ -19,7 +19,7 @@ Partial Public Class DesignerMain
 
     Public Sub AttachControl(ByVal control As Object)
         Me.control = control
-        If Me.control.GetType() Is Type.GetType("System.Windows.Forms.Control") Then
+        If TypeOf Me.control Is System.Windows.Forms.Control Then
             Me.iswebcontrol = False
         End If
         Me.StandAlone = False
@@ -63,6 +63,7 @@ Partial Public Class DesignerMain
         Dim dialogRes As DialogResult
         For i As Integer = 0 To CType(SpreadWrapper1, FpSpread).Sheets.Count - 1
             Dim s As SheetView = CType(SpreadWrapper1, FpSpread).Sheets(i)
+            dt = Nothing
             If (Not IsNothing(s.DataSource)) And (s.AutoGenerateColumns = True) Then
                 Dim datasource As Object = s.DataSource
                 If TypeOf datasource Is DataTable Then
@@ -108,14 +109,16 @@ Partial Public Class DesignerMain
                                     ds.SetModelDataColumn(j, names(j))
                                 Next
                             End If
+                            If dialogRes = DialogResult.Cancel Then
+                                Return True
+                            End If
                             Exit For
                         End If
                     Next
                 End If
             End If
         Next
-        ' dialogRes holds only the last prompt's answer. If no sheet prompted, it is never
-        ' assigned and the result is False.
+        ' A Cancel has already returned above, so the result here is False.
         Return dialogRes = DialogResult.Cancel
     End Function
 
