@@ -178,6 +178,7 @@ Public Class CustomDropCellType
         ' removed.
         dd.ShowDialog()
         RemoveHandler dd.CloseUp, New EventHandler(AddressOf DDCalCloseUp)
+        dd.Dispose()
     End Sub
 
     Public Overrides Sub SetEditorValue(ByVal value As Object)
