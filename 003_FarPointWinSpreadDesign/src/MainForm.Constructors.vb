@@ -36,7 +36,7 @@ Partial Public Class MainForm
 
         ' This is an exact type match, so a class derived from ControlDesigner does not set
         ' iswebcontrol.
-        If (designer.GetType Is Type.GetType("System.Web.UI.Design.ControlDesigner")) Then
+        If (designer.GetType.FullName = "System.Web.UI.Design.ControlDesigner") Then
             iswebcontrol = True
         End If
 
@@ -57,7 +57,7 @@ Partial Public Class MainForm
 
         Me.designer = Nothing
         Me.control = control
-        If Me.control.GetType Is (Type.GetType("System.Windows.Forms.Control")) Then
+        If TypeOf Me.control Is System.Windows.Forms.Control Then
             Me.iswebcontrol = False
         End If
 
