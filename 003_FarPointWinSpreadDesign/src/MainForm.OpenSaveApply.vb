@@ -186,6 +186,7 @@ Partial Public Class MainForm
                     End Try
 
                 End If
+                If bLoadError = True Then fpSpread1.Dispose()
             End If
 
         Else ' doSafetyLoad = false
@@ -308,6 +309,7 @@ Partial Public Class MainForm
         If bLoadError = True Then
             Cursor.Current = Cursors.Default
             MessageBox.Show("Unable to load external file.", "Spread.Net Designer")
+            SpreadWrapper1.IgnoreSheetChangedEvent = False
             Return
         End If
 
@@ -338,7 +340,7 @@ Partial Public Class MainForm
         If glbFileName IsNot Nothing Then
             sDlg.FileName = glbFileName
         End If
-        sDlg.ShowDialog()
+        If sDlg.ShowDialog() <> Windows.Forms.DialogResult.OK Then Return
 
         If Not (sDlg.FileName = Nothing) And (sDlg.FileName.Length > 0) Then
             ' Comparing in the invariant culture keeps the extension check independent of the
@@ -419,6 +421,7 @@ Partial Public Class MainForm
 
         For sheetIndex = 0 To SpreadWrapper1.Sheets.Count - 1
             sv = SpreadWrapper1.Sheets(sheetIndex)
+            dt = Nothing
 
             If Not IsNothing(sv.DataSource) And sv.AutoGenerateColumns = True Then
                 If TypeOf (sv.DataSource) Is System.Data.DataTable Then

@@ -22,6 +22,14 @@ Public Class MainFormTests
                 Pick(w.MenuFileOpen)
             End Using
             Assert.Equal("kept", w.SpreadWrapper1.ActiveSheet.Cells(2, 1).Value)
+            ' Cancel in the save dialog writes nothing, though the opened file's name is filled in.
+            w.SpreadWrapper1.ActiveSheet.Cells(0, 0).Value = "unsaved"
+            Using WhenOpen("DialogForm", Sub(f) f.Controls.OfType(Of Button)().First(Function(b) b.Text = "Cancel").PerformClick())
+                Pick(w.MenuFileSave)
+            End Using
+            Dim plain As New FpSpread()
+            Assert.True(plain.Open(file))
+            Assert.Null(plain.ActiveSheet.Cells(0, 0).Value)
             Dim xls = Path.Combine(dir, "a.xls")
             Using AnswerFile(xls)
                 Press(w.tbSave)
