@@ -518,8 +518,12 @@ Partial Public Class MainForm
         imageOpenFileDialog.CheckPathExists = True
 
         If imageOpenFileDialog.ShowDialog() = DialogResult.OK And imageOpenFileDialog.FileName <> Nothing And imageOpenFileDialog.FileName.Length > 0 Then
-            SpreadWrapper1.BackgroundImage = System.Drawing.Image.FromFile(imageOpenFileDialog.FileName)
-            isDirty = True
+            Try
+                SpreadWrapper1.BackgroundImage = System.Drawing.Image.FromFile(imageOpenFileDialog.FileName)
+                isDirty = True
+            Catch ex As OutOfMemoryException
+                MessageBox.Show("The selected file is not a valid image.", "Image load failure")
+            End Try
         Else
             noFiles = True
         End If
@@ -578,6 +582,7 @@ Partial Public Class MainForm
         previewDialog.FpSpread1.Visible = True
 
         previewDialog.ShowDialog(Me)
+        previewDialog.Dispose()
 
         Cursor.Current = Cursors.Default
 
