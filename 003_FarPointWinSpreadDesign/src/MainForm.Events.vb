@@ -21,8 +21,8 @@ Partial Public Class MainForm
 
     Private Sub propGrid_SelectedObjectsChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles propGrid.SelectedObjectsChanged
         Dim o As Object
-        ' Each loop stops at the first object that is not a Cell, so sort state is decided only by
-        ' the objects up to that point. An empty selection runs neither loop, and both buttons
+        ' The first loop stops at the first object that is neither a Cell nor a Column, so sort state
+        ' covers every object up to that point. An empty selection runs neither loop, and both buttons
         ' keep their previous state.
         For Each o In propGrid.SelectedObjects
             If TypeOf o Is Cell Or TypeOf o Is Column Then
@@ -36,7 +36,7 @@ Partial Public Class MainForm
 
             If Not TypeOf o Is Cell Then
                 Me.tbSpan.Enabled = False
-                Exit For
+                Continue For
             Else
                 Me.tbSpan.Enabled = True
             End If
