@@ -14,10 +14,12 @@ Partial Public Class PreviewDlg
     Protected Overrides Sub OnClosing(ByVal e As CancelEventArgs)
 
         ' Save preferences
-        SaveSetting("FarPoint.Win.Spread.Design", "Startup", "PreviewTop", Me.Top.ToString)
-        SaveSetting("FarPoint.Win.Spread.Design", "Startup", "PreviewLeft", Me.Left.ToString)
-        SaveSetting("FarPoint.Win.Spread.Design", "Startup", "PreviewHeight", Me.Height.ToString)
-        SaveSetting("FarPoint.Win.Spread.Design", "Startup", "PreviewWidth", Me.Width.ToString)
+        Dim b As System.Drawing.Rectangle = Me.Bounds
+        If Me.WindowState <> FormWindowState.Normal Then b = Me.RestoreBounds
+        SaveSetting("FarPoint.Win.Spread.Design", "Startup", "PreviewTop", b.Top.ToString)
+        SaveSetting("FarPoint.Win.Spread.Design", "Startup", "PreviewLeft", b.Left.ToString)
+        SaveSetting("FarPoint.Win.Spread.Design", "Startup", "PreviewHeight", b.Height.ToString)
+        SaveSetting("FarPoint.Win.Spread.Design", "Startup", "PreviewWidth", b.Width.ToString)
 
     End Sub
 #End Region
