@@ -33,7 +33,10 @@ Partial Public Class PrintOptionsDlg
             ' number.
             Me.ExchangeStringProp(isInit, zoomFactor, prt_Gen_ZoomFactor, False)
         Else
-            Me.ExchangeStringProp(isInit, zoomFactor, prt_Gen_ZoomFactor, False)
+            Dim zoomText As String = Nothing
+            Dim zoomValue As Single
+            Me.ExchangeStringProp(isInit, zoomText, prt_Gen_ZoomFactor, False)
+            If Single.TryParse(zoomText, zoomValue) Then zoomFactor = zoomValue
             ' A negative zoom is clamped to 0 before dividing. For example, 150 entered is saved
             ' as 1.5, and -20 is saved as 0.
             If (zoomFactor < 0) Then zoomFactor = 0
