@@ -477,7 +477,7 @@ Partial Public Class PrintOptionsDlg
             If CType(sender, TextBox).Text <> "" Then
                 Dim value As Integer = CInt(CType(sender, TextBox).Text)
             End If
-        Catch ex As InvalidCastException
+        Catch ex As Exception When TypeOf ex Is InvalidCastException OrElse TypeOf ex Is OverflowException
             MessageBox.Show(rm.GetString("OnlyIntegersWarning"), rm.GetString("InvalidValueTitle"))
             CType(sender, TextBox).SelectAll()
             CType(sender, TextBox).Focus()
