@@ -23,8 +23,8 @@ Partial Public Class RowHeightDlg
 
     Private Sub RowHeightOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RowHeightOK.Click
         Dim InputVal As String = InputRowHeight.Text
-        ' Empty input becomes -1 so the check rejects it; the accepted range is 0 to 9999999.
-        If InputVal.Length = 0 Then InputVal = "-1"
+        ' Empty or non-numeric input becomes -1 so the check rejects it; the accepted range is 0 to 9999999.
+        If InputVal.Length = 0 OrElse Not IsNumeric(InputVal) Then InputVal = "-1"
         If CSng(InputVal) < 0 Or CSng(InputVal) > 9999999 Then
             System.Windows.Forms.MessageBox.Show(common.rm.GetString("HeightWidthWarning"), common.rm.GetString("DesignerErrorTitle"))
             InputRowHeight.Focus()
