@@ -121,6 +121,8 @@ Public Class SortDlg
             Next
         End If
 
+        g.Dispose()
+
         Key2.DropDownWidth = Key1.DropDownWidth
         Key3.DropDownWidth = Key1.DropDownWidth
 
