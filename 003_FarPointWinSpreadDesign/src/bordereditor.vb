@@ -389,6 +389,13 @@ Public Class BorderEditor
     End Sub
 #End Region
 
+    Private Function StyleText(ByVal key As String) As String
+        If common.rm Is Nothing Then
+            Return Nothing
+        End If
+        Return common.rm.GetString(key)
+    End Function
+
     Private Sub BorderEditor_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         If common.rm IsNot Nothing Then
             Me.Text = common.rm.GetString("BorderEditor")
@@ -424,20 +431,20 @@ Public Class BorderEditor
         Controls.Add(prvw)
 
         ' Item n uses image n, and its index later becomes the LineStyle value.
-        ListView_Style.Items.Add(common.rm.GetString("BorderLineStyle1"), 0)
-        ListView_Style.Items.Add(common.rm.GetString("BorderLineStyle2"), 1)
-        ListView_Style.Items.Add(common.rm.GetString("BorderLineStyle3"), 2)
-        ListView_Style.Items.Add(common.rm.GetString("BorderLineStyle4"), 3)
-        ListView_Style.Items.Add(common.rm.GetString("BorderLineStyle5"), 4)
-        ListView_Style.Items.Add(common.rm.GetString("BorderLineStyle6"), 5)
-        ListView_Style.Items.Add(common.rm.GetString("BorderLineStyle7"), 6)
-        ListView_Style.Items.Add(common.rm.GetString("BorderLineStyle8"), 7)
-        ListView_Style.Items.Add(common.rm.GetString("BorderLineStyle9"), 8)
-        ListView_Style.Items.Add(common.rm.GetString("BorderLineStyle10"), 9)
-        ListView_Style.Items.Add(common.rm.GetString("BorderLineStyle11"), 10)
-        ListView_Style.Items.Add(common.rm.GetString("BorderLineStyle12"), 11)
-        ListView_Style.Items.Add(common.rm.GetString("BorderLineStyle13"), 12)
-        ListView_Style.Items.Add(common.rm.GetString("BorderLineStyle14"), 13)
+        ListView_Style.Items.Add(StyleText("BorderLineStyle1"), 0)
+        ListView_Style.Items.Add(StyleText("BorderLineStyle2"), 1)
+        ListView_Style.Items.Add(StyleText("BorderLineStyle3"), 2)
+        ListView_Style.Items.Add(StyleText("BorderLineStyle4"), 3)
+        ListView_Style.Items.Add(StyleText("BorderLineStyle5"), 4)
+        ListView_Style.Items.Add(StyleText("BorderLineStyle6"), 5)
+        ListView_Style.Items.Add(StyleText("BorderLineStyle7"), 6)
+        ListView_Style.Items.Add(StyleText("BorderLineStyle8"), 7)
+        ListView_Style.Items.Add(StyleText("BorderLineStyle9"), 8)
+        ListView_Style.Items.Add(StyleText("BorderLineStyle10"), 9)
+        ListView_Style.Items.Add(StyleText("BorderLineStyle11"), 10)
+        ListView_Style.Items.Add(StyleText("BorderLineStyle12"), 11)
+        ListView_Style.Items.Add(StyleText("BorderLineStyle13"), 12)
+        ListView_Style.Items.Add(StyleText("BorderLineStyle14"), 13)
 
         ListView_Style.MultiSelect = False
         ListView_Style.FullRowSelect = True
@@ -557,7 +564,7 @@ Public Class BorderEditor
                                     If IsNothing(cbRbottom) Then
                                         cbRbottom = New ComplexBorder(New ComplexBorderSide(ComplexBorderSideStyle.None))
                                     End If
-                                    cbR = New ComplexBorder(cbRow.Left, cbRow.Top, cbRow.Bottom, cbRbottom.Right)
+                                    cbR = New ComplexBorder(cbRow.Left, cbRow.Top, cbRbottom.Right, cbRow.Bottom)
                                 End If
                                 rv.Border = cbR
                                 Continue For
