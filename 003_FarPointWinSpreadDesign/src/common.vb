@@ -132,7 +132,7 @@ Friend Module common
         Dim basepath As String = "C:\Program Files\SpreadNETWin\Help"
         Dim file_name As String = "SpWinJ.chm"
         Dim file_key As RegistryKey = Registry.LocalMachine.OpenSubKey("Software\Microsoft\Windows\HTML Help")
-        If Not IsNothing(file_key) Then basepath = CType(Registry.LocalMachine.OpenSubKey("Software\Microsoft\Windows\HTML Help").GetValue(file_name, basepath), String)
+        If Not IsNothing(file_key) Then basepath = CType(file_key.GetValue(file_name, basepath), String) : file_key.Close()
         Help.ShowHelp(CType(owner, Control), basepath + "\" + file_name, topic)
     End Sub
 End Module
