@@ -71,11 +71,13 @@ Partial Public Class MainForm
             End If
         End If
         ' SaveSetting writes under the current user's Visual Basic program settings in the
-        ' registry.
-        SaveSetting("FarPoint.Win.Spread.Design", "Startup", "Top", Me.Top.ToString())
-        SaveSetting("FarPoint.Win.Spread.Design", "Startup", "Left", Me.Left.ToString())
-        SaveSetting("FarPoint.Win.Spread.Design", "Startup", "Height", Me.Height.ToString())
-        SaveSetting("FarPoint.Win.Spread.Design", "Startup", "Width", Me.Width.ToString())
+        ' registry. A minimized or maximized window keeps the bounds saved before.
+        If (Me.WindowState = FormWindowState.Normal) Then
+            SaveSetting("FarPoint.Win.Spread.Design", "Startup", "Top", Me.Top.ToString())
+            SaveSetting("FarPoint.Win.Spread.Design", "Startup", "Left", Me.Left.ToString())
+            SaveSetting("FarPoint.Win.Spread.Design", "Startup", "Height", Me.Height.ToString())
+            SaveSetting("FarPoint.Win.Spread.Design", "Startup", "Width", Me.Width.ToString())
+        End If
         SaveSetting("FarPoint.Win.Spread.Design", "Startup", "PropGridWidth", propGrid.Width.ToString())
         SaveSetting("FarPoint.Win.Spread.Design", "Startup", "ApplySplitBars", MenuPrefsApplySplits.Checked.ToString())
         ' The form reports myDialogResult, not the answer to the prompts above.
