@@ -522,7 +522,7 @@ Partial Public Class MainForm
                 SpreadWrapper1.BackgroundImage = System.Drawing.Image.FromFile(imageOpenFileDialog.FileName)
                 isDirty = True
             Catch ex As OutOfMemoryException
-                MessageBox.Show("The selected file is not a valid image.", "Image load failure")
+                MessageBox.Show(common.rm.GetString("ImageLoadError"), common.rm.GetString("DesignerErrorTitle"))
             End Try
         Else
             noFiles = True
