@@ -151,6 +151,7 @@ Public Class HeaderEditForm
             Else
                 ResetFlags(False)
                 LoadHeaderInfoFromSelection()
+                SaveHeaderInfoToSelection()
             End If
         Else
             SaveIndividualHeader(index1, index2)

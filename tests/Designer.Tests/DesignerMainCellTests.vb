@@ -324,6 +324,16 @@ Public Class DesignerMainCellTests
             End Using
             Assert.Equal({"One", "Two"}, {s.ColumnHeader.Cells(0, 1).Text, s.ColumnHeader.Cells(0, 2).Text})
             Assert.Equal({common.rm.GetString("ApplyHeadersPrompt")}, seen.ToArray())
+            ' No to the prompt drops only the open header's edit; the header left earlier keeps its.
+            Mouse(w.SpreadWrapper1, -1, 3, -1, 4)
+            Using a = Answer("HeaderEditForm", Sub(f)
+                                                   Edit(CType(f, HeaderEditForm).PropertyGrid1, "Text", "Three")
+                                                   CType(f, HeaderEditForm).HeaderNumberSpinScroll.Value = 4
+                                                   Edit(CType(f, HeaderEditForm).PropertyGrid1, "Text", "Four")
+                                               End Sub, "HeaderOKBtn"), b = AnswerMessageBox(DialogResult.No)
+                Pick(w.menuFormat_ColumnsHeaders)
+            End Using
+            Assert.Equal({"Three", ""}, {s.ColumnHeader.Cells(0, 3).Text, s.ColumnHeader.Cells(0, 4).Text})
         End Using
     End Sub
 
