@@ -450,9 +450,10 @@ Partial Public Class MainForm
             RenameTextBox.Text = Nothing
             isDirty = True
         ElseIf e.KeyCode = Keys.Escape Then
+            ' Text is cleared first, so a LostFocus raised by hiding the box renames nothing.
+            RenameTextBox.Text = Nothing
             RenameTextBox.Visible = False
             RenameTextBox.SendToBack()
-            RenameTextBox.Text = Nothing
         End If
     End Sub
 
