@@ -286,7 +286,7 @@ Partial Public Class MainForm
                 ' The sheet's model listeners are detached before the sheet leaves the collection.
                 SpreadWrapper1.SheetModelListeners(SpreadWrapper1.Sheets(SpreadWrapper1.ActiveSheetIndex), False)
                 SpreadWrapper1.Sheets.RemoveAt(SpreadWrapper1.ActiveSheetIndex)
-                SpreadWrapper1.ActiveSheetIndex = TempActiveSheetIndex - 1
+                SpreadWrapper1.ActiveSheetIndex = Math.Max(TempActiveSheetIndex - 1, 0)
                 isDirty = True
             End If
         End If
